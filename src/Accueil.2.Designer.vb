@@ -1,0 +1,57 @@
+Partial Class Accueil
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RésultatsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents NewToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents OpenToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Conversion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Export_note As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnregistrerSous As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Nouveau As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Ouvrir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Enregistrer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents VueMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CatalogueMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Matériaux As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Profilés As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents RésultatsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Aide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Déplacements As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Efforts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Réactions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Contraintes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Copyright As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnalyseModale As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatiqueToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModaleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AppuisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Repertoire_defaut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LancementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label_Version As System.Windows.Forms.Label
+    Friend WithEvents Qualif As System.Windows.Forms.Button
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AssemblagesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SouduresToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BoulonsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChevillesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PersonnalisationCouleursToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

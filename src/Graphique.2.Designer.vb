@@ -1,0 +1,57 @@
+Partial Class Graphique
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Bouton_noeud As System.Windows.Forms.Button
+    Friend WithEvents Bouton_barre As System.Windows.Forms.Button
+    Friend WithEvents Bouton_3D As System.Windows.Forms.Button
+    Friend WithEvents Combo_charge As System.Windows.Forms.ComboBox
+    Friend WithEvents Combo_deformee As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Bouton_local As System.Windows.Forms.Button
+    Friend WithEvents Bouton_screenshot As System.Windows.Forms.Button
+    Friend WithEvents Bouton_vue As System.Windows.Forms.Button
+    Friend WithEvents Bouton_ancrage As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Textbox_zoom_deformee As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TextBox_diamètre_chargement As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_taille_chargement As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_rayon_cheville As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_taille_blocage As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents SplitContainer As System.Windows.Forms.SplitContainer
+    Friend WithEvents PictureBox_Render As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolTip_bouton As System.Windows.Forms.ToolTip
+    Friend WithEvents ComboBox_vitesse_translation As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox_taille_police As System.Windows.Forms.ComboBox
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Bouton_assemblage As System.Windows.Forms.Button
+    Friend WithEvents Bouton_Aide As System.Windows.Forms.Button
+    Friend WithEvents TabControl_Menu As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage_Vue As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Edition As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl_Edition As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage_Plan As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Noeuds As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Barres As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox_Alignement As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label_Plan_Hauteur As System.Windows.Forms.Label
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox_Taille_Case As System.Windows.Forms.ComboBox
+End Class
