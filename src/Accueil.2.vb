@@ -80,7 +80,7 @@ Partial Public Class Accueil
     End Sub
 
     ' Menu Vue
-    Private Sub CentrerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CentrerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CentrerToolStripMenuItem.Click
         Centrer_formulaire()
     End Sub
 
@@ -147,188 +147,188 @@ Partial Public Class Accueil
 
 
     ' Police Ecriture
-    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
         SousMenu_DecocheCase(PoliceDécritureToolStripMenuItem)
         Graphique.Police_Ecriture(6)
         ToolStripMenuItem3.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
         SousMenu_DecocheCase(PoliceDécritureToolStripMenuItem)
         Graphique.Police_Ecriture(8)
         ToolStripMenuItem4.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
         SousMenu_DecocheCase(PoliceDécritureToolStripMenuItem)
         Graphique.Police_Ecriture(10)
         ToolStripMenuItem5.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem6.Click
         SousMenu_DecocheCase(PoliceDécritureToolStripMenuItem)
         Graphique.Police_Ecriture(11)
         ToolStripMenuItem6.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem7.Click
         SousMenu_DecocheCase(PoliceDécritureToolStripMenuItem)
         Graphique.Police_Ecriture(12)
         ToolStripMenuItem7.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
         SousMenu_DecocheCase(PoliceDécritureToolStripMenuItem)
         Graphique.Police_Ecriture(14)
         ToolStripMenuItem8.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
         SousMenu_DecocheCase(PoliceDécritureToolStripMenuItem)
         Graphique.Police_Ecriture(16)
         ToolStripMenuItem9.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
         SousMenu_DecocheCase(PoliceDécritureToolStripMenuItem)
         Graphique.Police_Ecriture(18)
         ToolStripMenuItem10.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem11.Click
         SousMenu_DecocheCase(PoliceDécritureToolStripMenuItem)
         Graphique.Police_Ecriture(20)
         ToolStripMenuItem11.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem12.Click
         SousMenu_DecocheCase(PoliceDécritureToolStripMenuItem)
         Graphique.Police_Ecriture(22)
         ToolStripMenuItem12.Checked = True
     End Sub
 
     ' Vitesse de translation
-    Private Sub ToolStripMenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem13.Click
         SousMenu_DecocheCase(VitesseDeTranslationToolStripMenuItem)
         deplacement_camera = 50
         ToolStripMenuItem13.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem14.Click
         SousMenu_DecocheCase(VitesseDeTranslationToolStripMenuItem)
         deplacement_camera = 60
         ToolStripMenuItem14.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem15.Click
         SousMenu_DecocheCase(VitesseDeTranslationToolStripMenuItem)
         deplacement_camera = 70
         ToolStripMenuItem15.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem16.Click
         SousMenu_DecocheCase(VitesseDeTranslationToolStripMenuItem)
         deplacement_camera = 80
         ToolStripMenuItem16.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem17.Click
         SousMenu_DecocheCase(VitesseDeTranslationToolStripMenuItem)
         deplacement_camera = 90
         ToolStripMenuItem17.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem18.Click
         SousMenu_DecocheCase(VitesseDeTranslationToolStripMenuItem)
         deplacement_camera = 100
         ToolStripMenuItem18.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem19.Click
         SousMenu_DecocheCase(VitesseDeTranslationToolStripMenuItem)
         deplacement_camera = 110
         ToolStripMenuItem19.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem20.Click
         SousMenu_DecocheCase(VitesseDeTranslationToolStripMenuItem)
         deplacement_camera = 120
         ToolStripMenuItem20.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem21.Click
         SousMenu_DecocheCase(VitesseDeTranslationToolStripMenuItem)
         deplacement_camera = 130
         ToolStripMenuItem21.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem22.Click
         SousMenu_DecocheCase(VitesseDeTranslationToolStripMenuItem)
         deplacement_camera = 140
         ToolStripMenuItem22.Checked = True
     End Sub
-    Private Sub ToolStripMenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem23.Click
         SousMenu_DecocheCase(VitesseDeTranslationToolStripMenuItem)
         deplacement_camera = 150
         ToolStripMenuItem23.Checked = True
     End Sub
 
     ' Diametre Chargement
-    Private Sub ToolStripMenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem24.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 1
         ToolStripMenuItem24.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem25.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 2
         ToolStripMenuItem25.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem26.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 3
         ToolStripMenuItem26.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem27.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 5
         ToolStripMenuItem27.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem28.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 7
         ToolStripMenuItem28.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem29.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 9
         ToolStripMenuItem29.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem30.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 11
         ToolStripMenuItem30.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem31.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 13
         ToolStripMenuItem31.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem32.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 15
         ToolStripMenuItem32.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem33.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 20
         ToolStripMenuItem33.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem34.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 30
         ToolStripMenuItem34.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem35.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 40
         ToolStripMenuItem35.Checked = True
         changement_rendu_graphique = True
     End Sub
-    Private Sub ToolStripMenuItem36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem36.Click
         SousMenu_DecocheCase(DiamètreDesChargementsToolStripMenuItem)
         diametre_chargement = 50
         ToolStripMenuItem36.Checked = True
@@ -346,7 +346,7 @@ Partial Public Class Accueil
     End Sub
 
     ' Taille des symboles
-    Private Sub ToolStripMenuItem37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem37.Click
         SousMenu_DecocheCase(TailleDesSymbolesToolStripMenuItem)
         taille_blocage = 10
         ToolStripMenuItem37.Checked = True

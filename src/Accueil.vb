@@ -298,7 +298,7 @@ Partial Public Class Accueil
         End If
     End Sub
 
-    Private Sub QuitterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub QuitterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuitterToolStripMenuItem.Click
         '--------------------------------------------
         ' Ferme définitivement l'application en quittant la connexion SQL
         '--------------------------------------------
@@ -308,10 +308,10 @@ Partial Public Class Accueil
 
     Private Sub Accueil_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         '--------------------------------------------
-        ' Arrête tout avant de fermer le logiciel
+        ' Arrête tout avant de fermer le logiciel (une seule fois : Application.Exit ferme à nouveau cette fenêtre)
         '--------------------------------------------
         MyConnexion.Close()
-        Application.Exit()
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
 
@@ -351,7 +351,7 @@ Partial Public Class Accueil
         Catalogue_Chevilles.Show()
     End Sub
 
-    Private Sub CheminBaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheminBaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheminBaseToolStripMenuItem.Click
         '--------------------------------------------
         ' Défini le chemin de la base de données
         '--------------------------------------------

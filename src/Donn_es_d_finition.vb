@@ -2,7 +2,6 @@ Imports System.Math
 Imports System.Data.OleDb
 Imports System.Text
 Imports Microsoft.DirectX
-Imports Microsoft.DirectX.Direct3D
 
 Public Class Données_définition
     ''' <summary>

@@ -469,7 +469,7 @@ Module Données_vérification
         '                et on regarde si l'on peut avoir un paramètre solution compris dans ]0,1[.
         '                (par soucis de compréhension et de généralisation, l'espace projectif est utilisé)
 
-        Dim compteur_i%, compteur_j%, drapeau As Boolean
+        Dim compteur_i As Integer, compteur_j As Integer, drapeau As Boolean
         Dim t1!, t2!, t3!, x01!, y01!, z01!, x02!, y02!, z02!, x0!, y0!, z0!
 
         drapeau = False

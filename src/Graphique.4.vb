@@ -1,6 +1,7 @@
 #Region "Imports"
 Imports Garsavik.Structures3D
 Imports System.Runtime.InteropServices
+Imports System.Math
 Imports Microsoft.DirectX
 Imports Microsoft.DirectX.Direct3D
 Imports Microsoft.DirectX.Direct3DX

@@ -97,10 +97,8 @@ Partial Public Class Graphique
             ' Only -1 also clears the selection held in Variables; any other value is just stored
             ' in mSelect_Barre.
             If Value = -1 Then
-                With Variables
-                    .Barre_Selectionnee = -1
-                    .Barre_Selectionnee_Index = -1
-                End With
+                Variables.Barre_Selectionnee = -1
+                Variables.Barre_Selectionnee_Index = -1
             End If
         End Set
     End Property

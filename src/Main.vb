@@ -68,25 +68,17 @@ Module Main
     End Sub
     Public Property DecimalSeparator() As String
         Get
-            Dim NgnNoLocaleInfo As Integer, TmpVal As String
-            Dim NgnLCID As Integer, NgnLCType As Integer
-            NgnLCID = GetUserDefaultLCID()
-            NgnLCType = LOCALE_SDECIMAL
-            ' A first call with size 0 returns the length needed, including the terminating null.
-            ' A result of 2 gives a one-character buffer.
-            NgnNoLocaleInfo = GetLocaleInfo(NgnLCID, NgnLCType, vbNullString, 0) - 1
-            TmpVal = Space(NgnNoLocaleInfo)
-            GetLocaleInfo(NgnLCID, NgnLCType, TmpVal, NgnNoLocaleInfo)
-            DecimalSeparator = TmpVal
+            DecimalSeparator = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
         End Get
         Set(ByVal Value As String)
-            ' The user locale is changed only when the value differs, and only to "." or ","; any
-            ' other value is ignored.
+            ' The culture of this program is changed only when the value differs, and only to "."
+            ' or ","; any other value is ignored.
             If Value = DecimalSeparator Then Exit Property
             If (Value = "." Or Value = ",") Then
-                Dim Lcid As Integer
-                Lcid = GetUserDefaultLCID()
-                SetLocaleInfo(Lcid, LOCALE_SDECIMAL, Value)
+                Dim culture As Globalization.CultureInfo = CType(Globalization.CultureInfo.CurrentCulture.Clone, Globalization.CultureInfo)
+                culture.NumberFormat.NumberDecimalSeparator = Value
+                Threading.Thread.CurrentThread.CurrentCulture = culture
+                Globalization.CultureInfo.DefaultThreadCurrentCulture = culture
             End If
         End Set
     End Property

@@ -1269,8 +1269,8 @@ Module Solveur
 
 
                 If Not activation_code = "aucun" Then
-                    Call Calcul_contraintes.calculs_ratio_code(i, 1, j)
-                    Call Calcul_contraintes.calculs_ratio_code(i, 2, j)
+                    Call Global.Garsavik.Calcul_contraintes.calculs_ratio_code(i, 1, j)
+                    Call Global.Garsavik.Calcul_contraintes.calculs_ratio_code(i, 2, j)
                 End If
 
             Next

@@ -126,6 +126,9 @@ Partial Module Structures3D
             ' Radius is half the diagonal. Example: Min (0, 0, 0) and Max (3, 4, 0) give 2.5.
             mRadius = CSng(System.Math.Sqrt((Max.X - Min.X) * (Max.X - Min.X) + (Max.Y - Min.Y) * (Max.Y - Min.Y) + (Max.Z - Min.Z) * (Max.Z - Min.Z)) / 2)
         End Sub
+        Public Sub Clear()
+            Min = New Vector3 : Max = New Vector3 : mRadius = 0
+        End Sub
     End Structure
     ''' <summary>
     ''' Draws bar indice according to its code_image. Each section is made of flat faces along
@@ -1503,34 +1506,34 @@ Partial Module Structures3D
                         If MX < 0 Then
                             dessin_cone(x_noeud, y_noeud + taille_chargement / 2, z_noeud, x_noeud, y_noeud + taille_chargement / 2, z_noeud - 4 * diametre_chargement, 4 * diametre_chargement, couleur_moments.ToArgb)
                             pos_text.X = x_noeud : pos_text.Y = y_noeud + taille_chargement / 2 : pos_text.Z = z_noeud - 4 * diametre_chargement
-                            If etiquette_chargements Then Graphique.ecriture_etiquette("MX = " & MX.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
+                            If etiquette_chargements Then Global.Garsavik.My.MyProject.Forms.Graphique.ecriture_etiquette("MX = " & MX.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
                         End If
                         If MX > 0 Then
                             dessin_cone(x_noeud, y_noeud - taille_chargement / 2, z_noeud, x_noeud, y_noeud - taille_chargement / 2, z_noeud - 4 * diametre_chargement, 4 * diametre_chargement, couleur_moments.ToArgb)
                             pos_text.X = x_noeud : pos_text.Y = y_noeud - taille_chargement / 2 : pos_text.Z = z_noeud - 4 * diametre_chargement
-                            If etiquette_chargements Then Graphique.ecriture_etiquette("MX = " & MX.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
+                            If etiquette_chargements Then Global.Garsavik.My.MyProject.Forms.Graphique.ecriture_etiquette("MX = " & MX.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
                         End If
 
                         If MY > 0 Then
                             dessin_cone(x_noeud + taille_chargement / 2, y_noeud, z_noeud, x_noeud + taille_chargement / 2, y_noeud, z_noeud - 4 * diametre_chargement, 4 * diametre_chargement, couleur_moments.ToArgb)
                             pos_text.X = x_noeud + taille_chargement / 2 : pos_text.Y = y_noeud : pos_text.Z = z_noeud - 4 * diametre_chargement
-                            If etiquette_chargements Then Graphique.ecriture_etiquette("MY = " & MY.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
+                            If etiquette_chargements Then Global.Garsavik.My.MyProject.Forms.Graphique.ecriture_etiquette("MY = " & MY.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
                         End If
                         If MY < 0 Then
                             dessin_cone(x_noeud - taille_chargement / 2, y_noeud, z_noeud, x_noeud - taille_chargement / 2, y_noeud, z_noeud - 4 * diametre_chargement, 4 * diametre_chargement, couleur_moments.ToArgb)
                             pos_text.X = x_noeud - taille_chargement / 2 : pos_text.Y = y_noeud : pos_text.Z = z_noeud - 4 * diametre_chargement
-                            If etiquette_chargements Then Graphique.ecriture_etiquette("MY = " & MY.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
+                            If etiquette_chargements Then Global.Garsavik.My.MyProject.Forms.Graphique.ecriture_etiquette("MY = " & MY.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
                         End If
 
                         If MZ > 0 Then
                             dessin_cone(x_noeud - taille_chargement / 2, y_noeud, z_noeud, x_noeud - taille_chargement / 2, y_noeud - 4 * diametre_chargement, z_noeud, 4 * diametre_chargement, couleur_moments.ToArgb)
                             pos_text.X = x_noeud - taille_chargement / 2 : pos_text.Y = y_noeud - 4 * diametre_chargement : pos_text.Z = z_noeud
-                            If etiquette_chargements Then Graphique.ecriture_etiquette("MZ = " & MZ.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
+                            If etiquette_chargements Then Global.Garsavik.My.MyProject.Forms.Graphique.ecriture_etiquette("MZ = " & MZ.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
                         End If
                         If MZ < 0 Then
                             dessin_cone(x_noeud + taille_chargement / 2, y_noeud, z_noeud, x_noeud + taille_chargement / 2, y_noeud - 4 * diametre_chargement, z_noeud, 4 * diametre_chargement, couleur_moments.ToArgb)
                             pos_text.X = x_noeud + taille_chargement / 2 : pos_text.Y = y_noeud - 4 * diametre_chargement : pos_text.Z = z_noeud
-                            If etiquette_chargements Then Graphique.ecriture_etiquette("MZ = " & MZ.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
+                            If etiquette_chargements Then Global.Garsavik.My.MyProject.Forms.Graphique.ecriture_etiquette("MZ = " & MZ.ToString & " N.m", pos_text, couleur_moments, matrice_World, Graphique.eEcritureType.moment)
                         End If
                     Next r
                     i = i + 1
