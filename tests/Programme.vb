@@ -50,6 +50,14 @@ Friend Module Programme
         Next
     End Sub
 
+    ' Answers the next file dialog (Mono draws it as a form) with this path.
+    Sub Fichier_choisi(ByVal chemin As String)
+        Dialogues.Enqueue(Sub(f)
+                              f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = chemin
+                              CType(f.AcceptButton, Button).PerformClick()
+                          End Sub)
+    End Sub
+
     Sub UI(ByVal action As Action)
         Démarrer()
         relais.Invoke(action)
