@@ -65,7 +65,7 @@ Partial Public Class Graphique
     ''' Declared without an instance, so it is Nothing until assigned; SyncLock on Nothing throws,
     ''' so it must be created before any locking code runs.
     ''' </summary>
-    Private myLock As Object
+    Private myLock As New Object
 
     'si true affiche le nombre de FPS en haut a gauche
     Private mDisplayFPS As Boolean
@@ -209,10 +209,10 @@ Partial Public Class Graphique
     ''' PositionColored vertices carry a position and a color only, with no texture coordinates, so
     ''' a line drawn from them takes its color from each vertex.
     ''' </summary>
-    Private Selection_Line() As Microsoft.DirectX.Direct3D.CustomVertex.PositionColored
+    Private Selection_Line(5) As Microsoft.DirectX.Direct3D.CustomVertex.PositionColored
     Private Selection_Mesh_Position As Vector3
 
-    Private Selection_Mesh_AxeRouge() As Boolean  ' True Rouge  ' false Vert
+    Private Selection_Mesh_AxeRouge(2) As Boolean  ' True Rouge  ' false Vert
 
     Private MultiSelection_Actif As Boolean ' pour déplacer la multiSelection avec un seul axe a la fois
 
@@ -228,7 +228,7 @@ Partial Public Class Graphique
 
 
     'PLAN et GRILLE de Placement des noeuds----------------------------------------------------
-    Private Plan_Grille() As Microsoft.DirectX.Direct3D.CustomVertex.PositionTextured
+    Private Plan_Grille(3) As Microsoft.DirectX.Direct3D.CustomVertex.PositionTextured
     Private Plan_Taille_Case As Integer 'taille des cases du plan
     Private Plan_Taille As Integer
     Private Plan_Position As Vector3
