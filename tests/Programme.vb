@@ -19,6 +19,8 @@ Friend Module Programme
         fil.SetApartmentState(ApartmentState.STA)
         fil.IsBackground = True
         fil.Start()
+        ' At the end of the run the program is closed as its user closes it, so that its thread ends.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() relais.Invoke(New Action(Sub() Application.Exit()))
         If Not prêt.WaitOne(60000) Then Throw New TimeoutException("La fenêtre d'accueil ne s'est pas ouverte")
     End Sub
 
