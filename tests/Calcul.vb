@@ -1,0 +1,88 @@
+Imports System.IO
+Imports Garsavik.My.MyProject
+
+' Calculation, results windows, Export EXCEL, modal analysis and the Options forms (issue 5), on
+' models written as .flm and opened through Accueil's Ouvrir. Expected values by hand: IPE 200 in
+' S235, E = 210000 N/mm², IY = 1943e4 mm⁴, IZ = 142.4e4 mm⁴, A = 2848 mm², AZ = 1120 mm².
+Public Class Calcul
+    Const EIy = 210000.0 * 19430000.0
+
+    ' Nodes "num;x;y;z;appui", bars "num;n1;n2;profil;liaisons;matériau", loads "num;nom;type;loc;valeurs",
+    ' combinations "num;nom;cas;coef;..." (all with the same number of columns), as Enregistrement_calculs writes them.
+    Shared Function Flm(noeuds As String(), barres As String(), charges As String(), combis As String()) As String
+        Dim l As New List(Of String) From {"VERSION", "8.2.0", "CODE", "aucun", "NOEUDS", noeuds.Length}
+        For Each n In noeuds : l.AddRange(n.Split(";"c)) : l.AddRange({"", "False", "0", "", "", "0", "0", "0", "0", "0", "0"}) : Next
+        Dim soudure = {"", "0", "", "", "0", "0", "0", "0", "0", "0", "0", "0", ""}
+        l.Add("BARRES") : l.Add(barres.Length)
+        For Each b In barres : l.AddRange(b.Split(";"c)) : l.Add("0") : l.AddRange(soudure) : l.AddRange(soudure) : Next
+        l.Add("CHARGEMENTS") : l.Add(charges.Length)
+        For Each c In charges : l.AddRange(c.Split(";"c)) : Next
+        l.AddRange({"COMBINAISONS", combis.Length, If(combis.Length = 0, 0, combis(0).Split(";"c).Length)})
+        For Each c In combis : l.AddRange(c.Split(";"c)) : Next
+        Return String.Join(vbCrLf, l) & vbCrLf
+    End Function
+
+    ' 1 m cantilever along X, fixed at node 1: case 1 FZ = -1000 N at node 2, case 2 line load
+    ' PZ = -1 N/mm, combination 101 = 1.35·1 + 1.5·2.
+    Shared ReadOnly Console As String = Flm({"1;0;0;0;Encastrement", "2;1000;0;0;Libre"}, {"1;1;2;IPE 200;Enc-Enc;S235"},
+        {"1;P;Nodal;2;0;0;-1000;0;0;0", "2;q;Linéique;1;0;0;-1"}, {"101;ELU;1;1.35;2;1.5"})
+
+    Shared Function Ouvrir(contenu As String) As List(Of String)
+        Dim f = Path.Combine(Path.GetTempPath(), "garsavik_i5.flm")
+        File.WriteAllText(f, contenu)
+        Fichier_choisi(f)
+        Return MessagesDe(Sub() Forms.Accueil.Ouvrir.PerformClick(), DialogResult.Yes)
+    End Function
+
+    Shared Function Calculer(Optional modale As Boolean = False) As List(Of String)
+        UI(Sub() Forms.Données_définition.CheckBox1.Checked = modale)
+        Return MessagesDe(Sub() Forms.Données_définition.Lancement_calculs.PerformClick())
+    End Function
+
+    Shared Sub Fermer()
+        MessagesDe(Sub() Forms.Données_définition.Fermer.PerformClick(), DialogResult.Yes)
+        Assert.Empty(Erreurs)
+    End Sub
+
+    Shared Sub Proche(attendu As Double, valeur As Double, Optional tolerance As Double = 0.0001)
+        Assert.True(Math.Abs(valeur - attendu) <= tolerance * Math.Max(1, Math.Abs(attendu)), $"attendu {attendu}, obtenu {valeur}")
+    End Sub
+
+    <Fact>
+    Sub Lancement_calculs_donne_les_valeurs_de_la_main_puis_controle_les_donnees()
+        Try
+            Ouvrir(Console)
+            Dim m = Calculer()
+            Assert.Single(m) : Assert.StartsWith("Le calcul a été effectué en", m(0))
+            UI(Sub()
+                   Assert.True(calcul_effectue)
+                   Proche(-1000.0 * 1000 ^ 3 / (3 * EIy), resultats_deplacements(2, 1).DZ)     ' PL³/3EI
+                   Proche(1000.0 * 1000 ^ 2 / (2 * EIy), resultats_deplacements(2, 1).RY)      ' PL²/2EI
+                   Proche(-1000 ^ 4 / (8 * EIy), resultats_deplacements(2, 2).DZ)              ' qL⁴/8EI
+                   Proche(1.35 * resultats_deplacements(2, 1).DZ + 1.5 * resultats_deplacements(2, 2).DZ, resultats_deplacements(2, 3).DZ)
+                   Assert.Equal(0, resultats_deplacements(1, 1).DZ)
+                   Proche(1000, resultats_efforts(1, 1, 1).Fw) : Proche(-1000000.0, resultats_efforts(1, 1, 1).Mv)
+                   Proche(-1000, resultats_efforts(1, 2, 1).Fw) : Proche(0, resultats_efforts(1, 2, 1).Mv / 1000000.0)
+                   Proche(1000, resultats_reactions(1, 2).FZ) : Proche(-500000.0, resultats_reactions(1, 2).MY)
+                   Proche(2850, resultats_reactions(1, 3).FZ)
+                   Proche(-1000000.0 / 194300, resultats_contraintes(1, 1, 1).FlexionY)       ' M/WFY
+                   Proche(1000 / 933.33, resultats_contraintes(1, 1, 1).CisaillementZ)        ' V/WZ
+               End Sub)
+            ' Data errors that controle_données checks, each with its own message and no calculation.
+            For Each cas In {({"1;P;Nodal;3;0;0;-1000;0;0;0"}, {"101;ELU;1;1"}, "Le cas de charge 1 est appliqué sur un noeud ou une barre non existant."),
+                             ({"1;P;Nodal;2;0;0;-1000;0;0;0"}, {"101;ELU;7;1"}, "La combinaison 101 est définie avec un cas de charge non existant."),
+                             ({"1;P;Nodal;1;0;0;-1000;0;0;0"}, {"101;ELU;1;1"}, "Le chargement nodal 1 est appliqué sur un degré de liberté bloqué.")}
+                Ouvrir(Flm({"1;0;0;0;Encastrement", "2;1000;0;0;Libre"}, {"1;1;2;IPE 200;Enc-Enc;S235"}, cas.Item1, cas.Item2))
+                Assert.Equal({cas.Item3}, Calculer())
+                Assert.False(UI(Function() calcul_effectue))
+            Next
+            Ouvrir(Flm({"1;0;0;0;Encastrement", "2;1000;0;0;Libre", "3;0;1000;0;Libre"}, {"1;1;2;IPE 200;Enc-Enc;S235"}, {"1;P;Nodal;2;0;0;-1000;0;0;0"}, {}))
+            Assert.Equal({"Le noeud 3 n'est pas extrémité de barre."}, Calculer())
+            ' A model with no support: the stiffness is singular.
+            Ouvrir(Flm({"1;0;0;0;Libre", "2;1000;0;0;Libre"}, {"1;1;2;IPE 200;Enc-Enc;S235"}, {"1;P;Nodal;2;0;0;-1000;0;0;0"}, {}))
+            Assert.Equal({"Calcul impossible car matrice non inversible. Vérifiez vos conditions limites."}, Calculer())
+        Finally
+            Fermer()
+        End Try
+    End Sub
+End Class
