@@ -39,6 +39,7 @@ Module Réinitialisation
         resultats_efforts = Nothing
         resultats_reactions = Nothing
         resultats_contraintes = Nothing
+        calcul_effectue = False
         efforts_charges = Nothing
         ' Maximum check ratios go back to zero so the previous model's maxima are not carried into
         ' the new calculation.

@@ -28,7 +28,7 @@ Public Class Résultats_Modale
             Tableau_résultats_modale.Item(0, i - 1).Value = i
             Tableau_résultats_modale.Item(1, i - 1).Value = System.Math.Sqrt(1000 / matrice_diagonalisee(i, i)) / (2 * System.Math.PI)
         Next i
-        Fréquence.DefaultCellStyle.Format = "F" & precision
+        Fréquence.DefaultCellStyle.Format = "0." & StrDup(precision, "0")
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

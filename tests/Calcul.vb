@@ -85,4 +85,49 @@ Public Class Calcul
             Fermer()
         End Try
     End Sub
+    ' A results window from the home window's Résultats menu: its lists, a value, a filter on the
+    ' first case, 3 decimals, then Fermer unless garder.
+    Shared Sub Fenetre(item As ToolStripMenuItem, forme As Func(Of Form), elements As String, lignes As Integer, col As Integer, valeur As Double, Optional garder As Boolean = False)
+        UI(Sub()
+               item.PerformClick()
+               Dim f = forme(), c = Function(n As String) f.Controls(n)
+               Dim g = f.Controls.OfType(Of DataGridView).First, cas = CType(c("ListBox2"), ListBox)
+               Assert.True(f.Visible)
+               Assert.Equal(elements, String.Join(",", CType(c("ListBox1"), ListBox).Items.Cast(Of Object)))
+               Assert.Equal("1,2,101", String.Join(",", cas.Items.Cast(Of Object)))
+               Assert.Equal(lignes, g.RowCount)
+               Proche(valeur, CDbl(g(col, 0).Value))
+               cas.SetSelected(0, False)
+               Assert.Equal(lignes * 2 \ 3, g.RowCount)
+               cas.SetSelected(0, True)
+               c("TextBox1").Text = "3"
+               CType(c("Button2"), Button).PerformClick()
+               Assert.Equal("0.000", g.Columns(col).DefaultCellStyle.Format)
+               If Not garder Then CType(c("Button1"), Button).PerformClick() : Assert.False(f.Visible)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Sub Resultats_refusent_avant_le_calcul_puis_listent_filtrent_et_se_ferment()
+        Dim a = UI(Function() Forms.Accueil)
+        Try
+            Ouvrir(Console)
+            For Each item In {a.Déplacements, a.Efforts, a.Réactions, a.Contraintes, a.AnalyseModale}
+                Assert.Equal({"Le calcul n'a pas encore tourné."}, MessagesDe(Sub() item.PerformClick()))
+            Next
+            Calculer()
+            ' A static calculation: the modal results still refuse.
+            Assert.Equal({"Le calcul n'a pas encore tourné."}, MessagesDe(Sub() a.AnalyseModale.PerformClick()))
+            Fenetre(a.Déplacements, Function() Forms.Résultats_Déplacements, "1,2", 6, 4, 0)
+            Fenetre(a.Efforts, Function() Forms.Résultats_efforts, "1", 6, 7, -1000)
+            Fenetre(a.Réactions, Function() Forms.Résultats_Réactions, "1", 3, 4, 1000)
+            Fenetre(a.Contraintes, Function() Forms.Résultats_Contraintes, "1", 6, 4, -1000000.0 / 194300)
+            ' A data error found after a calculation: the earlier results are gone, the menu refuses.
+            UI(Sub() Forms.Données_définition.Tableau_charge.Item(3, 0).Value = "3")
+            Assert.Equal({"Le cas de charge 1 est appliqué sur un noeud ou une barre non existant."}, Calculer())
+            Assert.Equal({"Le calcul n'a pas encore tourné."}, MessagesDe(Sub() a.Déplacements.PerformClick()))
+        Finally
+            Fermer()
+        End Try
+    End Sub
 End Class
