@@ -24,7 +24,7 @@ Public Class Calcul
 
     ' 1 m cantilever along X, fixed at node 1: case 1 FZ = -1000 N at node 2, case 2 line load
     ' PZ = -1 N/mm, combination 101 = 1.35·1 + 1.5·2.
-    Shared ReadOnly Console As String = Flm({"1;0;0;0;Encastrement", "2;1000;0;0;Libre"}, {"1;1;2;IPE 200;Enc-Enc;S235"},
+    Shared ReadOnly Porte_a_faux As String = Flm({"1;0;0;0;Encastrement", "2;1000;0;0;Libre"}, {"1;1;2;IPE 200;Enc-Enc;S235"},
         {"1;P;Nodal;2;0;0;-1000;0;0;0", "2;q;Linéique;1;0;0;-1"}, {"101;ELU;1;1.35;2;1.5"})
 
     Shared Function Ouvrir(contenu As String) As List(Of String)
@@ -51,7 +51,7 @@ Public Class Calcul
     <Fact>
     Sub Lancement_calculs_donne_les_valeurs_de_la_main_puis_controle_les_donnees()
         Try
-            Ouvrir(Console)
+            Ouvrir(Porte_a_faux)
             Dim m = Calculer()
             Assert.Single(m) : Assert.StartsWith("Le calcul a été effectué en", m(0))
             UI(Sub()
@@ -111,7 +111,7 @@ Public Class Calcul
     Sub Resultats_refusent_avant_le_calcul_puis_listent_filtrent_et_se_ferment()
         Dim a = UI(Function() Forms.Accueil)
         Try
-            Ouvrir(Console)
+            Ouvrir(Porte_a_faux)
             For Each item In {a.Déplacements, a.Efforts, a.Réactions, a.Contraintes, a.AnalyseModale}
                 Assert.Equal({"Le calcul n'a pas encore tourné."}, MessagesDe(Sub() item.PerformClick()))
             Next
@@ -126,6 +126,52 @@ Public Class Calcul
             UI(Sub() Forms.Données_définition.Tableau_charge.Item(3, 0).Value = "3")
             Assert.Equal({"Le cas de charge 1 est appliqué sur un noeud ou une barre non existant."}, Calculer())
             Assert.Equal({"Le calcul n'a pas encore tourné."}, MessagesDe(Sub() a.Déplacements.PerformClick()))
+        Finally
+            Fermer()
+        End Try
+    End Sub
+    ' Export EXCEL of a results window: the sheet the Excel stand-in shows, as text, row by row.
+    Shared Function Exporter(item As ToolStripMenuItem, forme As Func(Of Form)) As List(Of String())
+        UI(Sub()
+               item.PerformClick()
+               CType(forme().Controls("Button5"), Button).PerformClick()
+           End Sub)
+        For i = 1 To 100
+            Threading.Thread.Sleep(50)
+            Dim feuille = UI(Function()
+                                 Dim x = Windows.Forms.Application.OpenForms.Cast(Of Form).First(Function(f) f.Text = "Excel")
+                                 Dim g = CType(x.Controls(0), TabControl).TabPages(0).Controls.OfType(Of DataGridView).First
+                                 If g.RowCount = 0 Then Return Nothing
+                                 Dim lignes = Enumerable.Range(0, g.RowCount).Select(Function(l) Enumerable.Range(0, g.ColumnCount).Select(Function(k) CStr(g(k, l).Value)).ToArray).ToList
+                                 x.Close() : forme().Close()
+                                 Return lignes
+                             End Function)
+            If feuille IsNot Nothing Then Return feuille
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Sub Export_EXCEL_de_chaque_fenetre_de_resultats()
+        Dim a = UI(Function() Forms.Accueil)
+        Try
+            Ouvrir(Porte_a_faux)
+            Calculer()
+            Dim d = Exporter(a.Déplacements, Function() Forms.Résultats_Déplacements)
+            Assert.Equal({"Noeud", "Cas", "Dx (mm)", "Dy (mm)", "Dz (mm)", "Rx (rad)", "Ry (rad)", "Rz (rad)"}, d(0))
+            Assert.Equal(7, d.Count)
+            Assert.Equal({"2", "1", "0.00000", "0.00000", "-0.08169", "0.00000", "0.00012", "0.00000"}, d(4))
+            Dim e = Exporter(a.Efforts, Function() Forms.Résultats_efforts)
+            ' Without a code the weld and bolt ratio columns are removed: Traction and Cisaillement follow σ eq.
+            Assert.Equal({"Barre", "Noeud", "Cas", "Fu (N)", "Fv (N)", "Fw (N)", "Mu (N.m)", "Mv (N.m)", "Mw (N.m)"}, e(0).Take(9))
+            Assert.Equal({"σ eq (MPa)", "Traction (N)", "Cisaillement (N)"}, e(0).Skip(15).Take(3))
+            Assert.Equal({"1", "1000.00", "-1000.00"}, {e(1)(2), e(1)(5), e(1)(7)})
+            Dim r = Exporter(a.Réactions, Function() Forms.Résultats_Réactions)
+            Assert.Equal({"Noeud", "Cas", "Fx (N)", "Fy (N)", "Fz (N)", "Mx (N.m)", "My (N.m)", "Mz (N.m)"}, r(0).Take(8))
+            Assert.Equal({"1", "101", "2850.00", "-2100.00"}, {r(3)(0), r(3)(1), r(3)(4), r(3)(6)})
+            Dim c = Exporter(a.Contraintes, Function() Forms.Résultats_Contraintes)
+            Assert.Equal({"Barre", "Noeud", "Cas", "Axial (MPa)", "Flexion Y (MPa)"}, c(0).Take(5))
+            Assert.Equal({"1", "-5.15", "1.07"}, {c(1)(2), c(1)(4), c(1)(7)})
         Finally
             Fermer()
         End Try
