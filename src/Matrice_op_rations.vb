@@ -197,7 +197,7 @@ Module Matrice_opérations
     ''' only A(i,i) = 5 gives s = 10 and X = 5. Its diagonal value is stored as an eigenvalue with a
     ''' unit vector, and the row and column are cut from M.
     ''' </summary>
-    Private Sub valeurproprevisible(ByVal M(,) As Double, ByVal ndiag As Integer, ByVal iq As Integer)
+    Private Sub valeurproprevisible(ByVal M(,) As Double, ByRef ndiag As Integer, ByRef iq As Integer)
 
         Dim i As Integer, j As Integer, k As Integer, l As Integer
         Dim s As Double, X As Double, Z As Integer

@@ -309,13 +309,13 @@ Module Solveur
             matrice_masse_elementaire_local(indice)(2, 8) = (9 / 70) * volum * AX * longueur_barre
             matrice_masse_elementaire_local(indice)(2, 12) = -(13 / 420) * volum * AX * longueur_barre ^ 2
             matrice_masse_elementaire_local(indice)(3, 3) = (26 / 70) * volum * AX * longueur_barre
-            matrice_masse_elementaire_local(indice)(3, 5) = (11 / 210) * volum * AX * longueur_barre ^ 2
+            matrice_masse_elementaire_local(indice)(3, 5) = -(11 / 210) * volum * AX * longueur_barre ^ 2
             matrice_masse_elementaire_local(indice)(3, 9) = (9 / 70) * volum * AX * longueur_barre
-            matrice_masse_elementaire_local(indice)(3, 11) = -(13 / 420) * volum * AX * longueur_barre ^ 2
+            matrice_masse_elementaire_local(indice)(3, 11) = (13 / 420) * volum * AX * longueur_barre ^ 2
             matrice_masse_elementaire_local(indice)(4, 4) = (IY + IZ) * volum * longueur_barre / 3
             matrice_masse_elementaire_local(indice)(4, 10) = (IY + IZ) * volum * longueur_barre / 6
             matrice_masse_elementaire_local(indice)(5, 5) = volum * AX * longueur_barre ^ 3 / 105
-            matrice_masse_elementaire_local(indice)(5, 9) = 13 * volum * AX * longueur_barre ^ 2 / 420
+            matrice_masse_elementaire_local(indice)(5, 9) = -13 * volum * AX * longueur_barre ^ 2 / 420
             matrice_masse_elementaire_local(indice)(5, 11) = -volum * AX * longueur_barre ^ 3 / 140
             matrice_masse_elementaire_local(indice)(6, 6) = volum * AX * longueur_barre ^ 3 / 105
             matrice_masse_elementaire_local(indice)(6, 8) = 13 * volum * AX * longueur_barre ^ 2 / 420
@@ -323,7 +323,7 @@ Module Solveur
             matrice_masse_elementaire_local(indice)(8, 8) = (26 / 70) * volum * AX * longueur_barre
             matrice_masse_elementaire_local(indice)(8, 12) = -(11 / 210) * volum * AX * longueur_barre ^ 2
             matrice_masse_elementaire_local(indice)(9, 9) = (26 / 70) * volum * AX * longueur_barre
-            matrice_masse_elementaire_local(indice)(9, 11) = -(11 / 210) * volum * AX * longueur_barre ^ 2
+            matrice_masse_elementaire_local(indice)(9, 11) = (11 / 210) * volum * AX * longueur_barre ^ 2
             matrice_masse_elementaire_local(indice)(10, 10) = (IY + IZ) * volum * longueur_barre / 3
             matrice_masse_elementaire_local(indice)(11, 11) = volum * AX * longueur_barre ^ 3 / 105
             matrice_masse_elementaire_local(indice)(12, 12) = volum * AX * longueur_barre ^ 3 / 105

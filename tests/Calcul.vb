@@ -176,4 +176,84 @@ Public Class Calcul
             Fermer()
         End Try
     End Sub
+    ' Cantilever frequencies f = (1.875²/2πL²)·√(EI/ρA), in SI units; one element is about 0.5 % stiff.
+    Shared Function Poutre(I As Double) As Double
+        Return 1.875 ^ 2 / (2 * Math.PI) * Math.Sqrt(210000000000.0 * I / (7850 * 0.002848))
+    End Function
+
+    <Fact>
+    Sub Analyse_modale_donne_les_frequences_de_la_poutre()
+        Try
+            Ouvrir(Porte_a_faux)
+            Assert.StartsWith("Le calcul a été effectué en", Calculer(True).Single)
+            Dim f = UI(Function()
+                           Forms.Accueil.AnalyseModale.PerformClick()
+                           Dim r = Forms.Résultats_Modale, g = r.Tableau_résultats_modale
+                           Assert.True(r.Visible)
+                           Assert.Equal("0.000", g.Columns(1).DefaultCellStyle.Format)
+                           r.TextBox1.Text = "1" : r.Button2.PerformClick()
+                           Assert.Equal("0.0", g.Columns(1).DefaultCellStyle.Format)
+                           Dim v = Enumerable.Range(0, g.RowCount).Select(Function(l) CDbl(g(1, l).Value)).ToList
+                           r.Button1.PerformClick()
+                           Assert.False(r.Visible)
+                           Return v
+                       End Function)
+            ' 6 unknowns: bending about y and z, axial (√(3E/ρ)/2πL) and torsion, each found once.
+            Assert.Equal(6, f.Count)
+            Assert.All(f, Sub(x) Assert.False(Double.IsNaN(x)))
+            For Each attendu In {Poutre(0.00001943), Poutre(0.000001424), Math.Sqrt(3 * 210000000000.0 / 7850) / (2 * Math.PI)}
+                Assert.Contains(f, Function(x) Math.Abs(x / attendu - 1) < 0.01)
+            Next
+        Finally
+            Fermer()
+        End Try
+    End Sub
+    ' Options → Statique then Options → Modale, through their forms; the next calculation uses them.
+    Shared Sub Options(statique As Boolean, nombre As String, iterations As String, precision As String)
+        UI(Sub()
+               Forms.Accueil.StatiqueToolStripMenuItem.PerformClick()
+               Forms.Options_Statique.CheckBox1.Checked = statique
+               Forms.Options_Statique.Button1.PerformClick()
+               Forms.Accueil.ModaleToolStripMenuItem.PerformClick()
+               Dim o = Forms.Options_Modale
+               o.TextBox1.Text = nombre : o.TextBox2.Text = iterations : o.TextBox3.Text = precision
+               o.Button1.PerformClick()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Sub Options_statique_et_modale_servent_au_calcul_suivant()
+        Try
+            UI(Sub()
+                   Forms.Accueil.ModaleToolStripMenuItem.PerformClick()
+                   Dim o = Forms.Options_Modale
+                   Assert.Equal({"10", "5000", "1E-20"}, {o.TextBox1.Text, o.TextBox2.Text, o.TextBox3.Text})
+                   o.Button2.PerformClick()
+               End Sub)
+            ' A value that is not a number is refused and nothing changes.
+            Assert.Equal({"Une erreur de saisie a été commise."}, MessagesDe(Sub() Options(True, "3", "dix", "1E-20")))
+            UI(Sub()
+                   Assert.True(Forms.Options_Modale.Visible)
+                   Assert.Equal(10, modale_nombre)
+                   Forms.Options_Modale.TextBox2.Text = "2000"
+                   Forms.Options_Modale.Button1.PerformClick()
+                   Assert.False(Forms.Options_Modale.Visible)
+                   Assert.Equal({3, 2000}, {modale_nombre, modale_iterations})
+               End Sub)
+            Ouvrir(Porte_a_faux)
+            Calculer(True)
+            ' Shear deformation adds PL/(G·AZ), G = E/2(1+ν).
+            Proche(-1000.0 * 1000 ^ 3 / (3 * EIy) - 1000.0 * 1000 / (210000 / 2.6 * 1120), UI(Function() resultats_deplacements(2, 1).DZ))
+            Assert.Equal(3, UI(Function()
+                                   Forms.Accueil.AnalyseModale.PerformClick()
+                                   Dim n = Forms.Résultats_Modale.Tableau_résultats_modale.RowCount
+                                   Forms.Résultats_Modale.Close()
+                                   Return n
+                               End Function))
+        Finally
+            Options(False, "10", "5000", "1E-20")
+            Fermer()
+        End Try
+        Assert.Equal(False, energie_cisaillement)
+    End Sub
 End Class
