@@ -45,7 +45,7 @@ Public Class Calcul
     End Sub
 
     Shared Sub Proche(attendu As Double, valeur As Double, Optional tolerance As Double = 0.0001)
-        Assert.True(Math.Abs(valeur - attendu) <= tolerance * Math.Max(1, Math.Abs(attendu)), $"attendu {attendu}, obtenu {valeur}")
+        Assert.True(Math.Abs(valeur - attendu) <= tolerance * Math.Abs(attendu) + 0.00000001, $"attendu {attendu}, obtenu {valeur}")
     End Sub
 
     <Fact>
@@ -67,6 +67,17 @@ Public Class Calcul
                    Proche(2850, resultats_reactions(1, 3).FZ)
                    Proche(-1000000.0 / 194300, resultats_contraintes(1, 1, 1).FlexionY)       ' M/WFY
                    Proche(1000 / 933.33, resultats_contraintes(1, 1, 1).CisaillementZ)        ' V/WZ
+                   Assert.False(Forms.Accueil.ProgressBar_Calcul.Visible)
+                   Assert.Equal("Calcul terminé.", Forms.Accueil.Label_info_calcul.Text)
+               End Sub)
+            ' Two spans of 1 m, supported at both ends (restrained DOFs in the middle of the numbering), FZ = -1000 N mid-span.
+            Ouvrir(Flm({"1;0;0;0;BlocageDX_DY_DZ_RX_RZ", "2;1000;0;0;Libre", "3;2000;0;0;Rotule"}, {"1;1;2;IPE 200;Enc-Enc;S235", "2;2;3;IPE 200;Enc-Enc;S235"}, {"1;P;Nodal;2;0;0;-1000;0;0;0"}, {}))
+            Calculer()
+            UI(Sub()
+                   Proche(-1000.0 * 2000 ^ 3 / (48 * EIy), resultats_deplacements(2, 1).DZ)  ' PL³/48EI
+                   Proche(1000.0 * 2000 ^ 2 / (16 * EIy), resultats_deplacements(1, 1).RY)
+                   Proche(500, resultats_reactions(1, 1).FZ) : Proche(500, resultats_reactions(2, 1).FZ)
+                   Proche(-500000.0, resultats_efforts(1, 2, 1).Mv) : Proche(500000.0, resultats_efforts(2, 1, 1).Mv)
                End Sub)
             ' Data errors that controle_données checks, each with its own message and no calculation.
             For Each cas In {({"1;P;Nodal;3;0;0;-1000;0;0;0"}, {"101;ELU;1;1"}, "Le cas de charge 1 est appliqué sur un noeud ou une barre non existant."),
