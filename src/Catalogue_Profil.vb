@@ -25,7 +25,7 @@ Public Class Catalogue_Profilé
     ''' so that no stale value stays on screen. The ORDER BY here must stay the same as in the
     ''' modify and delete queries, because those use the list position as a row index.
     ''' </summary>
-    Private Sub recharge_listbox()
+    Friend Sub recharge_listbox()
         If ListBox1.Items.Count > 0 Then
             ListBox1.Items.Clear()
         End If
@@ -365,8 +365,7 @@ Public Class Catalogue_Profilé
     End Sub
 
     Private Sub Bouton_nouveau_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bouton_nouveau.Click
-        ' The new-profile window opens non-modally. This list is reloaded only by modify, delete
-        ' or opening this window again, so a created profile does not appear until then.
+        ' The new-profile window opens non-modally; it reloads this list once a profile is created.
         Catalogue_Profilé_nouveau.Show()
     End Sub
 

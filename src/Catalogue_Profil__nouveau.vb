@@ -554,6 +554,8 @@ Public Class Catalogue_Profilé_nouveau
             ' Reached only when Update did not throw, so the other screen's list gains the name
             ' only for a stored section.
             Données_définition.Profilé.Items.Add(nom.Text)
+            ' The catalogue's list positions are row numbers for Modifier and Supprimer.
+            Catalogue_Profilé.recharge_listbox()
 
         Catch
             MsgBox("Opération avortée car les champs ne sont pas remplis correctement.")
