@@ -91,7 +91,7 @@ Public Class Catalogues
 
     ' Fichier > Nouveau, then a two-node model: node 1 with support a1, node 2 with a2, one bar, one nodal load at node 2.
     Private Function Modele(ByVal a1 As String, ByVal a2 As String, ByVal profil As String, ByVal materiau As String, ByVal fx As String, ByVal fz As String) As Données_définition
-        UI(Sub() Forms.Accueil.Nouveau.PerformClick())
+        MessagesDe(Sub() Forms.Accueil.Nouveau.PerformClick(), DialogResult.Yes)
         Return UI(Function()
                       Dim d = Forms.Données_définition
                       d.Tableau_noeud(1, 0).Value = "0" : d.Tableau_noeud(4, 0).Value = a1
@@ -117,7 +117,6 @@ Public Class Catalogues
             UI(Sub() Assert.False(n.Visible))
             n = UI(Function() Forms.Catalogue_Profilé_nouveau)
             UI(Sub() n.Show())
-            MessagesDe(Sub() n.ListBox1.Text = "Tube creux")
             Clic(n.Button1, n.ListBox1, "Tube creux", n.val_h, "100", n.val_tw, "5", n.nom, "Tube 100x5")
             ' A non-numeric dimension is refused.
             n = UI(Function() Forms.Catalogue_Profilé_nouveau)
@@ -125,10 +124,10 @@ Public Class Catalogues
             Assert.Equal({"Opération avortée car les champs ne sont pas remplis correctement."}, Clic(n.Button1, n.ListBox1, "H", n.val_h, "abc", n.nom, "H faux"))
             Assert.Equal({"REC 200x100|50|20000|4577.6|6666.67|1666.67|666.67|333.33|16666.67", "Tube 100x5|20|1492.26|337.62|168.81|168.81|33.76|33.76|746.13"},
                          Lire("SELECT PROFILE, CODE_IMAGE, AX, J, IY, IZ, WFY, WFZ, AY FROM OMARO WHERE PROFILE IN ('REC 200x100', 'Tube 100x5') ORDER BY PROFILE", 9).Select(Function(l) String.Join("|", l.Split("|"c).Select(Function(x) If(IsNumeric(x), Math.Round(CDbl(x), 2).ToString, x)))))
-            ' The catalogue's list is reloaded: deleting IPE 300 by its place in the list deletes IPE 300.
+            ' The catalogue's list is reloaded: deleting the last profile by its place in the list deletes that one.
             UI(Sub() Assert.Contains("REC 200x100", f.ListBox1.Items.Cast(Of String)))
-            Clic(f.Bouton_supprimer, f.ListBox1, "IPE 300")
-            Assert.Equal({"HEA 200", "IPE 100", "IPE 200", "L 50x50x5", "REC 200x100", "Tube 100x5", "Tube 114.3x6.3"}, Lire("SELECT PROFILE FROM OMARO ORDER BY PROFILE"))
+            Clic(f.Bouton_supprimer, f.ListBox1, "Tube 114.3x6.3")
+            Assert.Equal({"HEA 200", "IPE 100", "IPE 200", "IPE 300", "L 50x50x5", "REC 200x100", "Tube 100x5"}, Lire("SELECT PROFILE FROM OMARO ORDER BY PROFILE"))
             ' The bar grid offers it, and a calculation reads its values.
             UI(Sub()
                    Assert.Contains("REC 200x100", d.Profilé.Items.Cast(Of String))
@@ -159,15 +158,17 @@ Public Class Catalogues
             Assert.Equal({"Etes-vous certain de vouloir ajouter un matériau ?", "Nouveau matériau intégré à la base."}, Clic(f.nouveau, Nothing, Nothing, f.nom, "Alu", f.young, "70000", f.volumique, "2700", f.poisson, "0.33", f.elastique, "", f.rupture, "", f.admissible, ""))
             Clic(f.nouveau, Nothing, Nothing, f.nom, "Inox", f.young, "200000", f.volumique, "7900", f.poisson, "0.3", f.elastique, "210", f.rupture, "520", f.admissible, "")
             Assert.Equal({"Etes-vous certain de vouloir modifier le matériau ?", "Modifications effectuées dans la base des matériaux."}, Clic(f.Modifier, f.ListBox1, "S235", f.rupture, "400"))
+            Clic(f.Modifier, f.ListBox1, "Alu", f.admissible, "50")
             Assert.Equal({"Etes-vous certain de vouloir supprimer le matériau ?", "Suppression effectuée de la base des matériaux."}, Clic(f.Supprimer, f.ListBox1, "S355"))
-            UI(Sub() Assert.Equal({"Alu", "Inox", "S235"}, f.ListBox1.Items.Cast(Of String)))
-            Assert.Equal({"Alu|70000|2700|0.33|0|0|0", "Inox|200000|7900|0.3|210|520|0", "S235|210000|7850|0.3|235|400|120"}, Lire("SELECT MATERIAU, YOUNG, VOLUMIQUE, POISSON, ELASTIQUE, RUPTURE, ADMISSIBLE FROM MATERIAU ORDER BY MATERIAU", 7))
+            Clic(f.Supprimer, f.ListBox1, "Inox")
+            UI(Sub() Assert.Equal({"Alu", "S235"}, f.ListBox1.Items.Cast(Of String)))
+            Assert.Equal({"Alu|70000|2700|0.33|0|0|50", "S235|210000|7850|0.3|235|400|120"}, Lire("SELECT MATERIAU, YOUNG, VOLUMIQUE, POISSON, ELASTIQUE, RUPTURE, ADMISSIBLE FROM MATERIAU ORDER BY MATERIAU", 7))
             ' The bar grid offers the new material; reopened, the catalogue shows the saved list.
             UI(Sub()
                    Assert.Contains("Alu", d.Matériau.Items.Cast(Of String))
                    f.fermer.PerformClick()
                    Forms.Accueil.Matériaux.PerformClick()
-                   Assert.Equal({"Alu", "Inox", "S235"}, Forms.Catalogue_Matériau.ListBox1.Items.Cast(Of String))
+                   Assert.Equal({"Alu", "S235"}, Forms.Catalogue_Matériau.ListBox1.Items.Cast(Of String))
                End Sub)
         End Sub)
     End Sub
@@ -185,13 +186,15 @@ Public Class Catalogues
                End Sub)
             Assert.Equal({"Vous ne pouvez pas supprimer un appui sans l'avoir choisi au préalable."}, Clic(f.Supprimer, f.ListBox1, Nothing))
             ' A spring in Z, every other direction blocked.
-            Assert.Equal({"Etes-vous certain de vouloir ajouter un appui ?", "Nouvel appui intégré à la base."}, Clic(f.nouveau, Nothing, Nothing, f.nom, "Ressort Z", f.dx, True, f.dy, True, f.dz, False, f.rx, True, f.ry, True, f.rz, True, f.kdx, "", f.kdy, "", f.kdz, "500", f.krx, "", f.kry, "", f.krz, ""))
+            Assert.Equal({"Etes-vous certain de vouloir ajouter un appui ?", "Nouvel appui intégré à la base."}, Clic(f.nouveau, Nothing, Nothing, f.nom, "Ressort Z", f.dx, True, f.dy, True, f.dz, False, f.rx, True, f.ry, True, f.rz, True, f.kdx, "", f.kdy, "", f.kdz, "400", f.krx, "", f.kry, "", f.krz, ""))
             Clic(f.nouveau, Nothing, Nothing, f.nom, "Glissant", f.dx, False, f.dy, True, f.dz, True, f.rx, False, f.ry, False, f.rz, False, f.kdz, "", f.krx, "2.5")
             Assert.Equal("Opération avortée car les champs ne sont pas remplis correctement.", Clic(f.Modifier, f.ListBox1, "Glissant", f.kdx, "x").Last)
             Clic(f.Modifier, f.ListBox1, "Glissant", f.kdx, "100", f.rz, True)
+            Clic(f.Modifier, f.ListBox1, "Ressort Z", f.kdz, "500")
             Clic(f.Supprimer, f.ListBox1, "Rotule")
+            Clic(f.Supprimer, f.ListBox1, "BlocageDX_DY_DZ_RX_RZ")
             Assert.Equal({"Glissant|False|True|True|False|False|True|100|0|0|2.5|0|0", "Ressort Z|True|True|False|True|True|True|0|0|500|0|0|0"},
-                         Lire("SELECT Nom, BlocageDX, BlocageDY, BlocageDZ, BlocageRX, BlocageRY, BlocageRZ, RaideurDX, RaideurDY, RaideurDZ, RaideurRX, RaideurRY, RaideurRZ FROM APPUIS WHERE Nom IN ('Glissant', 'Ressort Z', 'Rotule') ORDER BY Nom", 13))
+                         Lire("SELECT Nom, BlocageDX, BlocageDY, BlocageDZ, BlocageRX, BlocageRY, BlocageRZ, RaideurDX, RaideurDY, RaideurDZ, RaideurRX, RaideurRY, RaideurRZ FROM APPUIS WHERE Nom IN ('Glissant', 'Ressort Z', 'Rotule', 'BlocageDX_DY_DZ_RX_RZ') ORDER BY Nom", 13))
             ' The node grid offers it; node 2 on the spring: DX blocked, DZ carried by the spring and the bar.
             UI(Sub()
                    Assert.Contains("Ressort Z", d.Appui.Items.Cast(Of String))
@@ -224,12 +227,14 @@ Public Class Catalogues
             Assert.Equal("Nouvelle cheville intégrée à la base.", Clic(f.nouvelle, Nothing, Nothing, f.nom, "M16", f.hef, "").Last)
             Clic(f.nouvelle, Nothing, Nothing, f.nom, "M20", f.hef, "120")
             Assert.Equal("Modifications effectuées dans la base des chevilles.", Clic(f.Modifier, f.ListBox1, "M12 expansion hef80 (exemple)", f.nrks, "70000").Last)
+            Clic(f.Modifier, f.ListBox1, "M20", f.hef, "130")
             Assert.Equal("Suppression effectuée de la base des chevilles.", Clic(f.Supprimer, f.ListBox1, "HDA M12 hef125 (exemple)").Last)
-            Assert.Equal({"M12 expansion hef80 (exemple)|70000|80", "M16|67400|0", "M20|67400|120"}, Lire("SELECT NOM, NRKS, HEF FROM CHEVILLES ORDER BY NOM", 3))
+            Clic(f.Supprimer, f.ListBox1, "M16")
+            Assert.Equal({"M12 expansion hef80 (exemple)|70000|80", "M20|67400|130"}, Lire("SELECT NOM, NRKS, HEF FROM CHEVILLES ORDER BY NOM", 3))
             UI(Sub()
                    f.fermer.PerformClick()
                    Forms.Catalogue_Chevilles.Show()
-                   Assert.Equal({"M12 expansion hef80 (exemple)", "M16", "M20"}, Forms.Catalogue_Chevilles.ListBox1.Items.Cast(Of String))
+                   Assert.Equal({"M12 expansion hef80 (exemple)", "M20"}, Forms.Catalogue_Chevilles.ListBox1.Items.Cast(Of String))
                End Sub)
         End Sub)
     End Sub
