@@ -132,6 +132,8 @@ Partial Public Class Accueil
             Dim BoiteMessage As DialogResult = CType(MsgBox("Voulez-vous vraiment fermer sans sauvegarder ?", MsgBoxStyle.YesNo, "Confirmation de fermeture"), DialogResult)
             If BoiteMessage = DialogResult.Yes Then
                 Données_définition.fermeture()
+            Else
+                Exit Sub
             End If
         End If
         'Parametres de la fenetre open
@@ -216,13 +218,13 @@ Partial Public Class Accueil
                 FileOpen(2, chemin_fichier, OpenMode.Output)
                 enregistrement()
                 FileClose(2)
+                changement_donnees = False
             Else
                 EnregistrerSous_Click(sender, e)
             End If
         Else
             MsgBox("Aucun fichier de calcul n'est ouvert.")
         End If
-        changement_donnees = False
     End Sub
 
     Private Sub EnregistrerSous_Click(ByVal Sender As Object, ByVal E As EventArgs) Handles EnregistrerSous.Click
@@ -253,11 +255,11 @@ Partial Public Class Accueil
                 ' straight to this file instead of asking again.
                 chemin_fichier = SaveFileDialog1.FileName
                 ouverture_fichier = True
+                changement_donnees = False
             End If
         Else
             MsgBox("Aucun fichier de calcul n'est ouvert.")
         End If
-        changement_donnees = False
     End Sub
 
     Private Sub Export_note_Click(ByVal Sender As Object, ByVal E As EventArgs) Handles Export_note.Click

@@ -830,7 +830,7 @@ Public Class Données_définition
     ''' Splits each selected bar into N equal segments, where N comes from TextBox1. N-1 nodes and
     ''' N-1 bars are added, and the original row keeps its number and becomes the last segment.
     ''' Profile, material and angle come from the original bar. Non-numeric text fails the Integer
-    ''' conversion, and an empty box leaves N at 0.
+    ''' conversion, and an empty box or N below 2 changes nothing.
     ''' </summary>
     Private Sub bouton_mailleur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bouton_mailleur.Click
         Dim nb_barres_a_mailler As Integer
@@ -845,6 +845,8 @@ Public Class Données_définition
         nb_barres_a_mailler = liste_barres.SelectedItems.Count
 
         If TextBox1.Text <> "" Then nombre_de_noeuds_internes = TextBox1.Text
+        ' Below 2 segments there is nothing to split: the bars are left as they are.
+        If nombre_de_noeuds_internes < 2 Then encours_maillage = False : Exit Sub
 
         Dim nom_machine_t As Integer
 
@@ -964,8 +966,8 @@ Public Class Données_définition
             Tableau_barre(1, indice_barre - 1).Value = tableau_de_coupe(nombre_de_noeuds_internes).numero
 
             ' For Art-Art the ends are swapped so the original end node becomes Noeud 1, and
-            ' Art-Enc then puts the pin on it. Every other liaison leaves this last segment
-            ' Enc-Enc.
+            ' Art-Enc then puts the pin on it. Enc-Art keeps its pin at the end node; every other
+            ' liaison leaves this last segment Enc-Enc.
             If caracteristique_liaisons = "Art-Art" Then
 
                 nom_machine_t = Tableau_barre(1, indice_barre - 1).Value
@@ -973,7 +975,7 @@ Public Class Données_définition
                 Tableau_barre(2, indice_barre - 1).Value = nom_machine_t
 
                 Tableau_barre(4, indice_barre - 1).Value = "Art-Enc"
-            Else
+            ElseIf caracteristique_liaisons <> "Enc-Art" Then
                 Tableau_barre(4, indice_barre - 1).Value = "Enc-Enc"
             End If
 
@@ -1467,7 +1469,9 @@ Public Class Données_définition
                 Y2 = Tableau_noeud(2, k - 1).Value
                 Z2 = Tableau_noeud(3, k - 1).Value
 
-                Tableau_barre(9, i - 1).Value = Format(Sqrt((X2 - X1) ^ 2 + (Y2 - Y1) ^ 2 + (Z2 - Z1) ^ 2), "0") 'MAJ de la longueur de la barre de flambement
+                ' Written only when it differs: each write raises CellValueChanged, which calls this again.
+                Dim longueur As String = Format(Sqrt((X2 - X1) ^ 2 + (Y2 - Y1) ^ 2 + (Z2 - Z1) ^ 2), "0")
+                If CStr(Tableau_barre(9, i - 1).Value) <> longueur Then Tableau_barre(9, i - 1).Value = longueur 'MAJ de la longueur de la barre de flambement
 
             End If
         Next

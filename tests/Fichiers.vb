@@ -1,0 +1,200 @@
+Imports System.IO
+Imports System.Reflection
+
+' Issue 4: Fichier menu (Nouveau, Ouvrir, Enregistrer, Conversion, Charpente, répertoires), colours, Aide, Centrer.
+Public Class Fichiers
+    Shared Function A() As Accueil
+        Return Garsavik.My.MyProject.Forms.Accueil
+    End Function
+    Shared Function D() As Données_définition
+        Return Garsavik.My.MyProject.Forms.Données_définition
+    End Function
+    Shared ReadOnly Dossier As String = Path.Combine(Path.GetTempPath, "garsavik_i4")
+    Shared ReadOnly Exemples As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..")
+
+    ' A click the user makes on a control or a grid cell (the protected On... the control raises).
+    Shared Sub Clic(c As Control, Optional col As Integer = -1, Optional ligne As Integer = -1)
+        Dim g = TryCast(c, DataGridView)
+        If g IsNot Nothing Then g.CurrentCell = g(col, ligne)
+        c.GetType.GetMethod(If(g Is Nothing, "OnClick", "OnCellContentClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {If(g Is Nothing, EventArgs.Empty, New DataGridViewCellEventArgs(col, ligne))})
+    End Sub
+
+    Shared Sub Nouveau()
+        MessagesDe(Sub() A.Nouveau.PerformClick(), DialogResult.Yes)
+    End Sub
+
+    ' Closes the data window without saving and checks no handler failed.
+    Shared Sub Fermer()
+        MessagesDe(Sub() Clic(D.Fermer), DialogResult.Yes)
+        UI(Sub() Assert.False(Garsavik.My.MyProject.Forms.m_Données_définition IsNot Nothing AndAlso D.Visible))
+        Assert.Empty(Erreurs)
+    End Sub
+
+    Shared Function Ouvrir(fichier As String) As List(Of String)
+        Fichier_choisi(fichier)
+        Return MessagesDe(Sub() A.Ouvrir.PerformClick(), DialogResult.Yes)
+    End Function
+
+    Shared Function Copie(nom As String) As String
+        Directory.CreateDirectory(Dossier)
+        Dim c = Path.Combine(Dossier, nom)
+        File.Copy(Path.Combine(Exemples, nom), c, True)
+        Return c
+    End Function
+
+    <Fact>
+    Sub Nouveau_ouvre_les_grilles_et_leurs_boutons_et_Fermer_demande_si_modifie()
+        UI(Sub() A.NewToolStripButton.PerformClick())
+        UI(Sub()
+               Assert.True(D.Visible And Garsavik.My.MyProject.Forms.Graphique.Visible)
+               Assert.Equal({20, 20, 20, 17}, {D.Tableau_noeud.RowCount, D.Tableau_barre.RowCount, D.Tableau_charge.RowCount, D.Tableau_combi.RowCount})
+               Assert.Contains("Libre", D.Appui.Items.Cast(Of String))
+               Assert.Contains("HEA 200", D.Profilé.Items.Cast(Of String))
+               Assert.Contains("S235", D.Matériau.Items.Cast(Of String))
+               Assert.Equal("Libre", D.Tableau_noeud(4, 19).Value)
+               Assert.False(changement_donnees)
+               Clic(D.Ajout_ligne_noeud) : Clic(D.Ajout_ligne_barre) : Clic(D.Ajout_ligne_chargement) : Clic(D.Ajout_ligne_combi)
+               Assert.Equal({21, 21, 21, 18}, {D.Tableau_noeud.RowCount, D.Tableau_barre.RowCount, D.Tableau_charge.RowCount, D.Tableau_combi.RowCount})
+               Assert.Equal({21, 21, 21}, {D.Tableau_noeud(0, 20).Value, D.Tableau_barre(0, 20).Value, D.Tableau_charge(0, 20).Value})
+               Assert.Equal({"Libre", D.Profilé.Items(0), "Nodal", 1}, {D.Tableau_noeud(4, 20).Value, D.Tableau_barre(3, 20).Value, D.Tableau_charge(2, 20).Value, D.Tableau_combi(3, 17).Value})
+               ' A bar row entered with no node copies profile, liaison, material and angle from the row above.
+               D.Tableau_barre(3, 0).Value = "IPE 300" : D.Tableau_barre(4, 0).Value = "Art-Enc" : D.Tableau_barre(6, 0).Value = 30
+               D.Tableau_barre.CurrentCell = D.Tableau_barre(1, 1)
+               Assert.Equal({"IPE 300", "Art-Enc", 30}, {D.Tableau_barre(3, 1).Value, D.Tableau_barre(4, 1).Value, D.Tableau_barre(6, 1).Value})
+               D.Tableau_barre(1, 1).Value = 1 : D.Tableau_barre(2, 1).Value = 2 : D.Tableau_barre(3, 0).Value = "HEA 200"
+               D.Tableau_barre.CurrentCell = D.Tableau_barre(1, 1)
+               Assert.Equal("IPE 300", D.Tableau_barre(3, 1).Value)
+               ' A load row greys and empties the columns its type does not use.
+               D.Tableau_charge(7, 0).Value = 5 : D.Tableau_charge(2, 0).Value = "Linéique"
+               D.Tableau_charge.CurrentCell = D.Tableau_charge(1, 0)
+               Assert.True(D.Tableau_charge(7, 0).ReadOnly And Not D.Tableau_charge(6, 0).ReadOnly)
+               Assert.Equal({"", "PZ (N/mm)"}, {D.Tableau_charge(7, 0).Value, D.Tableau_charge.Columns(6).HeaderText})
+               D.Tableau_charge(2, 1).Value = "Dilatation thermique"
+               D.Tableau_charge.CurrentCell = D.Tableau_charge(1, 1)
+               Assert.True(D.Tableau_charge(5, 1).ReadOnly And Not D.Tableau_charge(4, 1).ReadOnly)
+               Assert.Equal(Color.Silver, D.Tableau_charge(5, 1).Style.BackColor)
+               D.Tableau_charge.CurrentCell = D.Tableau_charge(1, 2)
+               Assert.False(D.Tableau_charge(7, 2).ReadOnly)
+               Assert.Equal("MX (N.m)", D.Tableau_charge.Columns(7).HeaderText)
+               ' Combination pairs added then removed, the delete column staying last.
+               Clic(D.Rajout_colonnes_combi) : Clic(D.Rajout_colonnes_combi)
+               Assert.Equal(9, D.Tableau_combi.ColumnCount)
+               Assert.Equal({"Cas3", "Coef3", 1}, {D.Tableau_combi.Columns(6).Name, D.Tableau_combi.Columns(7).Name, D.Tableau_combi(7, 0).Value})
+               Assert.IsType(Of DataGridViewButtonColumn)(D.Tableau_combi.Columns(8))
+               Clic(D.Suppression_colonnes_combi)
+               Assert.Equal(7, D.Tableau_combi.ColumnCount)
+               Assert.Equal("Coef2", D.Tableau_combi.Columns(5).Name)
+           End Sub)
+        ' Delete a row by its button: Annuler keeps it, OK removes it; another column's click deletes nothing.
+        Assert.Single(MessagesDe(Sub() Clic(D.Tableau_noeud, D.Tableau_noeud.ColumnCount - 1, 0), DialogResult.Cancel))
+        Assert.Empty(MessagesDe(Sub() Clic(D.Tableau_charge, 1, 0)))
+        MessagesDe(Sub() Clic(D.Tableau_noeud, D.Tableau_noeud.ColumnCount - 1, 0), DialogResult.OK)
+        MessagesDe(Sub() Clic(D.Tableau_combi, 6, 0), DialogResult.OK)
+        UI(Sub()
+               Assert.Equal({20, 2, 17}, {D.Tableau_noeud.RowCount, D.Tableau_noeud(0, 0).Value, D.Tableau_combi.RowCount})
+               Garsavik.My.MyProject.Forms.Graphique.Hide()
+               Clic(D.Vue)
+               Assert.True(Garsavik.My.MyProject.Forms.Graphique.Visible)
+               Assert.True(changement_donnees)
+           End Sub)
+        ' Fermer asks when the model changed: Non keeps the window.
+        Assert.Equal({"Voulez-vous vraiment fermer sans sauvegarder ?"}, MessagesDe(Sub() Clic(D.Fermer), DialogResult.No))
+        UI(Sub() Assert.True(D.Visible))
+        Fermer()
+    End Sub
+
+    <Fact>
+    Sub Mailleur_coupe_les_barres_choisies_et_garde_leurs_articulations()
+        Nouveau()
+        UI(Sub()
+               For Each n In {({0, 0}), ({1000, 0}), ({1000, 1000})}
+                   Dim l = Array.IndexOf({0, 1000, 2000}, n(0) + n(1))
+                   D.Tableau_noeud(1, l).Value = n(0) : D.Tableau_noeud(2, l).Value = 0 : D.Tableau_noeud(3, l).Value = n(1)
+               Next
+               D.Tableau_barre(1, 0).Value = 1 : D.Tableau_barre(2, 0).Value = 2 : D.Tableau_barre(4, 0).Value = "Enc-Art"
+               D.Tableau_barre(1, 1).Value = 2 : D.Tableau_barre(2, 1).Value = 3 : D.Tableau_barre(4, 1).Value = "Art-Art"
+               Assert.Equal({1, 2}, D.liste_barres.Items.Cast(Of Integer))
+               ' An empty or zero count leaves the bar whole.
+               D.liste_barres.SetSelected(0, True)
+               For Each n In {"", "0"}
+                   D.TextBox1.Text = n : Clic(D.bouton_mailleur)
+                   Assert.Equal({1, 2, "Enc-Art"}, {D.Tableau_barre(1, 0).Value, D.Tableau_barre(2, 0).Value, D.Tableau_barre(4, 0).Value})
+               Next
+               Assert.Equal(20, D.Tableau_noeud.RowCount)
+               D.TextBox1.Text = "4" : Clic(D.bouton_mailleur)
+               Assert.Equal({250.0, 500.0, 750.0}, {D.Tableau_noeud(1, 3).Value, D.Tableau_noeud(1, 4).Value, D.Tableau_noeud(1, 5).Value})
+               Assert.Equal({4, 5, 6}, {D.Tableau_noeud(0, 3).Value, D.Tableau_noeud(0, 4).Value, D.Tableau_noeud(0, 5).Value})
+               Dim barre = Function(l As Integer) String.Join(" ", D.Tableau_barre(1, l).Value, D.Tableau_barre(2, l).Value, D.Tableau_barre(4, l).Value)
+               ' The original row becomes the last segment and keeps the pin at node 2.
+               Assert.Equal({"6 2 Enc-Art", "1 4 Enc-Enc", "4 5 Enc-Enc", "5 6 Enc-Enc"}, {barre(0), barre(2), barre(3), barre(4)})
+               D.liste_barres.ClearSelected() : D.liste_barres.SetSelected(1, True)
+               D.TextBox1.Text = "2" : Clic(D.bouton_mailleur)
+               Assert.Equal({"3 7 Art-Enc", "2 7 Art-Enc"}, {barre(1), barre(5)})
+               Assert.Equal(1000.0, D.Tableau_noeud(1, 6).Value)
+               Assert.Equal(500.0, D.Tableau_noeud(3, 6).Value)
+               Assert.Equal(6, D.liste_barres.Items.Count)
+           End Sub)
+        Fermer()
+    End Sub
+
+    <Fact>
+    Sub Ouvrir_Enregistrer_sous_et_Enregistrer_relisent_le_meme_modele()
+        Dim aucun = Copie("example_aucun.flm"), codeti = Copie("example_codeti.flm"), sortie = Path.Combine(Dossier, "sortie.flm")
+        File.Delete(sortie)
+        Assert.Empty(Ouvrir(aucun))
+        UI(Sub()
+               Assert.Equal({4, 3, 2, 1, 7}, {D.Tableau_noeud.RowCount, D.Tableau_barre.RowCount, D.Tableau_charge.RowCount, D.Tableau_combi.RowCount, D.Tableau_combi.ColumnCount})
+               Assert.Equal({"3000.0", "IPE 300", "Linéique", "101", "1.35"}, {D.Tableau_noeud(3, 1).Value, D.Tableau_barre(3, 1).Value, D.Tableau_charge(2, 0).Value, D.Tableau_combi(0, 0).Value, D.Tableau_combi(3, 0).Value})
+               Assert.Equal(aucun, D.Text)
+               Assert.False(changement_donnees)
+           End Sub)
+        ' Enregistrer sous cancelled keeps the change flagged, then written under a new name.
+        UI(Sub() D.Tableau_noeud(3, 3).Value = "2500")
+        Dialogues.Enqueue(Sub(f) CType(f.CancelButton, Button).PerformClick())
+        UI(Sub() A.EnregistrerSous.PerformClick())
+        Assert.True(changement_donnees)
+        Fichier_choisi(sortie)
+        UI(Sub() A.EnregistrerSous.PerformClick())
+        Assert.False(changement_donnees)
+        Dim attendu = File.ReadAllLines(aucun)
+        attendu(57) = "2500"
+        Assert.Equal(attendu, File.ReadAllLines(sortie))
+        ' Enregistrer writes to the same file, which reopens to the same grids.
+        UI(Sub() D.Tableau_charge(6, 0).Value = "-7.5")
+        Assert.Equal({"Enregistrement OK."}, MessagesDe(Sub() A.SaveToolStripButton.PerformClick()))
+        Assert.Empty(Ouvrir(sortie))
+        UI(Sub() Assert.Equal({"2500.0", "-7.5"}, {D.Tableau_noeud(3, 3).Value, CStr(D.Tableau_charge(6, 0).Value)}))
+        ' Opening asks when the model changed; Non leaves it open and no dialog comes.
+        UI(Sub() D.Tableau_noeud(1, 0).Value = "1")
+        Assert.Single(MessagesDe(Sub() A.OpenToolStripButton.PerformClick(), DialogResult.No))
+        UI(Sub() Assert.Equal(sortie, D.Text))
+        ' A CODETI file sets the code, its columns and the Tuyauterie item, and is written back the same.
+        Assert.Single(Ouvrir(codeti))
+        UI(Sub()
+               Assert.Equal({"CODETI", "f1", "CODETI activé"}, {CStr(activation_code), contrainte_codeti, A.TuyauterieToolStripMenuItem.Text})
+               Assert.Equal({8, 12}, {D.Tableau_combi.ColumnCount, D.Tableau_charge.ColumnCount})
+               Assert.Equal("3000", D.Tableau_barre(9, 0).Value)
+           End Sub)
+        File.Delete(sortie)
+        Fichier_choisi(sortie)
+        UI(Sub() A.EnregistrerSous.PerformClick())
+        ' Same layout; under CODETI the weld stress is written as f (150 for f1).
+        Dim l = File.ReadAllLines(sortie)
+        Assert.Equal({"CODETI", "f1", "ELU", "NOEUDS"}, l.Skip(3).Take(4))
+        Assert.Equal(File.ReadAllLines(codeti).Length, l.Length)
+        ' A cut file ends in the reader's message.
+        File.WriteAllLines(sortie, File.ReadAllLines(aucun).Take(40))
+        Assert.Equal({"La lecture ne s'est pas passée correctement."}, Ouvrir(sortie))
+        ' The program started with a file as argument: Main sets chemin_fichier and doubleclic, Accueil_Load reads it.
+        Fermer()
+        UI(Sub()
+               chemin_fichier = aucun : doubleclic = True
+               A.Accueil_Load(A, EventArgs.Empty)
+               Assert.True(D.Visible)
+               Assert.Equal({"aucun", "Code désactivé", aucun}, {CStr(activation_code), A.TuyauterieToolStripMenuItem.Text, D.Text})
+               Assert.Equal(3, D.Tableau_barre.RowCount)
+           End Sub)
+        Fermer()
+        Directory.Delete(Dossier, True)
+    End Sub
+End Class
