@@ -9,6 +9,9 @@ Public Class Fichiers
     Shared Function D() As Données_définition
         Return Garsavik.My.MyProject.Forms.Données_définition
     End Function
+    Friend Shared Function f() As Garsavik.My.MyProject.MyForms
+        Return Garsavik.My.MyProject.Forms
+    End Function
     Shared ReadOnly Dossier As String = Path.Combine(Path.GetTempPath, "garsavik_i4")
     Shared ReadOnly Exemples As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..")
 
@@ -196,5 +199,76 @@ Public Class Fichiers
            End Sub)
         Fermer()
         Directory.Delete(Dossier, True)
+    End Sub
+
+    <Fact>
+    Sub Conversion_xls_flm_ecrit_calcul_flm_que_Ouvrir_lit()
+        Dim xls = Path.Combine(Application.StartupPath, "calcul.xls"), flm = Path.ChangeExtension(xls, ".flm")
+        Dim classeur = Function(x As Object) New Dictionary(Of String, Object(,)) From {
+            {"Noeuds", {{"N", "X", "Y", "Z", "Appui"}, {1, 0, 0, 0, "Encastrement"}, {2, x, 0, 3000, "Libre"}}},
+            {"Barres", {{"N", "N1", "N2", "Profilé", "Liaisons", "Matériau", "Angle"}, {1, 1, 2, "HEA 200", "Art-Enc", "S235", -90}}},
+            {"Chargements", {{"N", "Nom", "Type", "Loc", "FX", "FY", "FZ", "MX", "MY", "MZ"}, {1, "G", "Nodal", "2", 1000, 0, -5.5, 0, 0, 0}}},
+            {"Combinaisons", {{"N", "Nom", "Cas", "Coef"}, {101, "ELU", 1, 1.35}}}}
+        Try
+            Ecrire_classeur(xls, classeur(-250))
+            Assert.Equal({"Conversion achevée avec succès."}, MessagesDe(Sub() A.Conversion.PerformClick()))
+            Assert.Empty(Ouvrir(flm))
+            UI(Sub()
+                   Assert.Equal({2, 1, 1, 1, 5}, {D.Tableau_noeud.RowCount, D.Tableau_barre.RowCount, D.Tableau_charge.RowCount, D.Tableau_combi.RowCount, D.Tableau_combi.ColumnCount})
+                   Assert.Equal({"-250.0", "Encastrement", "Art-Enc", "-90", "-5.5", "1.35"}, {D.Tableau_noeud(1, 1).Value, D.Tableau_noeud(4, 0).Value, D.Tableau_barre(4, 0).Value, CStr(D.Tableau_barre(6, 0).Value), CStr(D.Tableau_charge(6, 0).Value), D.Tableau_combi(3, 0).Value})
+               End Sub)
+            Fermer()
+            ' A workbook lacking a value ends in the code's message.
+            Ecrire_classeur(xls, classeur(Nothing))
+            Assert.Equal({"Le fichier Excel n'est pas compatible."}, MessagesDe(Sub() A.Conversion.PerformClick()))
+        Finally
+            File.Delete(xls) : File.Delete(flm)
+        End Try
+    End Sub
+
+    <Fact>
+    Sub Charpente_Eurocode_construit_le_portique_dans_les_grilles()
+        UI(Sub() A.CharpenteEC1.PerformClick())
+        UI(Sub()
+               Clic(f.Charpente_form01.PictureBox1)
+               Assert.Equal(1, type_charpente)
+               Dim f2 = f.Charpente_form02
+               Assert.True(f2.Visible)
+               f2.hauteur.Text = "8" : f2.angle.Text = "80" : f2.largeur.Text = "20" : f2.entraxe.Text = "5" : f2.longueur.Text = "30"
+               f2.ListBox1.SelectedItem = "HEA 200" : f2.ListBox2.SelectedItem = "IPE 300"
+           End Sub)
+        ' Out-of-range angle, then a missing material, keep the step open.
+        Assert.Equal({"L'angle défini n'est pas pris en charge."}, MessagesDe(Sub() Clic(f.Charpente_form02.PictureBox2)))
+        UI(Sub() f.Charpente_form02.angle.Text = "15")
+        Assert.Equal({"Profilés ou matériau non défini"}, MessagesDe(Sub() Clic(f.Charpente_form02.PictureBox2)))
+        UI(Sub()
+               f.Charpente_form02.ListBox3.SelectedItem = "S235"
+               Clic(f.Charpente_form02.PictureBox2)
+               Dim f3 = f.Charpente_form03
+               Assert.True(f3.Visible)
+               ' The help buttons open the maps and roughness pictures.
+               Dim aides As New Dictionary(Of Control, Form) From {{f3.carte_vent, f.Charpente_form04}, {f3.carte_neige, f.Charpente_form05}, {f3.Button1, f.Charpente_form06},
+                   {f3.Button2, f.Charpente_form08}, {f3.Button3, f.Charpente_form09}, {f3.Button4, f.Charpente_form10}, {f3.Button5, f.Charpente_form11}}
+               For Each aide In aides
+                   Clic(aide.Key)
+                   Assert.True(aide.Value.Visible)
+                   Assert.All(aide.Value.Controls.OfType(Of PictureBox), Sub(p) Assert.NotNull(p.Image))
+                   aide.Value.Close()
+               Next
+               Assert.Equal({"Carte des vents", "Rugosité IIIb"}, {f.Charpente_form04.Text, f.Charpente_form10.Text})
+               f3.G.Text = "50" : f3.Vbase.Text = "24" : f3.rugosite.SelectedIndex = 2 : f3.region_neige.SelectedItem = "A2"
+           End Sub)
+        Assert.Empty(MessagesDe(Sub() f.Charpente_form03.Button6.PerformClick()))
+        UI(Sub()
+               Assert.True(D.Visible)
+               Dim lignes = Function(g As DataGridView) g.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(1).Value IsNot Nothing)
+               Assert.Equal({9, 8, 51}, {lignes(D.Tableau_noeud), lignes(D.Tableau_barre), lignes(D.Tableau_charge)})
+               Assert.Equal({"Encastrement", "Libre", "HEA 200", "IPE 300", "S235"}, {D.Tableau_noeud(4, 0).Value, D.Tableau_noeud(4, 1).Value, D.Tableau_barre(3, 0).Value, D.Tableau_barre(3, 1).Value, D.Tableau_barre(5, 1).Value})
+               Assert.Equal({"Linéique", "2/3/4/5/6/7"}, {D.Tableau_charge(2, 0).Value, D.Tableau_charge(3, 0).Value})
+               ' G = 50 daN/m² on 5 m: 2.5 N/mm downwards.
+               Assert.Equal(-2.5, CDbl(D.Tableau_charge(6, 0).Value), 6)
+               f.Charpente_form03.Close()
+           End Sub)
+        Fermer()
     End Sub
 End Class
