@@ -3,14 +3,15 @@ Imports System.Reflection
 
 ' Issue 4: Fichier menu (Nouveau, Ouvrir, Enregistrer, Conversion, Charpente, répertoires), colours, Aide, Centrer.
 Public Class Fichiers
+    ' The forms of the program's own thread (My.Forms keeps one set per thread).
+    Friend Shared Function f() As Garsavik.My.MyProject.MyForms
+        Return UI(Function() Garsavik.My.MyProject.Forms)
+    End Function
     Shared Function A() As Accueil
-        Return Garsavik.My.MyProject.Forms.Accueil
+        Return f.Accueil
     End Function
     Shared Function D() As Données_définition
-        Return Garsavik.My.MyProject.Forms.Données_définition
-    End Function
-    Friend Shared Function f() As Garsavik.My.MyProject.MyForms
-        Return Garsavik.My.MyProject.Forms
+        Return f.Données_définition
     End Function
     Shared ReadOnly Dossier As String = Path.Combine(Path.GetTempPath, "garsavik_i4")
     Shared ReadOnly Exemples As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..")
@@ -268,6 +269,110 @@ Public Class Fichiers
                ' G = 50 daN/m² on 5 m: 2.5 N/mm downwards.
                Assert.Equal(-2.5, CDbl(D.Tableau_charge(6, 0).Value), 6)
                f.Charpente_form03.Close()
+           End Sub)
+        Fermer()
+    End Sub
+
+    ' Answers the folder dialog: the folder chosen and OK, or Annuler when Nothing.
+    Shared Sub Dossier_choisi(chemin As String)
+        Dialogues.Enqueue(Sub(fo)
+                              If chemin IsNot Nothing Then A.FolderBrowserDialog1.SelectedPath = chemin
+                              CType(If(chemin Is Nothing, fo.CancelButton, fo.AcceptButton), Button).PerformClick()
+                          End Sub)
+    End Sub
+
+    <Fact>
+    Sub Repertoire_par_defaut_et_Chemin_base_ecrivent_repertoire_txt()
+        Dim txt = Path.Combine(Application.StartupPath, "repertoire.txt"), avant = If(File.Exists(txt), File.ReadAllBytes(txt), Nothing)
+        Dim fichiers = repertoire_fichier, base = repertoire_base
+        Directory.CreateDirectory(Dossier)
+        Try
+            ' The folder dialog answered with OK on the folder chosen.
+            For Each c In {Tuple.Create(A.Repertoire_defaut, Dossier, "Stockage du répertoire par défaut des fichiers OK"), Tuple.Create(A.CheminBaseToolStripMenuItem, Application.StartupPath, "Stockage du répertoire de la base OK")}
+                Dossier_choisi(c.Item2)
+                Assert.Equal({c.Item3}, MessagesDe(Sub() c.Item1.PerformClick()))
+            Next
+            Assert.Equal({Dossier, Application.StartupPath}, File.ReadAllLines(txt))
+            UI(Sub() Assert.Equal({Dossier, Application.StartupPath}, {repertoire_fichier, repertoire_base}))
+            ' Annuler writes nothing.
+            Dossier_choisi(Nothing)
+            Assert.Empty(MessagesDe(Sub() A.Repertoire_defaut.PerformClick()))
+            Assert.Equal(Dossier, File.ReadAllLines(txt)(0))
+        Finally
+            repertoire_fichier = fichiers : repertoire_base = base
+            If avant Is Nothing Then File.Delete(txt) Else File.WriteAllBytes(txt, avant)
+            Directory.Delete(Dossier, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Sub Personnalisation_couleurs_enregistre_les_17_couleurs_relues_au_demarrage()
+        Dim txt = Path.Combine(Application.StartupPath, "couleur.txt"), livré = File.ReadAllBytes(txt)
+        Dim choisie = Color.FromArgb(255, 10, 20, 30)
+        Try
+            UI(Sub() A.PersonnalisationCouleursToolStripMenuItem.PerformClick())
+            ' The colour dialog: OK takes the colour picked, Annuler keeps the old one.
+            Dialogues.Enqueue(Sub(fo)
+                                  f.Personnalisation_couleurs.ColorDialog1.Color = choisie
+                                  fo.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                              End Sub)
+            UI(Sub() Clic(f.Personnalisation_couleurs.PictureBox1))
+            Dim u2 = couleur_u2
+            Dialogues.Enqueue(Sub(fo)
+                                  f.Personnalisation_couleurs.ColorDialog1.Color = choisie
+                                  CType(fo.CancelButton, Button).PerformClick()
+                              End Sub)
+            UI(Sub() Clic(f.Personnalisation_couleurs.PictureBox12))
+            UI(Sub()
+                   Assert.Equal({choisie, u2}, {f.Personnalisation_couleurs.PictureBox1.BackColor, f.Personnalisation_couleurs.PictureBox12.BackColor})
+                   f.Personnalisation_couleurs.Enregistrer.PerformClick()
+                   Assert.False(f.Personnalisation_couleurs.Visible)
+               End Sub)
+            Dim lignes = File.ReadAllLines(txt)
+            Assert.Equal(17, lignes.Length)
+            Assert.Equal({choisie.ToArgb.ToString, u2.ToArgb.ToString}, {lignes(0), lignes(11)})
+            ' What Main and Accueil_Load run at the next start.
+            UI(Sub()
+                   couleur_fond = Color.White
+                   f.Personnalisation_couleurs.lecture_couleur()
+                   Assert.Equal(choisie.ToArgb, couleur_fond.ToArgb)
+               End Sub)
+        Finally
+            File.WriteAllBytes(txt, livré)
+            UI(Sub() f.Personnalisation_couleurs.lecture_couleur())
+        End Try
+        Assert.NotEqual(choisie.ToArgb, couleur_fond.ToArgb)
+        Assert.Empty(Erreurs)
+    End Sub
+
+    <Fact>
+    Sub Aide_Copyright_et_Centrer()
+        Dim visionneuse = Path.Combine(Path.GetTempPath, "visionneuse_i4"), vu = visionneuse & ".txt"
+        File.WriteAllText(visionneuse, "#!/bin/sh" & vbLf & "echo ""$@"" > " & vu & vbLf)
+        Process.Start("chmod", "+x " & visionneuse).WaitForExit()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", visionneuse)
+        Try
+            Assert.Empty(MessagesDe(Sub() A.HelpToolStripButton.PerformClick()))
+            For i = 1 To 50
+                If File.Exists(vu) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Contains("http://www.aide-logiciel.example", File.ReadAllText(vu))
+        Finally
+            Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+            File.Delete(visionneuse) : File.Delete(vu)
+        End Try
+        Dim m = MessagesDe(Sub() A.Copyright.PerformClick())
+        Assert.StartsWith("Garsavik version 8.2.0 internet par ", m.Single)
+        Nouveau()
+        UI(Sub()
+               D.Left = 300 : D.Width = 100
+               f.Graphique.WindowState = FormWindowState.Minimized
+               A.CentrerToolStripMenuItem.PerformClick()
+               Dim moitié = (A.Width - 14) \ 2
+               Assert.Equal({0, moitié, moitié, moitié}, {D.Left, D.Width, f.Graphique.Left, f.Graphique.Width})
+               Assert.Equal(FormWindowState.Normal, f.Graphique.WindowState)
+               Assert.Equal(D.Height, f.Graphique.Height)
            End Sub)
         Fermer()
     End Sub
