@@ -376,4 +376,28 @@ Public Class Fichiers
            End Sub)
         Fermer()
     End Sub
+
+    <Fact>
+    Sub Quitter_ferme_la_base_et_demande_la_fin_du_programme()
+        ' The test vetoes the end (Application.Exit stops at a cancelled FormClosing) so the shared program lives on.
+        Dim raison As CloseReason = CloseReason.None, fermée As Boolean
+        Dim veto As FormClosingEventHandler = Sub(s, e)
+                                                  raison = e.CloseReason : e.Cancel = True
+                                                  Mycommand.CommandText = "SELECT Nom FROM APPUIS"
+                                                  fermée = Assert.ThrowsAny(Of Exception)(Sub() Mycommand.ExecuteReader()) IsNot Nothing
+                                              End Sub
+        UI(Sub()
+               AddHandler A.FormClosing, veto
+               Try
+                   A.QuitterToolStripMenuItem.PerformClick()
+               Finally
+                   RemoveHandler A.FormClosing, veto
+                   MyConnexion.Open()
+               End Try
+               Assert.True(A.Visible)
+           End Sub)
+        Assert.Equal(CloseReason.ApplicationExitCall, raison)
+        Assert.True(fermée)
+        Assert.Empty(Erreurs)
+    End Sub
 End Class
