@@ -172,14 +172,14 @@ Partial Class Assemblages_boulons
         'Label_h
         '
         Me.Label_h.AutoSize = True
-        Me.Label_h.Location = New System.Drawing.Point(12, 205)
+        Me.Label_h.Location = New System.Drawing.Point(12, 179)
         Me.Label_h.Name = "Label_h"
         Me.Label_h.TabIndex = 12
         Me.Label_h.Text = "H = "
         '
         'val_h
         '
-        Me.val_h.Location = New System.Drawing.Point(142, 202)
+        Me.val_h.Location = New System.Drawing.Point(142, 176)
         Me.val_h.Name = "val_h"
         Me.val_h.Size = New System.Drawing.Size(60, 20)
         Me.val_h.TabIndex = 13
@@ -187,7 +187,7 @@ Partial Class Assemblages_boulons
         'Unite_h
         '
         Me.Unite_h.AutoSize = True
-        Me.Unite_h.Location = New System.Drawing.Point(208, 205)
+        Me.Unite_h.Location = New System.Drawing.Point(208, 179)
         Me.Unite_h.Name = "Unite_h"
         Me.Unite_h.TabIndex = 14
         Me.Unite_h.Text = "mm"
@@ -195,14 +195,14 @@ Partial Class Assemblages_boulons
         'Label_contrainte_adm_traction
         '
         Me.Label_contrainte_adm_traction.AutoSize = True
-        Me.Label_contrainte_adm_traction.Location = New System.Drawing.Point(12, 231)
+        Me.Label_contrainte_adm_traction.Location = New System.Drawing.Point(12, 205)
         Me.Label_contrainte_adm_traction.Name = "Label_contrainte_adm_traction"
         Me.Label_contrainte_adm_traction.TabIndex = 15
         Me.Label_contrainte_adm_traction.Text = "σ adm traction = "
         '
         'val_contrainte_adm_traction
         '
-        Me.val_contrainte_adm_traction.Location = New System.Drawing.Point(142, 228)
+        Me.val_contrainte_adm_traction.Location = New System.Drawing.Point(142, 202)
         Me.val_contrainte_adm_traction.Name = "val_contrainte_adm_traction"
         Me.val_contrainte_adm_traction.Size = New System.Drawing.Size(60, 20)
         Me.val_contrainte_adm_traction.TabIndex = 16
@@ -210,7 +210,7 @@ Partial Class Assemblages_boulons
         'Unite_contrainte_adm_traction
         '
         Me.Unite_contrainte_adm_traction.AutoSize = True
-        Me.Unite_contrainte_adm_traction.Location = New System.Drawing.Point(208, 231)
+        Me.Unite_contrainte_adm_traction.Location = New System.Drawing.Point(208, 205)
         Me.Unite_contrainte_adm_traction.Name = "Unite_contrainte_adm_traction"
         Me.Unite_contrainte_adm_traction.TabIndex = 17
         Me.Unite_contrainte_adm_traction.Text = "MPa"
@@ -218,14 +218,14 @@ Partial Class Assemblages_boulons
         'Label_contrainte_adm_cisaillement
         '
         Me.Label_contrainte_adm_cisaillement.AutoSize = True
-        Me.Label_contrainte_adm_cisaillement.Location = New System.Drawing.Point(12, 257)
+        Me.Label_contrainte_adm_cisaillement.Location = New System.Drawing.Point(12, 231)
         Me.Label_contrainte_adm_cisaillement.Name = "Label_contrainte_adm_cisaillement"
         Me.Label_contrainte_adm_cisaillement.TabIndex = 18
         Me.Label_contrainte_adm_cisaillement.Text = "σ adm cisaill. = "
         '
         'val_contrainte_adm_cisaillement
         '
-        Me.val_contrainte_adm_cisaillement.Location = New System.Drawing.Point(142, 254)
+        Me.val_contrainte_adm_cisaillement.Location = New System.Drawing.Point(142, 228)
         Me.val_contrainte_adm_cisaillement.Name = "val_contrainte_adm_cisaillement"
         Me.val_contrainte_adm_cisaillement.Size = New System.Drawing.Size(60, 20)
         Me.val_contrainte_adm_cisaillement.TabIndex = 19
@@ -233,7 +233,7 @@ Partial Class Assemblages_boulons
         'Unite_contrainte_adm_cisaillement
         '
         Me.Unite_contrainte_adm_cisaillement.AutoSize = True
-        Me.Unite_contrainte_adm_cisaillement.Location = New System.Drawing.Point(208, 257)
+        Me.Unite_contrainte_adm_cisaillement.Location = New System.Drawing.Point(208, 231)
         Me.Unite_contrainte_adm_cisaillement.Name = "Unite_contrainte_adm_cisaillement"
         Me.Unite_contrainte_adm_cisaillement.TabIndex = 20
         Me.Unite_contrainte_adm_cisaillement.Text = "MPa"
@@ -241,14 +241,14 @@ Partial Class Assemblages_boulons
         'Label_N
         '
         Me.Label_N.AutoSize = True
-        Me.Label_N.Location = New System.Drawing.Point(12, 283)
+        Me.Label_N.Location = New System.Drawing.Point(12, 257)
         Me.Label_N.Name = "Label_N"
         Me.Label_N.TabIndex = 21
         Me.Label_N.Text = "N (suivant X) = "
         '
         'val_N
         '
-        Me.val_N.Location = New System.Drawing.Point(142, 280)
+        Me.val_N.Location = New System.Drawing.Point(142, 254)
         Me.val_N.Name = "val_N"
         Me.val_N.Size = New System.Drawing.Size(60, 20)
         Me.val_N.TabIndex = 22
@@ -257,7 +257,7 @@ Partial Class Assemblages_boulons
         'Unite_N
         '
         Me.Unite_N.AutoSize = True
-        Me.Unite_N.Location = New System.Drawing.Point(208, 283)
+        Me.Unite_N.Location = New System.Drawing.Point(208, 257)
         Me.Unite_N.Name = "Unite_N"
         Me.Unite_N.TabIndex = 23
         Me.Unite_N.Text = "N"
@@ -265,14 +265,14 @@ Partial Class Assemblages_boulons
         'Label_Vy
         '
         Me.Label_Vy.AutoSize = True
-        Me.Label_Vy.Location = New System.Drawing.Point(12, 309)
+        Me.Label_Vy.Location = New System.Drawing.Point(12, 283)
         Me.Label_Vy.Name = "Label_Vy"
         Me.Label_Vy.TabIndex = 24
         Me.Label_Vy.Text = "Vy = "
         '
         'val_Vy
         '
-        Me.val_Vy.Location = New System.Drawing.Point(142, 306)
+        Me.val_Vy.Location = New System.Drawing.Point(142, 280)
         Me.val_Vy.Name = "val_Vy"
         Me.val_Vy.Size = New System.Drawing.Size(60, 20)
         Me.val_Vy.TabIndex = 25
@@ -281,7 +281,7 @@ Partial Class Assemblages_boulons
         'Unite_Vy
         '
         Me.Unite_Vy.AutoSize = True
-        Me.Unite_Vy.Location = New System.Drawing.Point(208, 309)
+        Me.Unite_Vy.Location = New System.Drawing.Point(208, 283)
         Me.Unite_Vy.Name = "Unite_Vy"
         Me.Unite_Vy.TabIndex = 26
         Me.Unite_Vy.Text = "N"
@@ -289,14 +289,14 @@ Partial Class Assemblages_boulons
         'Label_Vz
         '
         Me.Label_Vz.AutoSize = True
-        Me.Label_Vz.Location = New System.Drawing.Point(12, 335)
+        Me.Label_Vz.Location = New System.Drawing.Point(12, 309)
         Me.Label_Vz.Name = "Label_Vz"
         Me.Label_Vz.TabIndex = 27
         Me.Label_Vz.Text = "Vz = "
         '
         'val_Vz
         '
-        Me.val_Vz.Location = New System.Drawing.Point(142, 332)
+        Me.val_Vz.Location = New System.Drawing.Point(142, 306)
         Me.val_Vz.Name = "val_Vz"
         Me.val_Vz.Size = New System.Drawing.Size(60, 20)
         Me.val_Vz.TabIndex = 28
@@ -305,7 +305,7 @@ Partial Class Assemblages_boulons
         'Unite_Vz
         '
         Me.Unite_Vz.AutoSize = True
-        Me.Unite_Vz.Location = New System.Drawing.Point(208, 335)
+        Me.Unite_Vz.Location = New System.Drawing.Point(208, 309)
         Me.Unite_Vz.Name = "Unite_Vz"
         Me.Unite_Vz.TabIndex = 29
         Me.Unite_Vz.Text = "N"
@@ -313,14 +313,14 @@ Partial Class Assemblages_boulons
         'Label_Mx
         '
         Me.Label_Mx.AutoSize = True
-        Me.Label_Mx.Location = New System.Drawing.Point(12, 361)
+        Me.Label_Mx.Location = New System.Drawing.Point(12, 335)
         Me.Label_Mx.Name = "Label_Mx"
         Me.Label_Mx.TabIndex = 30
         Me.Label_Mx.Text = "Mx (torsion) = "
         '
         'val_Mx
         '
-        Me.val_Mx.Location = New System.Drawing.Point(142, 358)
+        Me.val_Mx.Location = New System.Drawing.Point(142, 332)
         Me.val_Mx.Name = "val_Mx"
         Me.val_Mx.Size = New System.Drawing.Size(60, 20)
         Me.val_Mx.TabIndex = 31
@@ -329,7 +329,7 @@ Partial Class Assemblages_boulons
         'Unite_Mx
         '
         Me.Unite_Mx.AutoSize = True
-        Me.Unite_Mx.Location = New System.Drawing.Point(208, 361)
+        Me.Unite_Mx.Location = New System.Drawing.Point(208, 335)
         Me.Unite_Mx.Name = "Unite_Mx"
         Me.Unite_Mx.TabIndex = 32
         Me.Unite_Mx.Text = "N.m"
@@ -337,14 +337,14 @@ Partial Class Assemblages_boulons
         'Label_My
         '
         Me.Label_My.AutoSize = True
-        Me.Label_My.Location = New System.Drawing.Point(12, 387)
+        Me.Label_My.Location = New System.Drawing.Point(12, 361)
         Me.Label_My.Name = "Label_My"
         Me.Label_My.TabIndex = 33
         Me.Label_My.Text = "My = "
         '
         'val_My
         '
-        Me.val_My.Location = New System.Drawing.Point(142, 384)
+        Me.val_My.Location = New System.Drawing.Point(142, 358)
         Me.val_My.Name = "val_My"
         Me.val_My.Size = New System.Drawing.Size(60, 20)
         Me.val_My.TabIndex = 34
@@ -353,7 +353,7 @@ Partial Class Assemblages_boulons
         'Unite_My
         '
         Me.Unite_My.AutoSize = True
-        Me.Unite_My.Location = New System.Drawing.Point(208, 387)
+        Me.Unite_My.Location = New System.Drawing.Point(208, 361)
         Me.Unite_My.Name = "Unite_My"
         Me.Unite_My.TabIndex = 35
         Me.Unite_My.Text = "N.m"
@@ -361,14 +361,14 @@ Partial Class Assemblages_boulons
         'Label_Mz
         '
         Me.Label_Mz.AutoSize = True
-        Me.Label_Mz.Location = New System.Drawing.Point(12, 413)
+        Me.Label_Mz.Location = New System.Drawing.Point(12, 387)
         Me.Label_Mz.Name = "Label_Mz"
         Me.Label_Mz.TabIndex = 36
         Me.Label_Mz.Text = "Mz = "
         '
         'val_Mz
         '
-        Me.val_Mz.Location = New System.Drawing.Point(142, 410)
+        Me.val_Mz.Location = New System.Drawing.Point(142, 384)
         Me.val_Mz.Name = "val_Mz"
         Me.val_Mz.Size = New System.Drawing.Size(60, 20)
         Me.val_Mz.TabIndex = 37
@@ -377,14 +377,14 @@ Partial Class Assemblages_boulons
         'Unite_Mz
         '
         Me.Unite_Mz.AutoSize = True
-        Me.Unite_Mz.Location = New System.Drawing.Point(208, 413)
+        Me.Unite_Mz.Location = New System.Drawing.Point(208, 387)
         Me.Unite_Mz.Name = "Unite_Mz"
         Me.Unite_Mz.TabIndex = 38
         Me.Unite_Mz.Text = "N.m"
         '
         'calculer
         '
-        Me.calculer.Location = New System.Drawing.Point(12, 440)
+        Me.calculer.Location = New System.Drawing.Point(12, 414)
         Me.calculer.Name = "calculer"
         Me.calculer.Size = New System.Drawing.Size(90, 24)
         Me.calculer.TabIndex = 39
@@ -393,7 +393,7 @@ Partial Class Assemblages_boulons
         '
         'Bouton_fermer
         '
-        Me.Bouton_fermer.Location = New System.Drawing.Point(170, 440)
+        Me.Bouton_fermer.Location = New System.Drawing.Point(170, 414)
         Me.Bouton_fermer.Name = "Bouton_fermer"
         Me.Bouton_fermer.Size = New System.Drawing.Size(90, 24)
         Me.Bouton_fermer.TabIndex = 40
@@ -442,7 +442,7 @@ Partial Class Assemblages_boulons
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(775, 476)
+        Me.ClientSize = New System.Drawing.Size(775, 450)
         Me.Controls.Add(Me.resultats)
         Me.Controls.Add(Me.PictureBox3)
         Me.Controls.Add(Me.PictureBox2)

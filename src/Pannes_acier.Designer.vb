@@ -353,7 +353,7 @@ Partial Class Pannes_acier
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(635, 422)
+        Me.ClientSize = New System.Drawing.Size(720, 422)
         Me.Controls.Add(Me.resultats)
         Me.Controls.Add(Me.PictureBox4)
         Me.Controls.Add(Me.PictureBox3)

@@ -114,32 +114,47 @@ Public Class Outils
     End Sub
 
     <Fact>
-    Sub Export_note_ecrit_modele_resultats_et_frequences()
+    Sub Export_note_ecrit_modele_resultats_ratios_du_code_et_frequences()
         Dim dossier = Path.Combine(Path.GetTempPath, "garsavik_i8")
         Directory.CreateDirectory(dossier)
-        Dim flm = Path.Combine(dossier, "console.flm"), note = Path.Combine(dossier, "note.txt")
-        ' A 1 m HEA 200 cantilever along X, fixed at node 1; case 1: FZ -1000 N at node 2, case 2: FX 500 N, 101 = 1.35·1 + 1.5·2.
-        Dim noeud = Function(n As String, x As String, appui As String) String.Join(vbCrLf, {n, x, "0", "0", appui, "", "False", "0", "", "", "0", "0", "0", "0", "0", "0"})
-        Dim zéros = String.Join(vbCrLf, Enumerable.Repeat("0", 8))
-        File.WriteAllText(flm, String.Join(vbCrLf, {"VERSION", "8.2.0", "CODE", "aucun", "NOEUDS", "2", noeud("1", "0", "Encastrement"), noeud("2", "1000", "Libre"),
-            "BARRES", "1", "1", "1", "2", "HEA 200", "Enc-Enc", "S235", "0", "", "0", "", "", zéros, "", "", "0", "", "", zéros, "",
-            "CHARGEMENTS", "2", "1", "P", "Nodal", "2", "0", "0", "-1000", "0", "0", "0", "2", "H", "Nodal", "2", "500", "0", "0", "0", "0", "0",
-            "COMBINAISONS", "1", "6", "101", "ELU", "1", "1.35", "2", "1.5", ""}))
-        File.Delete(note)
         Assert.Equal({"Aucun fichier de calcul n'est ouvert ou le calcul n'a pas été lancé."}, MessagesDe(Sub() A.Export_note.PerformClick()))
-        Fichier_choisi(flm)
-        MessagesDe(Sub() A.Ouvrir.PerformClick(), DialogResult.Yes)
-        Dim d = UI(Function() Garsavik.My.MyProject.Forms.Données_définition)
-        UI(Sub() d.CheckBox1.Checked = True)
-        MessagesDe(Sub() d.Lancement_calculs.PerformClick())
-        UI(Sub() A.Export_note.PerformClick())
-        Dim s As Form = UI(Function() Garsavik.My.MyProject.Forms.Sortie)
-        Fichier_choisi(note)
-        Assert.Equal({"Note de calcul enregistrée."}, MessagesDe(Sub() CType(s.Controls("enregistrer"), Button).PerformClick()))
-        Fermer(s)
-        UI(Sub() d.CheckBox1.Checked = False)
-        MessagesDe(Sub() d.Fermer.PerformClick(), DialogResult.Yes)
-        Dim lignes = File.ReadAllLines(note)
+        ' A 1 m HEA 200 cantilever along X, fixed at node 1; case 1: FZ -1000 N at node 2, case 2: FX 500 N, 101 = 1.35·1 + 1.5·2.
+        ' Under CODETI (f1, ELU) the file carries the code's extra lines; opening the "aucun" one last puts the code back.
+        Dim Note = Function(codeti As Boolean) As String()
+                       Dim flm = Path.Combine(dossier, "console.flm"), note_txt = Path.Combine(dossier, "note.txt")
+                       Dim c = If(codeti, vbCrLf, "")
+                       Dim noeud = Function(n As String, x As String, appui As String) String.Join(vbCrLf, {n, x, "0", "0", appui, "", "False", "0", "", "", "0", "0", "0", "0", "0", "0"}) & If(codeti, vbCrLf & vbCrLf & vbCrLf & vbCrLf & "0" & vbCrLf & "False", "")
+                       Dim zéros = String.Join(vbCrLf, Enumerable.Repeat("0", 8))
+                       File.WriteAllText(flm, String.Join(vbCrLf, {"VERSION", "8.2.0", "CODE", If(codeti, "CODETI" & vbCrLf & "f1" & vbCrLf & "ELU", "aucun"), "NOEUDS", "2", noeud("1", "0", "Encastrement"), noeud("2", "1000", "Libre"),
+                           "BARRES", "1", "1", "1", "2", "HEA 200", "Enc-Enc", "S235", "0" & If(codeti, vbCrLf & "2" & vbCrLf & "1000", ""), "", "0", "", "", zéros, "", "", "0", "", "", zéros, "",
+                           "CHARGEMENTS", "2", "1", "P", "Nodal", "2", "0", "0", "-1000", "0", "0", "0" & If(codeti, vbCrLf & "normal", ""), "2", "H", "Nodal", "2", "500", "0", "0", "0", "0", "0" & If(codeti, vbCrLf & "normal", ""),
+                           "COMBINAISONS", "1", If(codeti, "7", "6"), "101", "ELU", "1", "1.35", "2", "1.5" & If(codeti, vbCrLf & "normal", ""), ""}))
+                       File.Delete(note_txt)
+                       Fichier_choisi(flm)
+                       MessagesDe(Sub() A.Ouvrir.PerformClick(), DialogResult.Yes)
+                       Dim d = UI(Function() Garsavik.My.MyProject.Forms.Données_définition)
+                       UI(Sub() d.CheckBox1.Checked = Not codeti)
+                       MessagesDe(Sub() d.Lancement_calculs.PerformClick())
+                       UI(Sub() A.Export_note.PerformClick())
+                       Dim s As Form = UI(Function() Garsavik.My.MyProject.Forms.Sortie)
+                       Fichier_choisi(note_txt)
+                       Assert.Equal({"Note de calcul enregistrée."}, MessagesDe(Sub() CType(s.Controls("enregistrer"), Button).PerformClick()))
+                       Fermer(s)
+                       UI(Sub() d.CheckBox1.Checked = False)
+                       MessagesDe(Sub() d.Fermer.PerformClick(), DialogResult.Yes)
+                       Return File.ReadAllLines(note_txt)
+                   End Function
+        Dim mots = Function(l As String) l.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+        Dim code = Note(True)
+        Assert.Equal("Code : CODETI f1 ELU", code(2))
+        ' Each stress row ends with its ratio, and the largest is the note's maximum.
+        Dim ratios = Enumerable.Range(2, code.Length - 2).Where(Function(i) code(i - 1).StartsWith("Contraintes") Or code(i - 2).StartsWith("Contraintes")).Select(Function(i) CDbl(mots(code(i))(9))).ToList
+        Assert.Equal(6, ratios.Count)
+        Dim r = Array.FindIndex(code, Function(l) l.StartsWith("RATIOS MAXIMAUX"))
+        Assert.Equal(Format(ratios.Max, "0.000"), mots(code(r + 1))(0))
+        Assert.True(ratios.Max > 0)
+        Dim lignes = Note(False)
+        Assert.Equal("aucun", activation_code)
         Assert.StartsWith("NOTE DE CALCUL Garsavik 8.2.0", lignes(0))
         Assert.Equal("Code : aucun", lignes(2))
         Assert.Contains(lignes, Function(l) l.Split({" "c}, StringSplitOptions.RemoveEmptyEntries).SequenceEqual({"1", "1", "2", "HEA", "200", "Enc-Enc", "S235", "0"}))
