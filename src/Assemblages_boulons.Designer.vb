@@ -26,8 +26,6 @@ Partial Class Assemblages_boulons
         Me.nombre = New System.Windows.Forms.ListBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.diametre_boulons = New System.Windows.Forms.ListBox()
-        Me.Label3 = New System.Windows.Forms.Label()
-        Me.regle = New System.Windows.Forms.ListBox()
         Me.Label_a = New System.Windows.Forms.Label()
         Me.val_a = New System.Windows.Forms.TextBox()
         Me.Unite_a = New System.Windows.Forms.Label()
@@ -105,23 +103,6 @@ Partial Class Assemblages_boulons
         Me.diametre_boulons.Name = "diametre_boulons"
         Me.diametre_boulons.Size = New System.Drawing.Size(60, 56)
         Me.diametre_boulons.TabIndex = 3
-        '
-        'Label3
-        '
-        Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(12, 113)
-        Me.Label3.Name = "Label3"
-        Me.Label3.TabIndex = 4
-        Me.Label3.Text = "Règle de vérification :"
-        '
-        'regle
-        '
-        Me.regle.FormattingEnabled = True
-        Me.regle.Items.AddRange(New Object() {"RCC-M", "CODETI"})
-        Me.regle.Location = New System.Drawing.Point(150, 110)
-        Me.regle.Name = "regle"
-        Me.regle.Size = New System.Drawing.Size(60, 30)
-        Me.regle.TabIndex = 5
         '
         'Label_a
         '
@@ -482,8 +463,6 @@ Partial Class Assemblages_boulons
         Me.Controls.Add(Me.Unite_a)
         Me.Controls.Add(Me.val_a)
         Me.Controls.Add(Me.Label_a)
-        Me.Controls.Add(Me.regle)
-        Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.diametre_boulons)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.nombre)
@@ -503,8 +482,6 @@ Partial Class Assemblages_boulons
     Friend WithEvents nombre As System.Windows.Forms.ListBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents diametre_boulons As System.Windows.Forms.ListBox
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents regle As System.Windows.Forms.ListBox
     Friend WithEvents Label_a As System.Windows.Forms.Label
     Friend WithEvents val_a As System.Windows.Forms.TextBox
     Friend WithEvents Unite_a As System.Windows.Forms.Label

@@ -4,8 +4,6 @@ Public Class Assemblages_boulons
         Me.CenterToScreen()
         nombre.SelectedIndex = 0
         diametre_boulons.SelectedItem = "M16"
-        ' The active code's rule when there is one; bolt ratios exist only under RCC-M or CODETI.
-        regle.SelectedIndex = IIf(activation_code = "CODETI", 1, 0)
     End Sub
 
     Private Sub nombre_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nombre.SelectedIndexChanged
@@ -32,7 +30,7 @@ Public Class Assemblages_boulons
             If r.nombre = 2 Then r.h = CDbl(val_h.Text) Else r.b = CDbl(val_b.Text)
             r.contrainte_adm_traction = CDbl(val_contrainte_adm_traction.Text)
             r.contrainte_adm_cisaillement = CDbl(val_contrainte_adm_cisaillement.Text)
-            calcul_assemblage_seul(r, CStr(regle.SelectedItem), 0, Math.Abs(CDbl(val_N.Text)), Math.Abs(CDbl(val_Vy.Text)), Math.Abs(CDbl(val_Vz.Text)), _
+            calcul_assemblage_seul(r, 0, Math.Abs(CDbl(val_N.Text)), Math.Abs(CDbl(val_Vy.Text)), Math.Abs(CDbl(val_Vz.Text)), _
                 Math.Abs(CDbl(val_Mx.Text)) * 1000, Math.Abs(CDbl(val_My.Text)) * 1000, Math.Abs(CDbl(val_Mz.Text)) * 1000)
             resultats.Text = "Traction par boulon = " & Format(r.traction, "0.0") & " N" & vbLf & "Cisaillement par boulon = " & Format(r.cisaillement, "0.0") & " N" & vbLf & _
                 "σ traction = " & Format(r.contrainte_traction, "0.00") & " MPa" & vbLf & "τ cisaillement = " & Format(r.contrainte_cisaillement, "0.00") & " MPa" & vbLf & _

@@ -60,7 +60,7 @@ Public Class Assemblages_soudure
             If disposition.SelectedIndex < 2 Then
                 r.nombre = 2 * (disposition.SelectedIndex + 1)
                 r.b = CDbl(val_b.Text)
-                calcul_assemblage_seul(r, activation_code, limite, N, Vy, Vz, Mt, Mfy, Mfz)
+                calcul_assemblage_seul(r, limite, N, Vy, Vz, Mt, Mfy, Mfz)
             Else
                 ' Circular weld of diameter D = a: area pi.D.a, bending modulus pi.D².a/4, torsion
                 ' modulus pi.D².a/2. Its normal stress and its shear along the weld go in as My and
@@ -69,7 +69,7 @@ Public Class Assemblages_soudure
                 Dim A = Math.PI * r.a * r.apotheme, W = Math.PI * r.a ^ 2 * r.apotheme / 4
                 Dim sigma = N / A + Math.Sqrt(Mfy ^ 2 + Mfz ^ 2) / W, tau = Math.Sqrt(Vy ^ 2 + Vz ^ 2) / A + Mt / W / 2
                 r.a = 1 : r.b = 1 : r.apotheme = 1
-                calcul_assemblage_seul(r, activation_code, limite, 0, 0, 0, tau, sigma, 0)
+                calcul_assemblage_seul(r, limite, 0, 0, 0, tau, sigma, 0)
             End If
             resultats.Text = "σ perp = " & Format(r.sigma_perp, "0.00") & " MPa" & vbLf & "τ perp = " & Format(r.to_perp, "0.00") & " MPa" & vbLf & _
                 "τ para = " & Format(r.to_para, "0.00") & " MPa" & vbLf & "σ eq = " & Format(r.contrainte_soudure, "0.00") & " MPa" & vbLf & _

@@ -8,16 +8,16 @@ Module Calcul_Assemblage
 
     ''' <summary>
     ''' One joint checked outside any model (Outils → Assemblages): r (Type "Boulons" or "Soudures")
-    ''' goes through calcul_boulons or calcul_soudures under the given code, on a one-joint model
-    ''' that stands in for the open one, which is put back afterwards with the code.
+    ''' goes through calcul_boulons or calcul_soudures under the active code, on a one-joint model
+    ''' that stands in for the open one, which is put back afterwards.
     ''' </summary>
-    Public Sub calcul_assemblage_seul(ByRef r As structure_resultats_efforts, ByVal code As String, ByVal ELASTIQUE As Double, ByVal FX As Double, ByVal FY As Double, ByVal Fz As Double, ByVal MX As Double, ByVal MY As Double, ByVal Mz As Double)
-        Dim efforts = resultats_efforts, barres = données_barres, code_actif = activation_code
+    Public Sub calcul_assemblage_seul(ByRef r As structure_resultats_efforts, ByVal ELASTIQUE As Double, ByVal FX As Double, ByVal FY As Double, ByVal Fz As Double, ByVal MX As Double, ByVal MY As Double, ByVal Mz As Double)
+        Dim efforts = resultats_efforts, barres = données_barres
         ReDim resultats_efforts(0, 0, 0), données_barres(0)
-        resultats_efforts(0, 0, 0) = r : données_barres(0).ELASTIQUE = ELASTIQUE : activation_code = code
+        resultats_efforts(0, 0, 0) = r : données_barres(0).ELASTIQUE = ELASTIQUE
         If r.Type = "Boulons" Then calcul_boulons(0, 0, 0, FX, FY, Fz, MX, MY, Mz) Else calcul_soudures(0, 0, 0, FX, FY, Fz, MX, MY, Mz)
         r = resultats_efforts(0, 0, 0)
-        resultats_efforts = efforts : données_barres = barres : activation_code = code_actif
+        resultats_efforts = efforts : données_barres = barres
     End Sub
 
     ''' <summary>

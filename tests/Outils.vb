@@ -56,23 +56,29 @@ Public Class Outils
     End Sub
 
     <Fact>
-    Sub Boulons_2_et_4_sous_CODETI_et_RCC_M_sans_toucher_au_code_actif()
+    Sub Boulons_2_et_4_ratios_seulement_sous_le_code_actif()
         UI(Sub() A.BoulonsToolStripMenuItem.PerformClick())
         Dim f As Form = UI(Function() Garsavik.My.MyProject.Forms.Assemblages_boulons)
-        ' Two M16 (157 mm²): N / 2 = 5000, Vz / 2 = 1000; CODETI 1.25·31.85 / 200, 1.54·6.37 / 150, √(5000² + 2.36·1000²) / 157 / 200.
-        Choisir(f, "regle", "CODETI")
+        ' Two M16 (157 mm²): N / 2 = 5000, Vz / 2 = 1000. Under "aucun" the stresses come without ratios.
         Calculer(f, "val_a", "100", "val_h", "200", "val_contrainte_adm_traction", "200", "val_contrainte_adm_cisaillement", "150", "val_N", "10000", "val_Vz", "2000")
-        Assert.Equal("Traction par boulon = 5000.0 N" & vbLf & "Cisaillement par boulon = 1000.0 N" & vbLf & "σ traction = 31.85 MPa" & vbLf & "τ cisaillement = 6.37 MPa" & vbLf & _
-                     "Ratio traction = 0.199" & vbLf & "Ratio cisaillement = 0.065" & vbLf & "Ratio combiné = 0.167", Résultat(f))
-        ' Four M20 (225 mm² under RCC-M), 100 × 100: N / 4 + Mz / 2 / a = 10000 + 5000; ratio² summed.
-        Choisir(f, "nombre", "4") : Choisir(f, "diametre_boulons", "M20") : Choisir(f, "regle", "RCC-M")
+        Dim deux = "Traction par boulon = 5000.0 N" & vbLf & "Cisaillement par boulon = 1000.0 N" & vbLf & "σ traction = 31.85 MPa" & vbLf & "τ cisaillement = 6.37 MPa" & vbLf
+        Assert.Equal(deux & "Ratio traction = 0.000" & vbLf & "Ratio cisaillement = 0.000" & vbLf & "Ratio combiné = 0.000", Résultat(f))
+        ' A file that carries CODETI turns the code on: 1.25·31.85 / 200, 1.54·6.37 / 150, √(5000² + 2.36·1000²) / 157 / 200.
+        Fichiers.Ouvrir(Fichiers.Copie("example_codeti.flm"))
+        Assert.Equal("CODETI", activation_code)
+        Calculer(f)
+        Assert.Equal(deux & "Ratio traction = 0.199" & vbLf & "Ratio cisaillement = 0.065" & vbLf & "Ratio combiné = 0.167", Résultat(f))
+        ' Four M20 (245 mm²), 100 × 100: N / 4 + Mz / 2 / a = 10000 + 5000.
+        Choisir(f, "nombre", "4") : Choisir(f, "diametre_boulons", "M20")
         Assert.False(UI(Function() f.Controls("val_h").Visible))
         Calculer(f, "val_b", "100", "val_N", "40000", "val_Vz", "0", "val_Mz", "1000")
-        Assert.Equal("Traction par boulon = 15000.0 N" & vbLf & "Cisaillement par boulon = 0.0 N" & vbLf & "σ traction = 66.67 MPa" & vbLf & "τ cisaillement = 0.00 MPa" & vbLf & _
-                     "Ratio traction = 0.333" & vbLf & "Ratio cisaillement = 0.000" & vbLf & "Ratio combiné = 0.111", Résultat(f))
-        Assert.Equal("aucun", activation_code)
+        Assert.Equal("Traction par boulon = 15000.0 N" & vbLf & "Cisaillement par boulon = 0.0 N" & vbLf & "σ traction = 61.22 MPa" & vbLf & "τ cisaillement = 0.00 MPa" & vbLf & _
+                     "Ratio traction = 0.383" & vbLf & "Ratio cisaillement = 0.000" & vbLf & "Ratio combiné = 0.306", Résultat(f))
         Assert.Equal({"Une erreur de saisie a été commise."}, Calculer(f, "val_a", "abc"))
         Fermer(f)
+        Fichiers.Ouvrir(Fichiers.Copie("example_aucun.flm"))
+        Fichiers.Fermer()
+        Assert.Equal("aucun", activation_code)
     End Sub
 
     <Fact>
