@@ -125,6 +125,8 @@ Partial Public Class Accueil
     ''' </summary>
     Public Sub afficher_formulaire_graphique()
         Try
+            ' Given before Show: under Mono, a new MdiParent inside Load raises Load once more.
+            Graphique.MdiParent = Me
             Graphique.Show()
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -2,7 +2,7 @@ Partial Public Class Graphique
     Inherits System.Windows.Forms.Form
 
 #Region "initialisation programme"
-    Private Sub Graphique_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Graphique_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.SetStyle(System.Windows.Forms.ControlStyles.AllPaintingInWmPaint Or System.Windows.Forms.ControlStyles.Opaque, True)
         Me.MdiParent = Accueil
         ' A device left from a previous load is only reported; it is then overwritten without

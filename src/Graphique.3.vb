@@ -162,6 +162,161 @@ Partial Public Class Graphique
             mBoucle_Arreter = True
         End If
     End Sub
+    ''' <summary>
+    ''' One frame: input, data re-read, camera and projection, geometry (rebuilt only when
+    ''' Need_Update, or walked again for bar picking), edit tools, axes, then the labels.
+    ''' </summary>
+    Private Sub boucle()
+        If Not TestCooperativeLevel() Then Exit Sub
+        Gestion_periph.Acquisition()
+        mousex = Gestion_periph.Souris_X : mousey = Gestion_periph.Souris_Y : mousez = Gestion_periph.Souris_Z
+        clickleft = Gestion_periph.Bouton(0) : clickcenter = Gestion_periph.Bouton(1) : clickright = Gestion_periph.Bouton(2)
+        clickleft_Pressed = Gestion_periph.Bouton_Appuye(0) : clickcenter_Pressed = Gestion_periph.Bouton_Appuye(1) : clickright_Pressed = Gestion_periph.Bouton_Appuye(2)
+        'les grilles ont changé : relecture des noeuds et barres
+        If changement_donnees_graphique Then
+            changement_donnees_graphique = False
+            noeuds_récupération(Données_définition.Tableau_noeud)
+            barres_récupération(Données_définition.Tableau_barre)
+            changement_rendu_graphique = True
+        End If
+        'projection orthogonale : Camera_Zoom = unités par pixel
+        Dim vp As Viewport = DirectX9.Viewport
+        matrice_Projection = Matrix.OrthoLH(vp.Width * Camera_Zoom, vp.Height * Camera_Zoom, -Camera_Distance, Camera_Distance)
+        'axes de l'écran dans le monde : 50 pixels vers la droite et vers le bas
+        horiz1 = Vector3.Unproject(New Vector3(0, 0, 0), vp, matrice_Projection, matrice_Camera, matrice_World)
+        horiz2 = Vector3.Unproject(New Vector3(50, 0, 0), vp, matrice_Projection, matrice_Camera, matrice_World)
+        vert1 = horiz1
+        vert2 = Vector3.Unproject(New Vector3(0, 50, 0), vp, matrice_Projection, matrice_Camera, matrice_World)
+        saisie_utilisateur()
+        If mSelect_Barre > 0 Then Barre_Selectionnee = mSelect_Barre : mSelect_Barre = 0
+        mNeed_Update = changement_rendu_graphique
+        changement_rendu_graphique = False
+        matrice_Projection = Matrix.OrthoLH(vp.Width * Camera_Zoom, vp.Height * Camera_Zoom, -Camera_Distance, Camera_Distance)
+        DirectX9.Transform.View = matrice_Camera
+        DirectX9.Transform.Projection = matrice_Projection
+        DirectX9.Transform.World = matrice_World
+        Scene_Begin()
+        DirectX9.Clear(ClearFlags.Target Or ClearFlags.ZBuffer, couleur_fond, 1.0F, 0)
+        If mNeed_Update Then Structures3D.Efface_Rendu3D()
+        If mNeed_Update Or Check_Picking_Barre Then Dessin_Modele()
+        Picking_Check()
+        Structures3D.TriangleArray_Draw()
+        Structures3D.LineArray_Draw()
+        Rendu_Outil_Edition()
+        Rendu_Repère_Local()
+        'écritures : position à l'écran, cadre, recherche de l'étiquette sous la souris
+        mySprite.Begin(SpriteFlags.AlphaBlend)
+        If Check_Picking_Etiquette Then picking_Etiquette_reussi = False
+        For Each texte As Structures3D.struct_Ecriture In Structures3D.Ecriture_Array
+            If texte.WriteType = eEcritureType.Info Then
+                texte.Position2D = texte.Position3D
+            Else
+                texte.Position2D = Vector3.Project(New Vector3(texte.Position3D.X, texte.Position3D.Z, texte.Position3D.Y), vp, matrice_Projection, matrice_Camera, texte.transform)
+            End If
+            Dim taille As Rectangle = D3DEcriture.MeasureString(mySprite, texte.Texte, DrawTextFormat.None, texte.Couleur)
+            texte.Cadre = New Rectangle(CInt(texte.Position2D.X) - 2, CInt(texte.Position2D.Y) - 1, taille.Width + 4, taille.Height + 2)
+            If Check_Picking_Etiquette AndAlso texte.WriteType = Picking_Mode AndAlso Structures3D.Picking_Etiquette(mMousePictureBox_X, mMousePictureBox_Y, texte.Cadre) Then Etiquette_listSelection.Add(texte)
+            Format_Ecriture(texte.WriteType, avecfond, avecCadre, couleur_cadre, couleur_cadrefond)
+            draw_texte(avecCadre, avecfond, couleur_cadre, couleur_cadrefond, texte)
+        Next
+        If Etiquette_listSelection.Count > 0 Then
+            Etiquette_listSelection.Sort()
+            Etiquette_trouve = CInt(Val(Etiquette_listSelection(0).Texte))
+            picking_Etiquette_reussi = True
+            Etiquette_listSelection.Clear()
+        End If
+        Structures3D.Ecriture_Array_Build = True
+        mySprite.End()
+        Picking_Reset()
+        Scene_End()
+        'la sélection s'affiche dans la fenêtre des données
+        Static barre_vue As Integer = -1, noeud_vu As Integer = -1
+        If Barre_Selectionnee <> barre_vue Then barre_vue = Barre_Selectionnee : Données_définition.Selectionne_IndexTableau(1) = barre_vue
+        If Etiquette_Noeud_Selectionne <> noeud_vu Then noeud_vu = Etiquette_Noeud_Selectionne : Données_définition.Selectionne_IndexTableau(0) = noeud_vu
+    End Sub
+    ''' <summary>
+    ''' The model: bars in 3D or wireframe, deformed shape, supports, assemblies, releases,
+    ''' plates, local axes, numbers, the load shown and the info lines.
+    ''' </summary>
+    Private Sub Dessin_Modele()
+        Barre_Selectionnee_Index = Solveur.récupération_Barre(Barre_Selectionnee)
+        For i As Integer = 1 To nombre_barres
+            Solveur.récupération_noeuds_barre(i)
+            If noeud1 = -1 Or noeud2 = -1 Then Continue For
+            Dim n1 As structure_noeuds = données_noeuds(noeud1), n2 As structure_noeuds = données_noeuds(noeud2), b As structure_barres = données_barres(i)
+            Dim p1 As New Vector3(n1.CoordX, n1.CoordY, n1.CoordZ), p2 As New Vector3(n2.CoordX, n2.CoordY, n2.CoordZ)
+            If affichage_3D Then
+                Structures3D.dessin_3d(i)
+            Else
+                Structures3D.Dessin_barre(p1, p2, IIf(b.Numero = Barre_Selectionnee, Color.Red, Color.Black).ToArgb)
+            End If
+            If calcul_effectue And selection_index_cas_deformee >= 1 Then
+                Dim d1 As structure_resultats_deplacements = resultats_deplacements(noeud1, selection_index_cas_deformee), d2 As structure_resultats_deplacements = resultats_deplacements(noeud2, selection_index_cas_deformee)
+                Structures3D.Dessin_barre(p1 + zoom_deformee * New Vector3(d1.DX, d1.DY, d1.DZ), p2 + zoom_deformee * New Vector3(d2.DX, d2.DY, d2.DZ), Color.Magenta.ToArgb)
+            End If
+            Dim u As Vector3 = Vector3.Normalize(p2 - p1) * taille_blocage
+            If affichage_assemblages Then
+                If b.type1 = SOUDURES Or b.type1 = BOULONS Then Structures3D.dessin_sphere(p1.X + u.X, p1.Y + u.Y, p1.Z + u.Z, taille_blocage / 2, IIf(b.type1 = SOUDURES, Color.Orange, Color.Gray).ToArgb, i, 1)
+                If b.type2 = SOUDURES Or b.type2 = BOULONS Then Structures3D.dessin_sphere(p2.X - u.X, p2.Y - u.Y, p2.Z - u.Z, taille_blocage / 2, IIf(b.type2 = SOUDURES, Color.Orange, Color.Gray).ToArgb, i, 2)
+            End If
+            If affichage_relachements Then
+                If b.Liaisons.StartsWith("Art") Then Structures3D.dessin_sphere(p1.X + u.X, p1.Y + u.Y, p1.Z + u.Z, taille_blocage / 2, Color.White.ToArgb)
+                If b.Liaisons.EndsWith("Art") Then Structures3D.dessin_sphere(p2.X - u.X, p2.Y - u.Y, p2.Z - u.Z, taille_blocage / 2, Color.White.ToArgb)
+            End If
+            If affichage_repere_local Then Structures3D.dessin_repere_local(i, matrice_World)
+            If affichage_numero_barres Then ecriture_etiquette(b.Numero.ToString, (p1 + p2) * 0.5F, couleurText_barre, matrice_World, eEcritureType.Barre)
+        Next
+        For i As Integer = 1 To nombre_noeuds
+            Dim n As structure_noeuds = données_noeuds(i)
+            If n.Appui = ENCASTREMENT Then Structures3D.dessin_cube(n.CoordX, n.CoordY, n.CoordZ, taille_blocage, Color.Blue.ToArgb)
+            If n.Appui = ROTULE Then Structures3D.dessin_sphere(n.CoordX, n.CoordY, n.CoordZ, taille_blocage / 2, Color.Blue.ToArgb)
+            If affichage_platine And n.normale_platine <> "" Then Structures3D.dessin_platine(i)
+            If affichage_numero_noeuds Then ecriture_etiquette(n.Numero.ToString, New Vector3(n.CoordX, n.CoordY, n.CoordZ), couleurText_noeud, matrice_World, eEcritureType.Noeud)
+        Next
+        Structures3D.affichage_chargement()
+        Ecriture_Texte_Info()
+    End Sub
+    Private Function ScanTouche(ByVal touche As Key) As Boolean
+        Return Gestion_periph.ScanTouche(touche)
+    End Function
+    ''' <summary>
+    ''' Preset views, looking at the centre of BoundingCube, model Z up (drawing Y). Reset fits
+    ''' the model's nodes on the screen and shows the iso view.
+    ''' </summary>
+    Public Sub Camera_View(ByVal vue As eCameraView)
+        Dim direction As Vector3, haut As New Vector3(0, 1, 0)
+        If vue = eCameraView.Reset Then
+            Structures3D.BoundingCube.Clear()
+            For i As Integer = 1 To nombre_noeuds
+                Structures3D.BoundingCube.Analyse(New Vector3(données_noeuds(i).CoordX, données_noeuds(i).CoordZ, données_noeuds(i).CoordY))
+            Next
+            Camera_Distance = 10000 : Check_DistanceCam()
+            Camera_Zoom = Max(0.3F, 2.4F * Max(Structures3D.BoundingCube.Radius, 10 * Plan_Taille_Case) / Max(1, Min(PictureBox_Render.Width, PictureBox_Render.Height)))
+            vue = eCameraView.Iso
+        End If
+        Select Case vue
+            Case eCameraView.Left : direction = New Vector3(-1, 0, 0)
+            Case eCameraView.right : direction = New Vector3(1, 0, 0)
+            Case eCameraView.Top : direction = New Vector3(0, 1, 0) : haut = New Vector3(0, 0, 1)
+            Case eCameraView.Down : direction = New Vector3(0, -1, 0) : haut = New Vector3(0, 0, 1)
+            Case eCameraView.Front : direction = New Vector3(0, 0, -1)
+            Case eCameraView.Back : direction = New Vector3(0, 0, 1)
+            Case eCameraView.Iso : direction = New Vector3(1, 1, -1)
+        End Select
+        matrice_Camera = Matrix.LookAtLH(Structures3D.BoundingCube.Center + direction, Structures3D.BoundingCube.Center, haut)
+        changement_rendu_graphique = True
+    End Sub
+    ''' <summary>
+    ''' Selections, picking, load and deformed shape shown, and edit mode back to their start.
+    ''' </summary>
+    Public Sub Reset_Variable()
+        Structures3D.Efface_Selection()
+        Noeud_Selectionne = -1 : Etiquette_trouve = -1 : mSelect_Barre = 0
+        Check_Picking_Barre = False : picking_barre_reussi = False : Check_Picking_Etiquette = False : picking_Etiquette_reussi = False
+        numero_chargement = 0 : selection_index_cas_deformee = 0
+        Mode_Edition_Actif = False : Mode_Edition = eEditionMode.Plan
+        changement_rendu_graphique = True
+    End Sub
 #End Region
 
 #Region "RENDU"

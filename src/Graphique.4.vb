@@ -527,11 +527,11 @@ Partial Public Class Graphique
         PictureBox_Render.Focus()
     End Sub
 
-    Private Sub Graphique_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Graphique_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
         arret_boucle_graphique = True
     End Sub
 
-    Private Sub Graphique_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Graphique_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         arret_boucle_graphique = False
     End Sub
 

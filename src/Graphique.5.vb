@@ -377,6 +377,20 @@ Partial Public Class Graphique
         Update_Plan()
     End Sub
 
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        ' The pivot goes to the node selected in plane mode (model axes, as Defini_Plan reads it).
+        If Variables.Etiquette_Noeud_Selectionne = -1 Then MsgBox("Selectionner un noeud.") : Exit Sub
+        Dim noeud As structure_noeuds = Solveur.récupération_info_noeuds(Variables.Etiquette_Noeud_Selectionne)
+        Plan_Position = New Vector3(CSng(noeud.CoordX), CSng(noeud.CoordY), CSng(noeud.CoordZ))
+        Plan_Hauteur = 0
+        Update_Plan()
+    End Sub
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        Plan_Position = New Vector3(0, 0, 0)
+        Plan_Hauteur = 0
+        Update_Plan()
+    End Sub
+
     Private Sub ComboBox_Taille_Case_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_Taille_Case.SelectedIndexChanged
         ' Val reads the leading number of the text, so "25 mm" gives 25, and text that is not a
         ' number gives 0. The height is reset because the offset is measured in cells.
@@ -520,7 +534,7 @@ Partial Public Class Graphique
     End Sub
 
 
-    Private Sub Graphique_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Graphique_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Stops rendering, then pumps messages until the timer is disabled, so DirectX objects are
         ' only disposed after the render loop stops.
         mCanRender = False

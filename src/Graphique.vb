@@ -104,7 +104,7 @@ Partial Public Class Graphique
 
     Private affichage_numero_noeuds As Boolean 'affichage des noeuds tous ensemble
     Private affichage_numero_barres As Boolean 'affichage des barres tous ensemble
-    Private affichage_3D As Boolean
+    Private affichage_3D As Boolean = True
     Private affichage_repere_local As Boolean
     Private affichage_assemblages As Boolean
     Private affichage_relachements As Boolean
@@ -143,6 +143,8 @@ Partial Public Class Graphique
     'pour gérer le conflit entre le shader d'ombre et le type de vertex
     Private mCanRender As Boolean
     Private mCanMove As Boolean
+    'fenêtre principale : la saisie n'est lue que quand elle est active
+    Private m_Accueil As Form = Accueil
 
     'constante d'affichage de la légende
     Private Const ENCASTREMENT As String = "Encastrement"

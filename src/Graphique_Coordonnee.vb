@@ -32,6 +32,18 @@ Public Class Graphique_Coordonnee
     ''' Only letters are dropped; digits, signs, separators and spaces still pass, so the text may
     ''' not parse as a number. Because myChar is ByRef, VB copies the new value back into e.KeyChar.
     ''' </summary>
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Vecteur_Destination = New Microsoft.DirectX.Vector3(CSng(Val(TextBox_Coord_X.Text)), CSng(Val(TextBox_Coord_Y.Text)), CSng(Val(TextBox_Coord_Z.Text)))
+        Validé = 1
+        Graphique.Selection_Valide_Coordonnée(Validé, Vecteur_Destination)
+        Me.Close()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Validé = 0
+        Me.Close()
+    End Sub
+
     Private Sub Check_Numerique(ByRef myChar As Char)
         If Char.IsLetter(myChar) Then
             myChar = Nothing

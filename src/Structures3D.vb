@@ -59,6 +59,8 @@ Partial Module Structures3D
                 Return -1
             ElseIf Me.WriteType = compareStruct.WriteType AndAlso Me.Position2D.Z < compareStruct.Position2D.Z Then
                 Return -1
+            ElseIf Me.WriteType <> compareStruct.WriteType OrElse Me.Position2D.Z > compareStruct.Position2D.Z Then
+                Return 1
             End If
         End Function
     End Class
@@ -75,9 +77,7 @@ Partial Module Structures3D
             Dim compareStruct As struct_List_Selection
             compareStruct = CType(obj, struct_List_Selection)
             ' Sort by CompareTo.
-            If Me.Distance < compareStruct.Distance Then
-                Return -1
-            End If
+            Return Me.Distance.CompareTo(compareStruct.Distance)
         End Function
     End Structure
 
@@ -1957,6 +1957,37 @@ Partial Module Structures3D
             AddTo_Selection_Noeud(lastOne_Index)
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Empties the triangles, lines and labels; the next adds start a new build.
+    ''' </summary>
+    Friend Sub Efface_Rendu3D()
+        If Triangle_Array IsNot Nothing Then Triangle_Array.Clear()
+        If Line_Array IsNot Nothing Then Line_Array.Clear()
+        If Ecriture_Array IsNot Nothing Then Ecriture_Array.Clear()
+        Triangle_Array_Build = False : Line_Array_Build = False : Ecriture_Array_Build = False
+    End Sub
+
+    ''' <summary>
+    ''' Axis pieces of Dessin_Repere_Global, in Triangle_Repere with the same (x, z, y) swap as
+    ''' Dessin_triangle: a 9-facet tube from the origin to pointe, and a cone from base to pointe.
+    ''' </summary>
+    Friend Sub Dessin_Cylindre_Repere(ByVal pointe As Vector3, ByVal diametre As Single, ByVal code_couleur As Integer)
+        Repere_Tube(New Vector3(0, 0, 0), pointe, diametre / 2, diametre / 2, code_couleur)
+    End Sub
+    Friend Sub dessin_cone_Repere(ByVal base As Vector3, ByVal pointe As Vector3, ByVal diametre As Single, ByVal code_couleur As Integer)
+        Repere_Tube(base, pointe, diametre / 2, 0, code_couleur)
+    End Sub
+    Private Sub Repere_Tube(ByVal a As Vector3, ByVal b As Vector3, ByVal rayon_a As Single, ByVal rayon_b As Single, ByVal code_couleur As Integer)
+        Dim u As Vector3 = Vector3.Normalize(b - a), v1, v2 As Vector3
+        For i As Integer = 0 To 8
+            calcul_repere_local(u.X, u.Y, u.Z, 40 * i * RAD) : v1 = New Vector3(vx, vy, vz)
+            calcul_repere_local(u.X, u.Y, u.Z, 40 * (i + 1) * RAD) : v2 = New Vector3(vx, vy, vz)
+            For Each p As Vector3 In New Vector3() {a + v1 * rayon_a, a + v2 * rayon_a, b + v1 * rayon_b, b + v1 * rayon_b, b + v2 * rayon_b, a + v2 * rayon_a}
+                Triangle_Repere.Add(New CustomVertex.PositionColored With {.Position = New Vector3(p.X, p.Z, p.Y), .Color = code_couleur})
+            Next
+        Next
     End Sub
 
     ''' <summary>

@@ -236,6 +236,8 @@ Namespace Global.Microsoft.DirectX.Direct3D
     Public Enum ImageFileFormat : Jpg = 1 : End Enum
     Public Enum LockFlags : None = 0 : End Enum
     <Flags> Public Enum ClearFlags : Target = 1 : ZBuffer = 2 : End Enum
+    <Flags> Public Enum SpriteFlags : None = 0 : AlphaBlend = 16 : End Enum
+    <Flags> Public Enum DrawTextFormat : None = 0 : End Enum
 
     Public Class ResultCode
         Public Const DeviceLost As Integer = &H88760868, DeviceNotReset As Integer = &H88760869, NotAvailable As Integer = &H8876086A
@@ -423,6 +425,10 @@ Namespace Global.Microsoft.DirectX.Direct3D
         Public Transform As Matrix
         Public Sub New(ByVal device As Device)
         End Sub
+        Public Sub Begin(ByVal flags As SpriteFlags)
+        End Sub
+        Public Sub [End]()
+        End Sub
         Public Sub Draw(ByVal texture As Texture, ByVal sourceRectangle As Rectangle, ByVal center As Vector3, ByVal position As Vector3, ByVal color As System.Drawing.Color)
         End Sub
         Public Sub OnLostDevice()
@@ -441,6 +447,10 @@ Namespace Global.Microsoft.DirectX.Direct3D
         ' Draws nothing; returns the height of the text, as D3DX does.
         Public Function DrawText(ByVal sprite As Sprite, ByVal text As String, ByVal x As Integer, ByVal y As Integer, ByVal color As System.Drawing.Color) As Integer
             Return TextRenderer.MeasureText(text, police).Height
+        End Function
+        ' The text's size at the origin, as D3DX measures it.
+        Public Function MeasureString(ByVal sprite As Sprite, ByVal text As String, ByVal format As DrawTextFormat, ByVal color As System.Drawing.Color) As Rectangle
+            Return New Rectangle(Point.Empty, TextRenderer.MeasureText(text, police))
         End Function
         Public Sub PreloadCharacters(ByVal first As Integer, ByVal last As Integer)
         End Sub
