@@ -190,12 +190,18 @@ Public Class Vue3D
         Try
             Ouvrir()
             Dim noeuds = UI(Function() Forms.Données_définition.Tableau_noeud), barres = UI(Function() Forms.Données_définition.Tableau_barre)
-            UI(Sub() G.TabControl_Menu.SelectedIndex = 1)    ' Edition, plane mode: node numbers shown
+            UI(Sub()
+                   G.Button3.PerformClick()                 ' Dr: label 3 over label 2, 3 nearer
+                   G.TabControl_Menu.SelectedIndex = 1      ' Edition, plane mode: node numbers shown
+               End Sub)
             Trames()
             ' Pivot on node 3 (Ctrl + click on its label), then a node added on the plane at Z 3000.
             Ctrl_clic(Etiquette("3"))
             Assert.Equal(3, UI(Function() Etiquette_Noeud_Selectionne))
-            UI(Sub() G.Button7.PerformClick())
+            UI(Sub()
+                   G.TabControl_Menu.SelectedIndex = 0 : G.Button6.PerformClick()
+                   G.TabControl_Menu.SelectedIndex = 1 : G.Button7.PerformClick()
+               End Sub)
             UI(Sub()
                    G.TabControl_Edition.SelectedIndex = 1 : G.CheckBox_Ajouter_Noeud.Checked = True
                End Sub)
