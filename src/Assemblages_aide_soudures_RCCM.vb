@@ -1,2 +1,8 @@
-' Bare declaration: the issue that names this form fills it.
-Public Class Assemblages_aide_soudures_RCCM : Inherits Form : End Class
+Public Class Assemblages_aide_soudures_RCCM
+
+    Private Sub Assemblages_aide_soudures_RCCM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        Me.CenterToScreen()
+
+    End Sub
+End Class
