@@ -44,7 +44,7 @@ Friend Module Programme
                 Dim champ = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Messages.Add(If(champ Is Nothing, f.Text, CStr(champ.GetValue(f))))
                 f.DialogResult = If(Réponses.Count > 0, Réponses.Dequeue, DialogResult.OK)
-            ElseIf f.Modal AndAlso f.Visible AndAlso Dialogues.Count > 0 Then
+            ElseIf f.Modal AndAlso f.Visible AndAlso f.Name <> "Accueil" AndAlso Dialogues.Count > 0 Then
                 Dialogues.Dequeue()(f)
             End If
         Next
