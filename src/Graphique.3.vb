@@ -175,8 +175,12 @@ Partial Public Class Graphique
         'les grilles ont changé : relecture des noeuds et barres
         If changement_donnees_graphique Then
             changement_donnees_graphique = False
-            noeuds_récupération(Données_définition.Tableau_noeud)
-            barres_récupération(Données_définition.Tableau_barre)
+            ' Une ligne en cours de saisie (appui encore vide) attend la modification suivante.
+            Try
+                noeuds_récupération(Données_définition.Tableau_noeud)
+                barres_récupération(Données_définition.Tableau_barre)
+            Catch ex As NullReferenceException
+            End Try
             changement_rendu_graphique = True
         End If
         'projection orthogonale : Camera_Zoom = unités par pixel

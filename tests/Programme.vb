@@ -76,6 +76,7 @@ Friend Module Programme
         For Each r In réponses_données : Réponses.Enqueue(r) : Next
         UI(action)
         Réponses.Clear()
+        Dialogues.Clear()
         Return New List(Of String)(Messages)
     End Function
 End Module
