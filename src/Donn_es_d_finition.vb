@@ -4,6 +4,8 @@ Imports System.Text
 Imports Microsoft.DirectX
 
 Public Class Données_définition
+    ' Status of the last bar added from the 3D view (Structures3D.Ajout_Barre).
+    Public CodeStatus As Integer
     ''' <summary>
     ''' One point of a bar being split: its node number and coordinates.
     ''' </summary>
