@@ -48,4 +48,57 @@ Public Class Vérifications
                Assert.Empty(Erreurs)
            End Sub)
     End Sub
+    ' A CODETI f1 file: a 1 m HEA 200 column in S235 along Z, fixed at node 1, pulled up by FZ = 10000 N at node 2.
+    Shared Function Poteau() As String
+        Dim n = {"", "False", "0", "", "", "0", "0", "0", "0", "0", "0", "", "", "", "0", "False"}, s = {"", "0", "", "", "0", "0", "0", "0", "0", "0", "0", "0", ""}
+        Dim l As New List(Of String) From {"VERSION", "8.2.0", "CODE", "CODETI", "f1", "ELU", "NOEUDS", "2", "1", "0", "0", "0", "Encastrement"}
+        l.AddRange(n) : l.AddRange({"2", "0", "0", "1000", "Libre"}) : l.AddRange(n)
+        l.AddRange({"BARRES", "1", "1", "1", "2", "HEA 200", "Enc-Enc", "S235", "0", "2", "2000"}) : l.AddRange(s) : l.AddRange(s)
+        l.AddRange({"CHARGEMENTS", "1", "1", "P", "Nodal", "2", "0", "0", "10000", "0", "0", "0", "normal", "COMBINAISONS", "0", "0"})
+        Return String.Join(vbCrLf, l) & vbCrLf
+    End Function
+
+    ' Ancrage from the node grid's Platine button on node 1: normal Z, tension, anchors 300 mm apart, plate 200 x 200 x 20.
+    Shared Sub Platine(chevilles As String)
+        Fichiers.Clic(F.Données_définition.Tableau_noeud, 5, 0)
+        Dim a = F.Ancrage
+        Assert.True(a.Visible And a.type_chevilles.Visible)
+        a.normale_platine.SelectedItem = "Z" : a.CheckBox1_traction.Checked = True
+        a.val_nombre_chevilles.SelectedItem = chevilles : a.val_axe_chevilles.SelectedItem = "X" : a.val_axe_bord.SelectedItem = "Aucun"
+        a.val_l.Text = "200" : a.val_h.Text = "200" : a.val_a.Text = "300" : a.val_b.Text = "300" : a.val_ep.Text = "20"
+        a.type_chevilles.SelectedIndex = 0 : a.beton_fissure.SelectedIndex = 0 : a.beton_durete.SelectedIndex = 0 : a.beton_profondeur.Text = "200"
+        a.validation.PerformClick()
+    End Sub
+
+    ' Réactions, node 1, case 1: lever arm, diffusion length, plate stress, ratio.
+    Shared Function Platine_resultats() As Double()
+        Return UI(Function()
+                      F.Accueil.Réactions.PerformClick()
+                      Dim g = F.Résultats_Réactions.Tableau_résultats_réactions
+                      Dim v = Enumerable.Range(10, 4).Select(Function(c) CDbl(g(c, 0).Value)).ToArray
+                      F.Résultats_Réactions.Close()
+                      Return v
+                  End Function)
+    End Function
+
+    <Fact>
+    Sub Platine_sous_CODETI_donne_bras_de_levier_diffusion_contrainte_et_ratio()
+        Try
+            Calcul.Ouvrir(Poteau())
+            ' 2 anchors: T = 10000/2, m = (300 - 190)/2 = 55, l = min(2m, 200) = 110, σ = 6·T·m/(l·e²), f1 = min(235/1.5, 360/2.4) = 150.
+            UI(Sub() Platine("2"))
+            Assert.StartsWith("Le calcul a été effectué en", Calcul.Calculer().Single)
+            Assert.Equal({55, 110, 37.5, 0.25}, Platine_resultats())
+            ' 4 anchors: T = 10000/4, l = min(110, 200·2/4) = 100.
+            UI(Sub() Platine("4"))
+            Calcul.Calculer()
+            Assert.Equal({55, 100, 20.625, 0.1375}, Platine_resultats())
+            ' A plate on a Libre node is refused.
+            Assert.Equal({"Vous ne pouvez définir une platine que pour les rotules ou encastrements."}, MessagesDe(Sub() Fichiers.Clic(F.Données_définition.Tableau_noeud, 5, 1)))
+            Assert.False(UI(Function() F.m_Ancrage IsNot Nothing AndAlso F.Ancrage.Visible))
+        Finally
+            UI(Sub() Choisir_code("aucun"))
+            Calcul.Fermer()
+        End Try
+    End Sub
 End Class
