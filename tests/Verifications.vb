@@ -101,4 +101,61 @@ Public Class Vérifications
             Calcul.Fermer()
         End Try
     End Sub
+    ' Opens a help picture of Assemblages and closes the window it shows.
+    Shared Sub Aide(bouton As PictureBox, fenetre As Func(Of Form))
+        Assert.True(bouton.Visible)
+        Cliquer(bouton)
+        Assert.True(fenetre().Visible)
+        fenetre().Close()
+    End Sub
+
+    <Fact>
+    Sub Assemblages_boulons_et_soudures_calcules_dans_Efforts_et_aides()
+        Try
+            Calcul.Ouvrir(Poteau())
+            ' Node 1: 4 bolts M16 (CODETI 157 mm²), normal Z, 100 x 100; node 2: 2 welds along X, b = 100, throat 5.
+            Dim m = MessagesDe(Sub()
+                                   Fichiers.Clic(F.Données_définition.Tableau_barre, 7, 0)
+                                   Dim a = F.Assemblages
+                                   a.noeud.SelectedIndex = 0 : a.type_assemblages.SelectedItem = "Boulons" : a.nombre.SelectedItem = "4" : a.normale.SelectedItem = "Z"
+                                   a.val_a.Text = "100" : a.val_b.Text = "100" : a.diametre_boulons.SelectedItem = "M16"
+                                   a.val_contrainte_adm_traction.Text = "100" : a.val_contrainte_adm_cisaillement.Text = "100"
+                                   a.validation.PerformClick()
+                                   Aide(a.aide_boulons_CODETI, Function() F.Assemblages_aide_boulons_CODETI)
+                                   a.noeud.SelectedIndex = 1 : a.type_assemblages.SelectedItem = "Soudures" : a.nombre.SelectedItem = "2" : a.normale.SelectedItem = "Z"
+                                   a.orientation.SelectedItem = "X" : a.val_a.Text = "100" : a.val_b.Text = "100" : a.val_apotheme.Text = "5"
+                                   a.validation.PerformClick()
+                                   Aide(a.aide_soudure_CODETI, Function() F.Assemblages_aide_soudures_CODETI)
+                                   a.Bouton_fermer.PerformClick()
+                               End Sub)
+            Assert.Equal({"Assemblage défini pour la barre et le noeud sélectionnés."}, m.Distinct)
+            Calcul.Calculer()
+            UI(Sub()
+                   F.Accueil.Efforts.PerformClick()
+                   Dim g = F.Résultats_efforts.Tableau_résultats_efforts
+                   ' Bolts: T = 10000/4 each, ratio 1.25·T/157/100, combined √(T²)/157/100.
+                   Calcul.Proche(2500, CDbl(g(19, 0).Value))
+                   Calcul.Proche(1.25 * 2500 / 157 / 100, CDbl(g(21, 0).Value))
+                   Calcul.Proche(2500 / 157 / 100, CDbl(g(23, 0).Value))
+                   ' Welds: σ⊥ = 10000/2/5/100/√2, β = 0.7 for S235, σ = β·√(σ⊥² + 3σ⊥²), allowable f = 150.
+                   Dim s = 10000 / 2 / 5 / 100 / Math.Sqrt(2)
+                   Calcul.Proche(s, CDbl(g(12, 1).Value))
+                   Calcul.Proche(0.7 * 2 * s, CDbl(g(15, 1).Value))
+                   Calcul.Proche(0.7 * 2 * s / 150, CDbl(g(17, 1).Value))
+                   F.Résultats_efforts.Close()
+                   ' The RCC-M helps, shown under RCC-M.
+                   Choisir_code("RCC-M")
+                   Fichiers.Clic(F.Données_définition.Tableau_barre, 7, 0)
+                   Dim a = F.Assemblages
+                   a.noeud.SelectedIndex = 0
+                   Aide(a.aide_boulons_RCCM, Function() F.Assemblages_aide_boulons_RCCM)
+                   a.noeud.SelectedIndex = 1
+                   Aide(a.aide_soudure_RCCM, Function() F.Assemblages_aide_soudures_RCCM)
+                   a.Bouton_fermer.PerformClick()
+               End Sub)
+        Finally
+            UI(Sub() Choisir_code("aucun"))
+            Calcul.Fermer()
+        End Try
+    End Sub
 End Class
