@@ -1302,6 +1302,9 @@ Public Class Données_définition
         ' reset before the grids are read.
         Lancement_calculs.Enabled = False
 
+        ' Read once before the reset, as qualif does, so that the plate and connection details
+        ' entered since the last read are the ones saved and read back below.
+        noeuds_récupération(Tableau_noeud) : barres_récupération(Tableau_barre)
         remise_a_zero_variables()
 
         Accueil.ProgressBar_Calcul.Visible = True

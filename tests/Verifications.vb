@@ -48,15 +48,17 @@ Public Class Vérifications
                Assert.Empty(Erreurs)
            End Sub)
     End Sub
-    ' A CODETI f1 file: a 1 m HEA 200 column in S235 along Z, fixed at node 1, pulled up by FZ = 10000 N at node 2.
-    Shared Function Poteau() As String
+    ' Opens a CODETI f1 file (its own name: runs of other worktrees share the temporary folder): a 1 m HEA 200 column in S235 along Z, fixed at node 1, pulled up by FZ = 10000 N at node 2.
+    Shared Sub Poteau()
         Dim n = {"", "False", "0", "", "", "0", "0", "0", "0", "0", "0", "", "", "", "0", "False"}, s = {"", "0", "", "", "0", "0", "0", "0", "0", "0", "0", "0", ""}
         Dim l As New List(Of String) From {"VERSION", "8.2.0", "CODE", "CODETI", "f1", "ELU", "NOEUDS", "2", "1", "0", "0", "0", "Encastrement"}
         l.AddRange(n) : l.AddRange({"2", "0", "0", "1000", "Libre"}) : l.AddRange(n)
         l.AddRange({"BARRES", "1", "1", "1", "2", "HEA 200", "Enc-Enc", "S235", "0", "2", "2000"}) : l.AddRange(s) : l.AddRange(s)
         l.AddRange({"CHARGEMENTS", "1", "1", "P", "Nodal", "2", "0", "0", "10000", "0", "0", "0", "normal", "COMBINAISONS", "0", "0"})
-        Return String.Join(vbCrLf, l) & vbCrLf
-    End Function
+        Dim f = IO.Path.Combine(IO.Path.GetTempPath, "garsavik_i7_" & Process.GetCurrentProcess.Id & ".flm")
+        IO.File.WriteAllText(f, String.Join(vbCrLf, l) & vbCrLf)
+        Fichiers.Ouvrir(f)
+    End Sub
 
     ' Ancrage from the node grid's Platine button on node 1: normal Z, tension, anchors 300 mm apart, plate 200 x 200 x 20.
     Shared Sub Platine(chevilles As String)
@@ -68,6 +70,7 @@ Public Class Vérifications
         a.val_l.Text = "200" : a.val_h.Text = "200" : a.val_a.Text = "300" : a.val_b.Text = "300" : a.val_ep.Text = "20"
         a.type_chevilles.SelectedIndex = 0 : a.beton_fissure.SelectedIndex = 0 : a.beton_durete.SelectedIndex = 0 : a.beton_profondeur.Text = "200"
         a.validation.PerformClick()
+        Assert.Equal(CInt(chevilles), données_noeuds(1).nombre_chevilles)
     End Sub
 
     ' Réactions, node 1, case 1: lever arm, diffusion length, plate stress, ratio.
@@ -84,7 +87,7 @@ Public Class Vérifications
     <Fact>
     Sub Platine_sous_CODETI_donne_bras_de_levier_diffusion_contrainte_et_ratio()
         Try
-            Calcul.Ouvrir(Poteau())
+            Poteau()
             ' 2 anchors: T = 10000/2, m = (300 - 190)/2 = 55, l = min(2m, 200) = 110, σ = 6·T·m/(l·e²), f1 = min(235/1.5, 360/2.4) = 150.
             UI(Sub() Platine("2"))
             Assert.StartsWith("Le calcul a été effectué en", Calcul.Calculer().Single)
@@ -112,7 +115,7 @@ Public Class Vérifications
     <Fact>
     Sub Assemblages_boulons_et_soudures_calcules_dans_Efforts_et_aides()
         Try
-            Calcul.Ouvrir(Poteau())
+            Poteau()
             ' Node 1: 4 bolts M16 (CODETI 157 mm²), normal Z, 100 x 100; node 2: 2 welds along X, b = 100, throat 5.
             Dim m = MessagesDe(Sub()
                                    Fichiers.Clic(F.Données_définition.Tableau_barre, 7, 0)
@@ -153,6 +156,37 @@ Public Class Vérifications
                    Aide(a.aide_soudure_RCCM, Function() F.Assemblages_aide_soudures_RCCM)
                    a.Bouton_fermer.PerformClick()
                End Sub)
+        Finally
+            UI(Sub() Choisir_code("aucun"))
+            Calcul.Fermer()
+        End Try
+    End Sub
+    ' Contraintes: column headers and the first row's values.
+    Shared Function Contraintes() As Tuple(Of String(), Double())
+        Return UI(Function()
+                      F.Accueil.Contraintes.PerformClick()
+                      Dim g = F.Résultats_Contraintes.Tableau_résultats_contraintes
+                      Dim r = Tuple.Create(g.Columns.Cast(Of DataGridViewColumn).Skip(12).Select(Function(c) c.HeaderText).ToArray, Enumerable.Range(12, g.ColumnCount - 12).Select(Function(c) CDbl(g(c, 0).Value)).ToArray)
+                      F.Résultats_Contraintes.Close()
+                      Return r
+                  End Function)
+    End Function
+
+    <Fact>
+    Sub Ratios_du_code_dans_Contraintes_apres_un_calcul_sous_CODETI()
+        Try
+            Poteau()
+            Calcul.Calculer()
+            ' Pure tension N/A = 10000/5383 on HEA 200: combined ratio (|σN| + |σMy| + |σMz|)/f, no bending, max of all.
+            Dim c = Contraintes()
+            Assert.Equal({"Ratio axial", "Ratio flexion", "Ratio cisai.", "Ratio combiné", "Ratio max"}, c.Item1)
+            Calcul.Proche(10000 / 5383 / 150, c.Item2(3))
+            Assert.Equal(0, c.Item2(1))
+            Assert.Equal(c.Item2.Take(4).Max, c.Item2(4))
+            ' Without a code the next calculation gives no ratio columns.
+            UI(Sub() Choisir_code("aucun"))
+            Calcul.Calculer()
+            Assert.Empty(Contraintes().Item1)
         Finally
             UI(Sub() Choisir_code("aucun"))
             Calcul.Fermer()
