@@ -63,9 +63,6 @@ Namespace Global.Microsoft.DirectX
             Dim p As New Vector3(2 * (v.X - vp.X) / vp.Width - 1, 1 - 2 * (v.Y - vp.Y) / vp.Height, (v.Z - vp.MinZ) / (vp.MaxZ - vp.MinZ))
             Return TransformCoordinate(p, Matrix.Invert(Matrix.Multiply(Matrix.Multiply(world, view), proj)))
         End Function
-        Public Sub Project(ByVal viewport As Object, ByVal proj As Matrix, ByVal view As Matrix, ByVal world As Matrix)
-            Prend(Project(Me, viewport, proj, view, world))
-        End Sub
         Public Sub Unproject(ByVal viewport As Object, ByVal proj As Matrix, ByVal view As Matrix, ByVal world As Matrix)
             Prend(Unproject(Me, viewport, proj, view, world))
         End Sub
@@ -107,9 +104,6 @@ Namespace Global.Microsoft.DirectX
             Next
             Return FromCells(r)
         End Function
-        Public Shared Operator *(ByVal a As Matrix, ByVal b As Matrix) As Matrix
-            Return Multiply(a, b)
-        End Operator
         ' Gauss-Jordan with partial pivoting; a singular matrix is returned unchanged.
         Public Shared Function Invert(ByVal m As Matrix) As Matrix
             Dim a As Double(,) = m.Cells(), r As Double(,) = Identity.Cells()
@@ -153,10 +147,6 @@ Namespace Global.Microsoft.DirectX
             Dim c As Double = Math.Cos(angle), s As Double = Math.Sin(angle)
             Return Mk(c, 0, -s, 0, 0, 1, 0, 0, s, 0, c, 0, 0, 0, 0, 1)
         End Function
-        Public Shared Function RotationZ(ByVal angle As Single) As Matrix
-            Dim c As Double = Math.Cos(angle), s As Double = Math.Sin(angle)
-            Return Mk(c, s, 0, 0, -s, c, 0, 0, 0, 0, 1, 0, 0, 0, 0, 1)
-        End Function
         Public Shared Function RotationAxis(ByVal axis As Vector3, ByVal angle As Single) As Matrix
             Dim n As Vector3 = Vector3.Normalize(axis), c As Double = Math.Cos(angle), s As Double = Math.Sin(angle), t As Double = 1 - c
             Return Mk(t * n.X * n.X + c, t * n.X * n.Y + s * n.Z, t * n.X * n.Z - s * n.Y, 0,
@@ -169,9 +159,6 @@ Namespace Global.Microsoft.DirectX
         Public Shared Function Translation(ByVal v As Vector3) As Matrix
             Return Translation(v.X, v.Y, v.Z)
         End Function
-        Public Shared Function Scaling(ByVal x As Single, ByVal y As Single, ByVal z As Single) As Matrix
-            Return Mk(x, 0, 0, 0, 0, y, 0, 0, 0, 0, z, 0, 0, 0, 0, 1)
-        End Function
         Public Shared Function LookAtLH(ByVal eye As Vector3, ByVal target As Vector3, ByVal up As Vector3) As Matrix
             Dim za As Vector3 = Vector3.Normalize(target - eye)
             Dim xa As Vector3 = Vector3.Normalize(Vector3.Cross(up, za))
@@ -181,10 +168,6 @@ Namespace Global.Microsoft.DirectX
         End Function
         Public Shared Function OrthoLH(ByVal w As Single, ByVal h As Single, ByVal zn As Single, ByVal zf As Single) As Matrix
             Return Mk(2 / w, 0, 0, 0, 0, 2 / h, 0, 0, 0, 0, 1 / (zf - zn), 0, 0, 0, zn / (zn - zf), 1)
-        End Function
-        Public Shared Function PerspectiveFovLH(ByVal fovY As Single, ByVal aspect As Single, ByVal zn As Single, ByVal zf As Single) As Matrix
-            Dim ys As Double = 1 / Math.Tan(fovY / 2)
-            Return Mk(ys / aspect, 0, 0, 0, 0, ys, 0, 0, 0, 0, zf / (zf - zn), 1, 0, 0, -zn * zf / (zf - zn), 0)
         End Function
     End Structure
 
@@ -354,9 +337,6 @@ Namespace Global.Microsoft.DirectX.Direct3D
         End Function
         Public Sub Clear(ByVal flags As ClearFlags, ByVal color As System.Drawing.Color, ByVal z As Single, ByVal stencil As Integer)
             If (flags And ClearFlags.Target) <> 0 Then fond = color
-        End Sub
-        Public Sub Clear(ByVal flags As ClearFlags, ByVal color As Integer, ByVal z As Single, ByVal stencil As Integer)
-            Clear(flags, System.Drawing.Color.FromArgb(color), z, stencil)
         End Sub
         Public Function GetBackBuffer(ByVal swapChain As Integer, ByVal index As Integer, ByVal type As BackBufferType) As Surface
             Return New Surface(Viewport.Width, Viewport.Height, fond)
