@@ -848,7 +848,10 @@ Public Class Données_définition
 
         If TextBox1.Text <> "" Then nombre_de_noeuds_internes = TextBox1.Text
         ' Below 2 segments there is nothing to split: the bars are left as they are.
-        If nombre_de_noeuds_internes < 2 Then encours_maillage = False : Exit Sub
+        If nombre_de_noeuds_internes < 2 Then
+            encours_maillage = False
+            Exit Sub
+        End If
 
         Dim nom_machine_t As Integer
 
@@ -1301,12 +1304,13 @@ Public Class Données_définition
         Graphique.Arreter_Boucle()
 
         ' Disabled while computing so that a second click cannot start another run. Globals are
-        ' reset before the grids are read.
+        ' reset after a first read of the grids, which are then read again.
         Lancement_calculs.Enabled = False
 
         ' Read once before the reset, as qualif does, so that the plate and connection details
         ' entered since the last read are the ones saved and read back below.
-        noeuds_récupération(Tableau_noeud) : barres_récupération(Tableau_barre)
+        noeuds_récupération(Tableau_noeud)
+        barres_récupération(Tableau_barre)
         remise_a_zero_variables()
 
         Accueil.ProgressBar_Calcul.Visible = True

@@ -62,8 +62,7 @@ Partial Public Class Graphique
     Friend WithEvents Bouton_jumelle As System.Windows.Forms.Button
 
     ''' <summary>
-    ''' Declared without an instance, so it is Nothing until assigned; SyncLock on Nothing throws,
-    ''' so it must be created before any locking code runs.
+    ''' Created where declared, so SyncLock never runs on Nothing (which would throw).
     ''' </summary>
     Private myLock As New Object
 
@@ -104,7 +103,7 @@ Partial Public Class Graphique
 
     Private affichage_numero_noeuds As Boolean 'affichage des noeuds tous ensemble
     Private affichage_numero_barres As Boolean 'affichage des barres tous ensemble
-    Private affichage_3D As Boolean = True
+    Private affichage_3D As Boolean = True 'the 3D view (Dessin_Modele) starts with solid bars, the only ones picking can hit; Bouton_3D toggles
     Private affichage_repere_local As Boolean
     Private affichage_assemblages As Boolean
     Private affichage_relachements As Boolean

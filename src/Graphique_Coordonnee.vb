@@ -28,10 +28,6 @@ Public Class Graphique_Coordonnee
         Check_Numerique(e.KeyChar)
     End Sub
 
-    ''' <summary>
-    ''' Only letters are dropped; digits, signs, separators and spaces still pass, so the text may
-    ''' not parse as a number. Because myChar is ByRef, VB copies the new value back into e.KeyChar.
-    ''' </summary>
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Vecteur_Destination = New Microsoft.DirectX.Vector3(CSng(Val(TextBox_Coord_X.Text)), CSng(Val(TextBox_Coord_Y.Text)), CSng(Val(TextBox_Coord_Z.Text)))
         Validé = 1
@@ -44,6 +40,10 @@ Public Class Graphique_Coordonnee
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' Only letters are dropped; digits, signs, separators and spaces still pass, so the text may
+    ''' not parse as a number. Because myChar is ByRef, VB copies the new value back into e.KeyChar.
+    ''' </summary>
     Private Sub Check_Numerique(ByRef myChar As Char)
         If Char.IsLetter(myChar) Then
             myChar = Nothing
