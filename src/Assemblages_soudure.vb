@@ -47,8 +47,12 @@ Public Class Assemblages_soudure
             ' Local axes of the weld (repere_cordon): X normal to the joint plane, the two welds of
             ' length a along Y, b apart along Z; four welds make an a x b rectangle. Moments are
             ' given in N.m and the formulas take N.mm. As in the calculation, magnitudes are used.
-            Dim N = Math.Abs(CDbl(val_N.Text)), Vy = Math.Abs(CDbl(val_Vy.Text)), Vz = Math.Abs(CDbl(val_Vz.Text))
-            Dim Mt = Math.Abs(CDbl(val_Mx.Text)) * 1000, Mfy = Math.Abs(CDbl(val_My.Text)) * 1000, Mfz = Math.Abs(CDbl(val_Mz.Text)) * 1000
+            Dim N As Double = Math.Abs(CDbl(val_N.Text))
+            Dim Vy As Double = Math.Abs(CDbl(val_Vy.Text))
+            Dim Vz As Double = Math.Abs(CDbl(val_Vz.Text))
+            Dim Mt As Double = Math.Abs(CDbl(val_Mx.Text)) * 1000
+            Dim Mfy As Double = Math.Abs(CDbl(val_My.Text)) * 1000
+            Dim Mfz As Double = Math.Abs(CDbl(val_Mz.Text)) * 1000
             r.Type = "Soudures"
             r.normale = "X"
             r.orientation = "Y"
@@ -56,7 +60,7 @@ Public Class Assemblages_soudure
             r.a = CDbl(val_a.Text)
             r.apotheme = CDbl(val_apotheme.Text)
             r.contrainte_adm_soudure = CDbl(val_contrainte_adm.Text)
-            Dim limite = CDbl(val_limite.Text)
+            Dim limite As Double = CDbl(val_limite.Text)
             If disposition.SelectedIndex < 2 Then
                 r.nombre = 2 * (disposition.SelectedIndex + 1)
                 r.b = CDbl(val_b.Text)
@@ -66,9 +70,13 @@ Public Class Assemblages_soudure
                 ' modulus pi.D².a/2. Its normal stress and its shear along the weld go in as My and
                 ' Mx of a two-weld joint with a = b = throat = 1, whose formulas give sigma perp =
                 ' tau perp = sigma / Sqrt(2), tau para and the equivalent stress.
-                Dim A = Math.PI * r.a * r.apotheme, W = Math.PI * r.a ^ 2 * r.apotheme / 4
-                Dim sigma = N / A + Math.Sqrt(Mfy ^ 2 + Mfz ^ 2) / W, tau = Math.Sqrt(Vy ^ 2 + Vz ^ 2) / A + Mt / W / 2
-                r.a = 1 : r.b = 1 : r.apotheme = 1
+                Dim A As Double = Math.PI * r.a * r.apotheme
+                Dim W As Double = Math.PI * r.a ^ 2 * r.apotheme / 4
+                Dim sigma As Double = N / A + Math.Sqrt(Mfy ^ 2 + Mfz ^ 2) / W
+                Dim tau As Double = Math.Sqrt(Vy ^ 2 + Vz ^ 2) / A + Mt / W / 2
+                r.a = 1
+                r.b = 1
+                r.apotheme = 1
                 calcul_assemblage_seul(r, limite, 0, 0, 0, tau, sigma, 0)
             End If
             resultats.Text = "σ perp = " & Format(r.sigma_perp, "0.00") & " MPa" & vbLf & "τ perp = " & Format(r.to_perp, "0.00") & " MPa" & vbLf & _

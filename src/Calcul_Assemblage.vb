@@ -12,12 +12,15 @@ Module Calcul_Assemblage
     ''' that stands in for the open one, which is put back afterwards.
     ''' </summary>
     Public Sub calcul_assemblage_seul(ByRef r As structure_resultats_efforts, ByVal ELASTIQUE As Double, ByVal FX As Double, ByVal FY As Double, ByVal Fz As Double, ByVal MX As Double, ByVal MY As Double, ByVal Mz As Double)
-        Dim efforts = resultats_efforts, barres = données_barres
+        Dim efforts As structure_resultats_efforts(,,) = resultats_efforts
+        Dim barres As structure_barres() = données_barres
         ReDim resultats_efforts(0, 0, 0), données_barres(0)
-        resultats_efforts(0, 0, 0) = r : données_barres(0).ELASTIQUE = ELASTIQUE
+        resultats_efforts(0, 0, 0) = r
+        données_barres(0).ELASTIQUE = ELASTIQUE
         If r.Type = "Boulons" Then calcul_boulons(0, 0, 0, FX, FY, Fz, MX, MY, Mz) Else calcul_soudures(0, 0, 0, FX, FY, Fz, MX, MY, Mz)
         r = resultats_efforts(0, 0, 0)
-        resultats_efforts = efforts : données_barres = barres
+        resultats_efforts = efforts
+        données_barres = barres
     End Sub
 
     ''' <summary>

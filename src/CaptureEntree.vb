@@ -24,11 +24,19 @@ Public Class CaptureEntree
     End Sub
 
     Public Sub Acquisition()
-        Souris_X = dx : Souris_Y = dy : Souris_Z = dz : dx = 0 : dy = 0 : dz = 0
+        Souris_X = dx
+        Souris_Y = dy
+        Souris_Z = dz
+        dx = 0
+        dy = 0
+        dz = 0
         For i As Integer = 0 To 2
-            Bouton_Appuye(i) = appuis(i) : appuis(i) = False
+            Bouton_Appuye(i) = appuis(i)
+            appuis(i) = False
         Next
-        appuyees.Clear() : appuyees.AddRange(enfoncees) : enfoncees.Clear()
+        appuyees.Clear()
+        appuyees.AddRange(enfoncees)
+        enfoncees.Clear()
     End Sub
 
     'touche tenue (Ctrl et Maj aussi d'après l'état du clavier, quel que soit le focus)
@@ -46,7 +54,10 @@ Public Class CaptureEntree
     End Function
 
     Private Sub Touche_Bas(ByVal sender As Object, ByVal e As KeyEventArgs)
-        If Not touches.Contains(e.KeyCode) Then touches.Add(e.KeyCode) : enfoncees.Add(e.KeyCode)
+        If Not touches.Contains(e.KeyCode) Then
+            touches.Add(e.KeyCode)
+            enfoncees.Add(e.KeyCode)
+        End If
     End Sub
     Private Sub Touche_Haut(ByVal sender As Object, ByVal e As KeyEventArgs)
         touches.Remove(e.KeyCode)
@@ -54,14 +65,19 @@ Public Class CaptureEntree
     Private Sub Souris_Bas(ByVal sender As Object, ByVal e As MouseEventArgs)
         Dim i As Integer = Array.IndexOf({MouseButtons.Left, MouseButtons.Middle, MouseButtons.Right}, e.Button)
         derniere = e.Location
-        If i >= 0 Then Bouton(i) = True : appuis(i) = True
+        If i >= 0 Then
+            Bouton(i) = True
+            appuis(i) = True
+        End If
     End Sub
     Private Sub Souris_Haut(ByVal sender As Object, ByVal e As MouseEventArgs)
         Dim i As Integer = Array.IndexOf({MouseButtons.Left, MouseButtons.Middle, MouseButtons.Right}, e.Button)
         If i >= 0 Then Bouton(i) = False
     End Sub
     Private Sub Souris_Deplace(ByVal sender As Object, ByVal e As MouseEventArgs)
-        dx += e.X - derniere.X : dy += e.Y - derniere.Y : derniere = e.Location
+        dx += e.X - derniere.X
+        dy += e.Y - derniere.Y
+        derniere = e.Location
     End Sub
     Private Sub Souris_Molette(ByVal sender As Object, ByVal e As MouseEventArgs)
         dz += e.Delta

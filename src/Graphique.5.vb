@@ -379,7 +379,10 @@ Partial Public Class Graphique
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         ' The pivot goes to the node selected in plane mode (model axes, as Defini_Plan reads it).
-        If Variables.Etiquette_Noeud_Selectionne = -1 Then MsgBox("Selectionner un noeud.") : Exit Sub
+        If Variables.Etiquette_Noeud_Selectionne = -1 Then
+            MsgBox("Selectionner un noeud.")
+            Exit Sub
+        End If
         Dim noeud As structure_noeuds = Solveur.récupération_info_noeuds(Variables.Etiquette_Noeud_Selectionne)
         Plan_Position = New Vector3(CSng(noeud.CoordX), CSng(noeud.CoordY), CSng(noeud.CoordZ))
         Plan_Hauteur = 0

@@ -22,8 +22,8 @@ Public Class Pannes_acier
         Dim reader As OleDbDataReader
         Dim IY, IZ, WFY, WFZ, WY, WZ, YOUNG, ELASTIQUE As Double
         Try
-            Dim L = CDbl(portee.Text) * 1000
-            Dim q = Pannes_bois.combinaisons(CDbl(entraxe.Text), CDbl(pente.Text), pose.SelectedIndex = 0, CDbl(val_G.Text), CDbl(val_S.Text), CDbl(val_W.Text), CDbl(psi0_S.Text), CDbl(psi0_W.Text), 0)
+            Dim L As Double = CDbl(portee.Text) * 1000
+            Dim q As Double(,) = Pannes_bois.combinaisons(CDbl(entraxe.Text), CDbl(pente.Text), pose.SelectedIndex = 0, CDbl(val_G.Text), CDbl(val_S.Text), CDbl(val_W.Text), CDbl(psi0_S.Text), CDbl(psi0_W.Text), 0)
             If profilé.SelectedIndex < 0 Or matériau.SelectedIndex < 0 Then
                 MsgBox("Profilé ou matériau non défini")
                 Exit Sub
@@ -54,13 +54,22 @@ Public Class Pannes_acier
 
             Dim ratio(2) As Double, texte(2) As String
             For k = 0 To 1
-                Dim sigma = q(k, 0) * L ^ 2 / 8 / WFY + q(k, 1) * L ^ 2 / 8 / WFZ
-                If sigma / ELASTIQUE >= ratio(0) Then ratio(0) = sigma / ELASTIQUE : texte(0) = "Flexion déviée : σ = My/Wel,y + Mz/Wel,z = " & Format(sigma, "0.00") & " MPa, fy = " & Format(ELASTIQUE, "0.0") & " MPa"
+                Dim sigma As Double = q(k, 0) * L ^ 2 / 8 / WFY + q(k, 1) * L ^ 2 / 8 / WFZ
+                If sigma / ELASTIQUE >= ratio(0) Then
+                    ratio(0) = sigma / ELASTIQUE
+                    texte(0) = "Flexion déviée : σ = My/Wel,y + Mz/Wel,z = " & Format(sigma, "0.00") & " MPa, fy = " & Format(ELASTIQUE, "0.0") & " MPa"
+                End If
                 ' The strong-axis shear goes to the web (WZ), the weak-axis one to the flanges (WY).
-                Dim tau = Math.Max(q(k, 0) * L / 2 / WZ, q(k, 1) * L / 2 / WY)
-                If tau * Math.Sqrt(3) / ELASTIQUE >= ratio(1) Then ratio(1) = tau * Math.Sqrt(3) / ELASTIQUE : texte(1) = "Cisaillement : τ = " & Format(tau, "0.00") & " MPa, fy/√3 = " & Format(ELASTIQUE / Math.Sqrt(3), "0.00") & " MPa"
-                Dim fleche = 5 * L ^ 4 / 384 / YOUNG * Math.Sqrt((q(k, 2) / IY) ^ 2 + (q(k, 3) / IZ) ^ 2)
-                If fleche / (L / 200) >= ratio(2) Then ratio(2) = fleche / (L / 200) : texte(2) = "Flèche : w = " & Format(fleche, "0.0") & " mm, L/200 = " & Format(L / 200, "0.0") & " mm"
+                Dim tau As Double = Math.Max(q(k, 0) * L / 2 / WZ, q(k, 1) * L / 2 / WY)
+                If tau * Math.Sqrt(3) / ELASTIQUE >= ratio(1) Then
+                    ratio(1) = tau * Math.Sqrt(3) / ELASTIQUE
+                    texte(1) = "Cisaillement : τ = " & Format(tau, "0.00") & " MPa, fy/√3 = " & Format(ELASTIQUE / Math.Sqrt(3), "0.00") & " MPa"
+                End If
+                Dim fleche As Double = 5 * L ^ 4 / 384 / YOUNG * Math.Sqrt((q(k, 2) / IY) ^ 2 + (q(k, 3) / IZ) ^ 2)
+                If fleche / (L / 200) >= ratio(2) Then
+                    ratio(2) = fleche / (L / 200)
+                    texte(2) = "Flèche : w = " & Format(fleche, "0.0") & " mm, L/200 = " & Format(L / 200, "0.0") & " mm"
+                End If
             Next
             resultats.Text = ""
             For i = 0 To 2

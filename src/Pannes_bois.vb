@@ -12,14 +12,15 @@ Public Class Pannes_bois
     ''' vertical load on its strong axis, a tilted one (perpendicular to the roof) the normal load.
     ''' </summary>
     Friend Shared Function combinaisons(ByVal entraxe As Double, ByVal pente As Double, ByVal aplomb As Boolean, ByVal G As Double, ByVal S As Double, ByVal W As Double, ByVal psi0_S As Double, ByVal psi0_W As Double, ByVal kdef As Double) As Double(,)
-        Dim c = Math.Cos(pente * Math.PI / 180), sn = Math.Sin(pente * Math.PI / 180)
+        Dim c As Double = Math.Cos(pente * Math.PI / 180)
+        Dim sn As Double = Math.Sin(pente * Math.PI / 180)
         Dim vertical() As Double = {G * entraxe, S * c * entraxe, 0}, normal() As Double = {0, 0, W * entraxe}
         Dim coefs(,) As Double = {{1.35, 1.5, 1.5 * psi0_W, 1 + kdef, 1, psi0_W}, {1.35, 1.5 * psi0_S, 1.5, 1 + kdef, psi0_S, 1}}
         Dim q(1, 3) As Double
         For k = 0 To 1
             For i = 0 To 2
-                Dim qz = If(aplomb, vertical(i) + normal(i) * c, vertical(i) * c + normal(i))
-                Dim qy = If(aplomb, normal(i) * sn, vertical(i) * sn)
+                Dim qz As Double = If(aplomb, vertical(i) + normal(i) * c, vertical(i) * c + normal(i))
+                Dim qy As Double = If(aplomb, normal(i) * sn, vertical(i) * sn)
                 q(k, 0) += coefs(k, i) * qz
                 q(k, 1) += coefs(k, i) * qy
                 q(k, 2) += coefs(k, 3 + i) * qz
@@ -46,19 +47,33 @@ Public Class Pannes_bois
     ''' </summary>
     Private Sub calculer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calculer.Click
         Try
-            Dim L = CDbl(portee.Text) * 1000, b = CDbl(val_b.Text), h = CDbl(val_h.Text), j = classe.SelectedIndex
-            Dim q = combinaisons(CDbl(entraxe.Text), CDbl(pente.Text), pose.SelectedIndex = 0, CDbl(val_G.Text), CDbl(val_S.Text), CDbl(val_W.Text), CDbl(psi0_S.Text), CDbl(psi0_W.Text), CDbl(kdef.Text))
-            Dim fm = CDbl(kmod.Text) * valeurs_classes(j, 0) / valeurs_classes(j, 3), fv = CDbl(kmod.Text) * valeurs_classes(j, 1) / valeurs_classes(j, 3)
-            Dim kcr_ = CDbl(kcr.Text)
+            Dim L As Double = CDbl(portee.Text) * 1000
+            Dim b As Double = CDbl(val_b.Text)
+            Dim h As Double = CDbl(val_h.Text)
+            Dim j As Integer = classe.SelectedIndex
+            Dim q As Double(,) = combinaisons(CDbl(entraxe.Text), CDbl(pente.Text), pose.SelectedIndex = 0, CDbl(val_G.Text), CDbl(val_S.Text), CDbl(val_W.Text), CDbl(psi0_S.Text), CDbl(psi0_W.Text), CDbl(kdef.Text))
+            Dim fm As Double = CDbl(kmod.Text) * valeurs_classes(j, 0) / valeurs_classes(j, 3)
+            Dim fv As Double = CDbl(kmod.Text) * valeurs_classes(j, 1) / valeurs_classes(j, 3)
+            Dim kcr_ As Double = CDbl(kcr.Text)
             Dim ratio(2) As Double, texte(2) As String
             For k = 0 To 1
-                Dim sigma_y = q(k, 0) * L ^ 2 / 8 / (b * h ^ 2 / 6), sigma_z = q(k, 1) * L ^ 2 / 8 / (h * b ^ 2 / 6)
-                Dim r = Math.Max(sigma_y / fm + 0.7 * sigma_z / fm, 0.7 * sigma_y / fm + sigma_z / fm)
-                If r >= ratio(0) Then ratio(0) = r : texte(0) = "Flexion déviée : σm,y,d = " & Format(sigma_y, "0.00") & " MPa, σm,z,d = " & Format(sigma_z, "0.00") & " MPa, fm,d = " & Format(fm, "0.00") & " MPa"
-                Dim tau = 1.5 * Math.Sqrt(q(k, 0) ^ 2 + q(k, 1) ^ 2) * L / 2 / (kcr_ * b * h)
-                If tau / fv >= ratio(1) Then ratio(1) = tau / fv : texte(1) = "Cisaillement : τd = " & Format(tau, "0.00") & " MPa, fv,d = " & Format(fv, "0.00") & " MPa"
-                Dim fleche = 5 * L ^ 4 / 384 / valeurs_classes(j, 2) * Math.Sqrt((q(k, 2) / (b * h ^ 3 / 12)) ^ 2 + (q(k, 3) / (h * b ^ 3 / 12)) ^ 2)
-                If fleche / (L / 200) >= ratio(2) Then ratio(2) = fleche / (L / 200) : texte(2) = "Flèche finale : w = " & Format(fleche, "0.0") & " mm, L/200 = " & Format(L / 200, "0.0") & " mm"
+                Dim sigma_y As Double = q(k, 0) * L ^ 2 / 8 / (b * h ^ 2 / 6)
+                Dim sigma_z As Double = q(k, 1) * L ^ 2 / 8 / (h * b ^ 2 / 6)
+                Dim r As Double = Math.Max(sigma_y / fm + 0.7 * sigma_z / fm, 0.7 * sigma_y / fm + sigma_z / fm)
+                If r >= ratio(0) Then
+                    ratio(0) = r
+                    texte(0) = "Flexion déviée : σm,y,d = " & Format(sigma_y, "0.00") & " MPa, σm,z,d = " & Format(sigma_z, "0.00") & " MPa, fm,d = " & Format(fm, "0.00") & " MPa"
+                End If
+                Dim tau As Double = 1.5 * Math.Sqrt(q(k, 0) ^ 2 + q(k, 1) ^ 2) * L / 2 / (kcr_ * b * h)
+                If tau / fv >= ratio(1) Then
+                    ratio(1) = tau / fv
+                    texte(1) = "Cisaillement : τd = " & Format(tau, "0.00") & " MPa, fv,d = " & Format(fv, "0.00") & " MPa"
+                End If
+                Dim fleche As Double = 5 * L ^ 4 / 384 / valeurs_classes(j, 2) * Math.Sqrt((q(k, 2) / (b * h ^ 3 / 12)) ^ 2 + (q(k, 3) / (h * b ^ 3 / 12)) ^ 2)
+                If fleche / (L / 200) >= ratio(2) Then
+                    ratio(2) = fleche / (L / 200)
+                    texte(2) = "Flèche finale : w = " & Format(fleche, "0.0") & " mm, L/200 = " & Format(L / 200, "0.0") & " mm"
+                End If
             Next
             resultats.Text = ""
             For i = 0 To 2

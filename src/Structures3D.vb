@@ -127,7 +127,9 @@ Partial Module Structures3D
             mRadius = CSng(System.Math.Sqrt((Max.X - Min.X) * (Max.X - Min.X) + (Max.Y - Min.Y) * (Max.Y - Min.Y) + (Max.Z - Min.Z) * (Max.Z - Min.Z)) / 2)
         End Sub
         Public Sub Clear()
-            Min = New Vector3 : Max = New Vector3 : mRadius = 0
+            Min = New Vector3
+            Max = New Vector3
+            mRadius = 0
         End Sub
     End Structure
     ''' <summary>
@@ -1966,7 +1968,9 @@ Partial Module Structures3D
         If Triangle_Array IsNot Nothing Then Triangle_Array.Clear()
         If Line_Array IsNot Nothing Then Line_Array.Clear()
         If Ecriture_Array IsNot Nothing Then Ecriture_Array.Clear()
-        Triangle_Array_Build = False : Line_Array_Build = False : Ecriture_Array_Build = False
+        Triangle_Array_Build = False
+        Line_Array_Build = False
+        Ecriture_Array_Build = False
     End Sub
 
     ''' <summary>
@@ -1982,8 +1986,10 @@ Partial Module Structures3D
     Private Sub Repere_Tube(ByVal a As Vector3, ByVal b As Vector3, ByVal rayon_a As Single, ByVal rayon_b As Single, ByVal code_couleur As Integer)
         Dim u As Vector3 = Vector3.Normalize(b - a), v1, v2 As Vector3
         For i As Integer = 0 To 8
-            calcul_repere_local(u.X, u.Y, u.Z, 40 * i * RAD) : v1 = New Vector3(vx, vy, vz)
-            calcul_repere_local(u.X, u.Y, u.Z, 40 * (i + 1) * RAD) : v2 = New Vector3(vx, vy, vz)
+            calcul_repere_local(u.X, u.Y, u.Z, 40 * i * RAD)
+            v1 = New Vector3(vx, vy, vz)
+            calcul_repere_local(u.X, u.Y, u.Z, 40 * (i + 1) * RAD)
+            v2 = New Vector3(vx, vy, vz)
             For Each p As Vector3 In New Vector3() {a + v1 * rayon_a, a + v2 * rayon_a, b + v1 * rayon_b, b + v1 * rayon_b, b + v2 * rayon_b, a + v2 * rayon_a}
                 Triangle_Repere.Add(New CustomVertex.PositionColored With {.Position = New Vector3(p.X, p.Z, p.Y), .Color = code_couleur})
             Next
