@@ -310,10 +310,14 @@ Partial Public Class Accueil
 
     Private Sub Accueil_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         '--------------------------------------------
-        ' Arrête tout avant de fermer le logiciel (une seule fois : Application.Exit ferme à nouveau cette fenêtre)
+        ' Arrête tout avant de fermer le logiciel (une seule fois : Application.Exit ferme à nouveau cette fenêtre,
+        ' après ses fenêtres filles, comme Quitter)
         '--------------------------------------------
         MyConnexion.Close()
-        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then
+            e.Cancel = True
+            Application.Exit()
+        End If
     End Sub
 
 

@@ -162,6 +162,7 @@ Public Class Catalogue_Chevilles
 
 
                 Catch exc As ArgumentException
+                    ObjetDataset.RejectChanges()
                     Dim Msg As String = "Opération avortée car les champs ne sont pas remplis correctement."
                     MsgBox(Msg)
                 End Try

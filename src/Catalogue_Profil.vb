@@ -308,6 +308,8 @@ Public Class Catalogue_Profilé
                     ' changes the sort order.
                     recharge_listbox()
                 Catch ex As ArgumentException
+                    ' The aborted change is dropped, so that the next Update does not write it.
+                    ObjetDataset.RejectChanges()
                     MsgBox("Opération avortée car les champs ne sont pas remplis correctement.")
                 End Try
             End If

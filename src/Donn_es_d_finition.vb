@@ -91,7 +91,7 @@ Public Class Données_définition
             Tableau_barre(3, i - 1).Value = Profilé.Items(0)
             Tableau_barre(4, i - 1).Value = Liaisons.Items(0)
             Tableau_barre(5, i - 1).Value = Matériau.Items(0)
-            Tableau_barre(6, i - 1).Value = 0
+            Tableau_barre(6, i - 1).Value = "0"
         Next
 
         Tableau_charge.RowCount = 20
@@ -105,7 +105,7 @@ Public Class Données_définition
         Tableau_combi.ColumnCount = 5
         For i = 1 To Tableau_combi.RowCount
             ' Column 3 is the first coefficient, which defaults to 1.
-            Tableau_combi(3, i - 1).Value = 1
+            Tableau_combi(3, i - 1).Value = "1"
         Next
 
         'modification du tableau si l'on est une configuration particulière
@@ -511,7 +511,7 @@ Public Class Données_définition
         Tableau_barre(3, compteur_incrementeur).Value = Profilé.Items(0)
         Tableau_barre(4, compteur_incrementeur).Value = Liaisons.Items(0)
         Tableau_barre(5, compteur_incrementeur).Value = Matériau.Items(0)
-        Tableau_barre(6, compteur_incrementeur).Value = 0
+        Tableau_barre(6, compteur_incrementeur).Value = "0"
 
         ' Column 8 exists only under a code; 2 is the same default as in config_code.
         If activation_code <> "aucun" Then Tableau_barre(8, compteur_incrementeur).Value = 2 'on déclare les noeuds rajoutés comme étant des noeuds d'ancrage
@@ -936,7 +936,7 @@ Public Class Données_définition
                 Tableau_barre(3, Tableau_barre.RowCount - 1).Value = Profilé.Items(0)
                 Tableau_barre(4, Tableau_barre.RowCount - 1).Value = Liaisons.Items(0)
                 Tableau_barre(5, Tableau_barre.RowCount - 1).Value = Matériau.Items(0)
-                Tableau_barre(6, Tableau_barre.RowCount - 1).Value = 0
+                Tableau_barre(6, Tableau_barre.RowCount - 1).Value = "0"
 
                 k = Tableau_barre.RowCount - 1
                 ' Same rule for bars: the segment goes into the row after the last one holding
@@ -1221,7 +1221,7 @@ Public Class Données_définition
         Next
 
         For i = 1 To Tableau_combi.RowCount
-            Tableau_combi(Tableau_combi.ColumnCount - indice_max_coef, i - 1).Value = 1
+            Tableau_combi(Tableau_combi.ColumnCount - indice_max_coef, i - 1).Value = "1"
 
             If activation_code = "CODETI" Then Tableau_combi(Tableau_combi.ColumnCount - 2, i - 1).Value = "normal"
             If activation_code = "RCC-M" Then Tableau_combi(Tableau_combi.ColumnCount - 2, i - 1).Value = "0AB"
@@ -1259,7 +1259,7 @@ Public Class Données_définition
 
         ' Coefficient columns sit at odd indices 3, 5 and so on, and each starts at 1.
         For i = 3 To Tableau_combi.ColumnCount - 1 Step 2
-            Tableau_combi(i, Tableau_combi.RowCount - 1).Value = 1
+            Tableau_combi(i, Tableau_combi.RowCount - 1).Value = "1"
         Next
 
         If activation_code = "CODETI" Then Tableau_combi(Tableau_combi.ColumnCount - 2, Tableau_combi.RowCount - 1).Value = "normal"

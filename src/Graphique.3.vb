@@ -169,16 +169,24 @@ Partial Public Class Graphique
     Private Sub boucle()
         If Not TestCooperativeLevel() Then Exit Sub
         Gestion_periph.Acquisition()
-        mousex = Gestion_periph.Souris_X : mousey = Gestion_periph.Souris_Y : mousez = Gestion_periph.Souris_Z
-        clickleft = Gestion_periph.Bouton(0) : clickcenter = Gestion_periph.Bouton(1) : clickright = Gestion_periph.Bouton(2)
-        clickleft_Pressed = Gestion_periph.Bouton_Appuye(0) : clickcenter_Pressed = Gestion_periph.Bouton_Appuye(1) : clickright_Pressed = Gestion_periph.Bouton_Appuye(2)
-        'les grilles ont changé : relecture des noeuds et barres
+        mousex = Gestion_periph.Souris_X
+        mousey = Gestion_periph.Souris_Y
+        mousez = Gestion_periph.Souris_Z
+        clickleft = Gestion_periph.Bouton(0)
+        clickcenter = Gestion_periph.Bouton(1)
+        clickright = Gestion_periph.Bouton(2)
+        clickleft_Pressed = Gestion_periph.Bouton_Appuye(0)
+        clickcenter_Pressed = Gestion_periph.Bouton_Appuye(1)
+        clickright_Pressed = Gestion_periph.Bouton_Appuye(2)
+        'les grilles ont changé : relecture des noeuds, barres, charges et combinaisons
         If changement_donnees_graphique Then
             changement_donnees_graphique = False
             ' Une ligne en cours de saisie (appui encore vide) attend la modification suivante.
             Try
                 noeuds_récupération(Données_définition.Tableau_noeud)
                 barres_récupération(Données_définition.Tableau_barre)
+                charges_récupération(Données_définition.Tableau_charge)
+                combis_récupération(Données_définition.Tableau_combi)
             Catch ex As NullReferenceException
             End Try
             changement_rendu_graphique = True
@@ -192,7 +200,10 @@ Partial Public Class Graphique
         vert1 = horiz1
         vert2 = Vector3.Unproject(New Vector3(0, 50, 0), vp, matrice_Projection, matrice_Camera, matrice_World)
         saisie_utilisateur()
-        If mSelect_Barre > 0 Then Barre_Selectionnee = mSelect_Barre : mSelect_Barre = 0
+        If mSelect_Barre > 0 Then
+            Barre_Selectionnee = mSelect_Barre
+            mSelect_Barre = 0
+        End If
         mNeed_Update = changement_rendu_graphique
         changement_rendu_graphique = False
         matrice_Projection = Matrix.OrthoLH(vp.Width * Camera_Zoom, vp.Height * Camera_Zoom, -Camera_Distance, Camera_Distance)
@@ -234,9 +245,14 @@ Partial Public Class Graphique
         Picking_Reset()
         Scene_End()
         'la sélection s'affiche dans la fenêtre des données
-        Static barre_vue As Integer = -1, noeud_vu As Integer = -1
-        If Barre_Selectionnee <> barre_vue Then barre_vue = Barre_Selectionnee : Données_définition.Selectionne_IndexTableau(1) = barre_vue
-        If Etiquette_Noeud_Selectionne <> noeud_vu Then noeud_vu = Etiquette_Noeud_Selectionne : Données_définition.Selectionne_IndexTableau(0) = noeud_vu
+        If Barre_Selectionnee <> barre_vue Then
+            barre_vue = Barre_Selectionnee
+            Données_définition.Selectionne_IndexTableau(1) = barre_vue
+        End If
+        If Etiquette_Noeud_Selectionne <> noeud_vu Then
+            noeud_vu = Etiquette_Noeud_Selectionne
+            Données_définition.Selectionne_IndexTableau(0) = noeud_vu
+        End If
     End Sub
     ''' <summary>
     ''' The model: bars in 3D or wireframe, deformed shape, supports, assemblies, releases,
@@ -294,18 +310,28 @@ Partial Public Class Graphique
             For i As Integer = 1 To nombre_noeuds
                 Structures3D.BoundingCube.Analyse(New Vector3(données_noeuds(i).CoordX, données_noeuds(i).CoordZ, données_noeuds(i).CoordY))
             Next
-            Camera_Distance = 10000 : Check_DistanceCam()
+            Camera_Distance = 10000
+            Check_DistanceCam()
             Camera_Zoom = Max(0.3F, 2.4F * Max(Structures3D.BoundingCube.Radius, 10 * Plan_Taille_Case) / Max(1, Min(PictureBox_Render.Width, PictureBox_Render.Height)))
             vue = eCameraView.Iso
         End If
         Select Case vue
-            Case eCameraView.Left : direction = New Vector3(-1, 0, 0)
-            Case eCameraView.right : direction = New Vector3(1, 0, 0)
-            Case eCameraView.Top : direction = New Vector3(0, 1, 0) : haut = New Vector3(0, 0, 1)
-            Case eCameraView.Down : direction = New Vector3(0, -1, 0) : haut = New Vector3(0, 0, 1)
-            Case eCameraView.Front : direction = New Vector3(0, 0, -1)
-            Case eCameraView.Back : direction = New Vector3(0, 0, 1)
-            Case eCameraView.Iso : direction = New Vector3(1, 1, -1)
+            Case eCameraView.Left
+                direction = New Vector3(-1, 0, 0)
+            Case eCameraView.right
+                direction = New Vector3(1, 0, 0)
+            Case eCameraView.Top
+                direction = New Vector3(0, 1, 0)
+                haut = New Vector3(0, 0, 1)
+            Case eCameraView.Down
+                direction = New Vector3(0, -1, 0)
+                haut = New Vector3(0, 0, 1)
+            Case eCameraView.Front
+                direction = New Vector3(0, 0, -1)
+            Case eCameraView.Back
+                direction = New Vector3(0, 0, 1)
+            Case eCameraView.Iso
+                direction = New Vector3(1, 1, -1)
         End Select
         matrice_Camera = Matrix.LookAtLH(Structures3D.BoundingCube.Center + direction, Structures3D.BoundingCube.Center, haut)
         changement_rendu_graphique = True
@@ -315,10 +341,17 @@ Partial Public Class Graphique
     ''' </summary>
     Public Sub Reset_Variable()
         Structures3D.Efface_Selection()
-        Noeud_Selectionne = -1 : Etiquette_trouve = -1 : mSelect_Barre = 0
-        Check_Picking_Barre = False : picking_barre_reussi = False : Check_Picking_Etiquette = False : picking_Etiquette_reussi = False
-        numero_chargement = 0 : selection_index_cas_deformee = 0
-        Mode_Edition_Actif = False : Mode_Edition = eEditionMode.Plan
+        Noeud_Selectionne = -1
+        Etiquette_trouve = -1
+        mSelect_Barre = 0
+        Check_Picking_Barre = False
+        picking_barre_reussi = False
+        Check_Picking_Etiquette = False
+        picking_Etiquette_reussi = False
+        numero_chargement = 0
+        selection_index_cas_deformee = 0
+        Mode_Edition_Actif = False
+        Mode_Edition = eEditionMode.Plan
         changement_rendu_graphique = True
     End Sub
 #End Region

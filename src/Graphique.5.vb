@@ -609,8 +609,10 @@ Partial Public Class Graphique
         Selection_Line = Nothing
         presentParams = Nothing
 
-        TimeWatch.Stop()
-        TimeWatch = Nothing
+        If Not TimeWatch Is Nothing Then
+            TimeWatch.Stop()
+            TimeWatch = Nothing
+        End If
         GC.Collect()
 
     End Sub

@@ -72,6 +72,9 @@ Partial Public Class Graphique
     Private mousex As Single
     Private mousey As Single
     Private mousez As Single
+    'dernières barre et étiquette de noeud sélectionnées que la fenêtre des données montre
+    Private barre_vue As Integer = -1
+    Private noeud_vu As Integer = -1
 
     Private clickleft As Boolean
     Private clickcenter As Boolean
@@ -103,7 +106,7 @@ Partial Public Class Graphique
 
     Private affichage_numero_noeuds As Boolean 'affichage des noeuds tous ensemble
     Private affichage_numero_barres As Boolean 'affichage des barres tous ensemble
-    Private affichage_3D As Boolean = True 'the 3D view (Dessin_Modele) starts with solid bars, the only ones picking can hit; Bouton_3D toggles
+    Private affichage_3D As Boolean = True 'barres pleines au départ : seules elles se sélectionnent au Ctrl+clic (Dessin_Modele)
     Private affichage_repere_local As Boolean
     Private affichage_assemblages As Boolean
     Private affichage_relachements As Boolean

@@ -11,9 +11,10 @@ Public Class Options_Modale
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' OK : les valeurs servent au prochain calcul ; une saisie non numérique est refusée
+        ' OK : les valeurs servent au prochain calcul ; une saisie non numérique ou moins d'un mode est refusée
         Try
             Dim nombre As Integer = TextBox1.Text
+            If nombre < 1 Then Throw New ArgumentOutOfRangeException("nombre")
             Dim iterations As Integer = TextBox2.Text
             Dim precision As Double = TextBox3.Text
             modale_nombre = nombre

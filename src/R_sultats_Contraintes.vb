@@ -103,14 +103,13 @@ Public Class Résultats_Contraintes
     End Sub
 
     ''' <summary>
-    ''' A negative precision stored by an earlier click makes the next click ignore the text box and
-    ''' return to two decimals; a non-numeric entry makes CInt throw.
+    ''' A negative entry returns to two decimals; a non-numeric entry makes CInt throw.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         'prise en compte de la précision choisie puis remplissage du tableau
 
-        If precision < 0 Then
+        If Val(TextBox1.Text) < 0 Then
             choix_precision_utilisateur = 0
             Call remplissage()
             Call formatage()

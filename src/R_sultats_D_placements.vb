@@ -63,7 +63,7 @@ Public Class Résultats_Déplacements
         ' Elle prend en compte le nombre de décimales saisi par l'utilisateur
         ' et met à jour l'affichage du tableau.
 
-        If precision < 0 Then
+        If Val(TextBox1.Text) < 0 Then
             choix_precision_utilisateur = 0
             remplissage()
             formatage()

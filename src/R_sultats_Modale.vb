@@ -15,8 +15,9 @@ Public Class Résultats_Modale
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' Bouton OK : nombre de décimales saisi par l'utilisateur
+        ' Bouton OK : nombre de décimales saisi par l'utilisateur ; un nombre négatif rend les 3 décimales de départ
         precision = Val(TextBox1.Text)
+        If precision < 0 Then precision = 3
         remplissage()
     End Sub
 

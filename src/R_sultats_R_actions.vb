@@ -99,7 +99,7 @@ Public Class Résultats_Réactions
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        If precision < 0 Then
+        If Val(TextBox1.Text) < 0 Then
             choix_precision_utilisateur = 0
             Call remplissage()
             Call formatage()

@@ -28,8 +28,8 @@ Public Class Sortie
     End Sub
 
     Private Sub note_calcul(ByVal f As Integer)
-        Dim i, j, cas As Integer
-        Dim code = activation_code <> "aucun"
+        Dim i, j, cas, s As Integer
+        Dim code As Boolean = activation_code <> "aucun"
         PrintLine(f, "NOTE DE CALCUL Garsavik " & version)
         PrintLine(f, "Fichier : " & chemin_fichier)
         PrintLine(f, "Code : " & activation_code & IIf(activation_code = "CODETI", " " & contrainte_codeti & " " & ELS_CODETI, IIf(activation_code = "RCC-M", " " & ELS_RCCM, "")))
@@ -63,11 +63,15 @@ Public Class Sortie
             PrintLine(f, ligne.ToArray)
         Next
 
-        ' Each case as the results windows show it: node 2 efforts with their sign turned, moments
-        ' in N.m.
+        ' Each load case, then each combination, under its own number, as the results windows show
+        ' it: node 2 efforts and stresses with their sign turned, moments in N.m.
         For cas = 1 To nombre_charges + nombre_combis
             PrintLine(f)
-            PrintLine(f, "RESULTATS DU CAS " & cas)
+            If cas <= nombre_charges Then
+                PrintLine(f, "RESULTATS DU CAS " & données_charges(cas).Numero)
+            Else
+                PrintLine(f, "RESULTATS DU CAS " & données_combis(cas - nombre_charges, 1))
+            End If
             PrintLine(f, "Déplacements", "DX", "DY", "DZ", "RX", "RY", "RZ")
             For i = 1 To nombre_noeuds
                 With resultats_deplacements(i, cas)
@@ -77,7 +81,7 @@ Public Class Sortie
             PrintLine(f, "Efforts", "Noeud", "Fu (N)", "Fv (N)", "Fw (N)", "Mu (N.m)", "Mv (N.m)", "Mw (N.m)", IIf(code, "Ratio soud.", ""), IIf(code, "Ratio boul.", ""))
             For i = 1 To nombre_barres
                 For j = 1 To 2
-                    Dim s = IIf(j = 1, 1, -1)
+                    s = IIf(j = 1, 1, -1)
                     With resultats_efforts(i, j, cas)
                         PrintLine(f, données_barres(i).Numero, IIf(j = 1, données_barres(i).Noeud1, données_barres(i).Noeud2), Format(s * .Fu, "0.0"), Format(s * .Fv, "0.0"), Format(s * .Fw, "0.0"), Format(s * .Mu / 1000, "0.0"), Format(s * .Mv / 1000, "0.0"), Format(s * .Mw / 1000, "0.0"), _
                             IIf(code, Format(.ratio_soudure, "0.000"), ""), IIf(code, Format(.ratio_boulon_combine, "0.000"), ""))
@@ -93,8 +97,9 @@ Public Class Sortie
             PrintLine(f, "Contraintes", "Noeud", "Axial", "Flexion Y", "Flexion Z", "Torsion", "Cisaill. Y", "Cisaill. Z", "Von Mises", IIf(code, "Ratio", ""))
             For i = 1 To nombre_barres
                 For j = 1 To 2
+                    s = IIf(j = 1, 1, -1)
                     With resultats_contraintes(i, j, cas)
-                        PrintLine(f, données_barres(i).Numero, IIf(j = 1, données_barres(i).Noeud1, données_barres(i).Noeud2), Format(.Axial, "0.00"), Format(.FlexionY, "0.00"), Format(.FlexionZ, "0.00"), Format(.Torsion, "0.00"), Format(.CisaillementY, "0.00"), Format(.CisaillementZ, "0.00"), Format(.Von_Mises, "0.00"), IIf(code, Format(.ratio_max, "0.000"), ""))
+                        PrintLine(f, données_barres(i).Numero, IIf(j = 1, données_barres(i).Noeud1, données_barres(i).Noeud2), Format(s * .Axial, "0.00"), Format(s * .FlexionY, "0.00"), Format(s * .FlexionZ, "0.00"), Format(s * .Torsion, "0.00"), Format(s * .CisaillementY, "0.00"), Format(s * .CisaillementZ, "0.00"), Format(.Von_Mises, "0.00"), IIf(code, Format(.ratio_max, "0.000"), ""))
                     End With
                 Next
             Next

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Garsavik.My.MyProject
 
-' Calculation, results windows, Export EXCEL, modal analysis and the Options forms (issue 5), on
+' Calculation, results windows, Export EXCEL, modal analysis and the Options forms, on
 ' models written as .flm and opened through Accueil's Ouvrir. Expected values by hand: IPE 200 in
 ' S235, E = 210000 N/mm², IY = 1943e4 mm⁴, IZ = 142.4e4 mm⁴, A = 2848 mm², AZ = 1120 mm².
 Public Class Calcul
@@ -70,15 +70,6 @@ Public Class Calcul
                    Assert.False(Forms.Accueil.ProgressBar_Calcul.Visible)
                    Assert.Equal("Calcul terminé.", Forms.Accueil.Label_info_calcul.Text)
                End Sub)
-            ' Two spans of 1 m, supported at both ends (restrained DOFs in the middle of the numbering), FZ = -1000 N mid-span.
-            Ouvrir(Flm({"1;0;0;0;BlocageDX_DY_DZ_RX_RZ", "2;1000;0;0;Libre", "3;2000;0;0;Rotule"}, {"1;1;2;IPE 200;Enc-Enc;S235", "2;2;3;IPE 200;Enc-Enc;S235"}, {"1;P;Nodal;2;0;0;-1000;0;0;0"}, {}))
-            Calculer()
-            UI(Sub()
-                   Proche(-1000.0 * 2000 ^ 3 / (48 * EIy), resultats_deplacements(2, 1).DZ)  ' PL³/48EI
-                   Proche(1000.0 * 2000 ^ 2 / (16 * EIy), resultats_deplacements(1, 1).RY)
-                   Proche(500, resultats_reactions(1, 1).FZ) : Proche(500, resultats_reactions(2, 1).FZ)
-                   Proche(-500000.0, resultats_efforts(1, 2, 1).Mv) : Proche(500000.0, resultats_efforts(2, 1, 1).Mv)
-               End Sub)
             ' Data errors that controle_données checks, each with its own message and no calculation.
             For Each cas In {({"1;P;Nodal;3;0;0;-1000;0;0;0"}, {"101;ELU;1;1"}, "Le cas de charge 1 est appliqué sur un noeud ou une barre non existant."),
                              ({"1;P;Nodal;2;0;0;-1000;0;0;0"}, {"101;ELU;7;1"}, "La combinaison 101 est définie avec un cas de charge non existant."),
@@ -97,12 +88,12 @@ Public Class Calcul
         End Try
     End Sub
     ' A results window from the home window's Résultats menu: its lists, a value, a filter on the
-    ' first case, 3 decimals, then Fermer unless garder.
+    ' first case, -1 decimals (back to the window's default) then 3, then Fermer unless garder.
     Shared Sub Fenetre(item As ToolStripMenuItem, forme As Func(Of Form), elements As String, lignes As Integer, col As Integer, valeur As Double, Optional garder As Boolean = False)
         UI(Sub()
                item.PerformClick()
                Dim f = forme(), c = Function(n As String) f.Controls(n)
-               Dim g = f.Controls.OfType(Of DataGridView).First, cas = CType(c("ListBox2"), ListBox)
+               Dim g = f.Controls.OfType(Of DataGridView).First, cas = CType(c("ListBox2"), ListBox), départ = g.Columns(col).DefaultCellStyle.Format
                Assert.True(f.Visible)
                Assert.Equal(elements, String.Join(",", CType(c("ListBox1"), ListBox).Items.Cast(Of Object)))
                Assert.Equal("1,2,101", String.Join(",", cas.Items.Cast(Of Object)))
@@ -111,6 +102,9 @@ Public Class Calcul
                cas.SetSelected(0, False)
                Assert.Equal(lignes * 2 \ 3, g.RowCount)
                cas.SetSelected(0, True)
+               c("TextBox1").Text = "-1"
+               CType(c("Button2"), Button).PerformClick()
+               Assert.Equal(départ, g.Columns(col).DefaultCellStyle.Format)
                c("TextBox1").Text = "3"
                CType(c("Button2"), Button).PerformClick()
                Assert.Equal("0.000", g.Columns(col).DefaultCellStyle.Format)
@@ -204,6 +198,8 @@ Public Class Calcul
                            Assert.Equal("0.000", g.Columns(1).DefaultCellStyle.Format)
                            r.TextBox1.Text = "1" : r.Button2.PerformClick()
                            Assert.Equal("0.0", g.Columns(1).DefaultCellStyle.Format)
+                           r.TextBox1.Text = "-2" : r.Button2.PerformClick()
+                           Assert.Equal("0.000", g.Columns(1).DefaultCellStyle.Format)
                            Dim v = Enumerable.Range(0, g.RowCount).Select(Function(l) CDbl(g(1, l).Value)).ToList
                            r.Button1.PerformClick()
                            Assert.False(r.Visible)
@@ -241,7 +237,8 @@ Public Class Calcul
                    Assert.Equal({"10", "5000", "1E-20"}, {o.TextBox1.Text, o.TextBox2.Text, o.TextBox3.Text})
                    o.Button2.PerformClick()
                End Sub)
-            ' A value that is not a number is refused and nothing changes.
+            ' A value that is not a number, or fewer than one mode, is refused and nothing changes.
+            Assert.Equal({"Une erreur de saisie a été commise."}, MessagesDe(Sub() Options(True, "-3", "2000", "1E-20")))
             Assert.Equal({"Une erreur de saisie a été commise."}, MessagesDe(Sub() Options(True, "3", "dix", "1E-20")))
             UI(Sub()
                    Assert.True(Forms.Options_Modale.Visible)

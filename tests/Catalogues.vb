@@ -72,8 +72,8 @@ Public Class Catalogues
                    Assert.True(Forms.Aide_caracteristiques.Visible)
                End Sub)
             Assert.Equal({"Vous ne pouvez pas supprimer un profilé sans l'avoir choisi au préalable."}, Clic(f.Bouton_supprimer, f.ListBox1, Nothing))
-            ' An empty dimension is refused and nothing is written.
-            Assert.Equal("Opération avortée car les champs ne sont pas remplis correctement.", Clic(f.Bouton_modifier, f.ListBox1, "IPE 300", f.TextBox2, "").Last)
+            ' A new name with a dimension that is not a number is refused, and nothing of it is written, even by the next change.
+            Assert.Equal("Opération avortée car les champs ne sont pas remplis correctement.", Clic(f.Bouton_modifier, f.ListBox1, "IPE 300", f.TextBox1, "IPE 300 faux", f.TextBox2, "x").Last)
             Assert.Equal({"Etes-vous certain de vouloir modifier le profilé ?", "Modifications effectuées dans la base des profilés."}, Clic(f.Bouton_modifier, f.ListBox1, "IPE 200", f.TextBox7, "3000"))
             Clic(f.Bouton_modifier, f.ListBox1, "HEA 200", f.TextBox1, "HEA 200 B")
             ' Cancel keeps the profile; OK deletes it.
@@ -226,6 +226,7 @@ Public Class Catalogues
             Assert.Equal("Opération avortée car les champs ne sont pas remplis correctement.", Clic(f.nouvelle, Nothing, Nothing, f.nom, "M16", f.hef, "cent").Last)
             Assert.Equal("Nouvelle cheville intégrée à la base.", Clic(f.nouvelle, Nothing, Nothing, f.nom, "M16", f.hef, "").Last)
             Clic(f.nouvelle, Nothing, Nothing, f.nom, "M20", f.hef, "120")
+            Assert.Equal("Opération avortée car les champs ne sont pas remplis correctement.", Clic(f.Modifier, f.ListBox1, "HDA M12 hef125 (exemple)", f.nom, "HDA faux", f.hef, "x").Last)
             Assert.Equal("Modifications effectuées dans la base des chevilles.", Clic(f.Modifier, f.ListBox1, "M12 expansion hef80 (exemple)", f.nrks, "70000").Last)
             Clic(f.Modifier, f.ListBox1, "M20", f.hef, "130")
             Assert.Equal("Suppression effectuée de la base des chevilles.", Clic(f.Supprimer, f.ListBox1, "HDA M12 hef125 (exemple)").Last)

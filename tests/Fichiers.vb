@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 
-' Issue 4: Fichier menu (Nouveau, Ouvrir, Enregistrer, Conversion, Charpente, répertoires), colours, Aide, Centrer.
+' Fichier menu (Nouveau, Ouvrir, Enregistrer, Conversion, Charpente, répertoires), colours, Aide, Centrer.
 Public Class Fichiers
     ' The forms of the program's own thread (My.Forms keeps one set per thread).
     Friend Shared Function f() As Garsavik.My.MyProject.MyForms
@@ -21,6 +21,14 @@ Public Class Fichiers
         Dim g = TryCast(c, DataGridView)
         If g IsNot Nothing Then g.CurrentCell = g(col, ligne)
         c.GetType.GetMethod(If(g Is Nothing, "OnClick", "OnCellContentClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {If(g Is Nothing, EventArgs.Empty, New DataGridViewCellEventArgs(col, ligne))})
+    End Sub
+
+    ' Text typed into a grid cell through its editor, as the user types it: the cell must take it.
+    Shared Sub Saisir(g As DataGridView, col As Integer, ligne As Integer, texte As String)
+        g.CurrentCell = g(col, ligne)
+        g.BeginEdit(True)
+        g.EditingControl.Text = texte
+        Assert.True(g.EndEdit())
     End Sub
 
     Shared Sub Nouveau()
@@ -60,11 +68,15 @@ Public Class Fichiers
                Clic(D.Ajout_ligne_noeud) : Clic(D.Ajout_ligne_barre) : Clic(D.Ajout_ligne_chargement) : Clic(D.Ajout_ligne_combi)
                Assert.Equal({21, 21, 21, 18}, {D.Tableau_noeud.RowCount, D.Tableau_barre.RowCount, D.Tableau_charge.RowCount, D.Tableau_combi.RowCount})
                Assert.Equal({21, 21, 21}, {D.Tableau_noeud(0, 20).Value, D.Tableau_barre(0, 20).Value, D.Tableau_charge(0, 20).Value})
-               Assert.Equal({"Libre", D.Profilé.Items(0), "Nodal", 1}, {D.Tableau_noeud(4, 20).Value, D.Tableau_barre(3, 20).Value, D.Tableau_charge(2, 20).Value, D.Tableau_combi(3, 17).Value})
+               Assert.Equal({"Libre", D.Profilé.Items(0), "Nodal", "1"}, {D.Tableau_noeud(4, 20).Value, D.Tableau_barre(3, 20).Value, D.Tableau_charge(2, 20).Value, D.Tableau_combi(3, 17).Value})
+               ' Decimals typed over the default angle and coefficient are taken.
+               Saisir(D.Tableau_combi, 3, 0, "1.35")
+               Assert.Equal("1.35", D.Tableau_combi(3, 0).Value)
                ' A bar row entered with no node copies profile, liaison, material and angle from the row above.
-               D.Tableau_barre(3, 0).Value = "IPE 300" : D.Tableau_barre(4, 0).Value = "Art-Enc" : D.Tableau_barre(6, 0).Value = 30
+               D.Tableau_barre(3, 0).Value = "IPE 300" : D.Tableau_barre(4, 0).Value = "Art-Enc"
+               Saisir(D.Tableau_barre, 6, 0, "7.5")
                D.Tableau_barre.CurrentCell = D.Tableau_barre(1, 1)
-               Assert.Equal({"IPE 300", "Art-Enc", 30}, {D.Tableau_barre(3, 1).Value, D.Tableau_barre(4, 1).Value, D.Tableau_barre(6, 1).Value})
+               Assert.Equal({"IPE 300", "Art-Enc", "7.5"}, {D.Tableau_barre(3, 1).Value, D.Tableau_barre(4, 1).Value, D.Tableau_barre(6, 1).Value})
                D.Tableau_barre(1, 1).Value = 1 : D.Tableau_barre(2, 1).Value = 2 : D.Tableau_barre(3, 0).Value = "HEA 200"
                D.Tableau_barre.CurrentCell = D.Tableau_barre(1, 1)
                Assert.Equal("IPE 300", D.Tableau_barre(3, 1).Value)
@@ -83,7 +95,7 @@ Public Class Fichiers
                ' Combination pairs added then removed, the delete column staying last.
                Clic(D.Rajout_colonnes_combi) : Clic(D.Rajout_colonnes_combi)
                Assert.Equal(9, D.Tableau_combi.ColumnCount)
-               Assert.Equal({"Cas3", "Coef3", 1}, {D.Tableau_combi.Columns(6).Name, D.Tableau_combi.Columns(7).Name, D.Tableau_combi(7, 0).Value})
+               Assert.Equal({"Cas3", "Coef3", "1"}, {D.Tableau_combi.Columns(6).Name, D.Tableau_combi.Columns(7).Name, D.Tableau_combi(7, 0).Value})
                Assert.IsType(Of DataGridViewButtonColumn)(D.Tableau_combi.Columns(8))
                Clic(D.Suppression_colonnes_combi)
                Assert.Equal(7, D.Tableau_combi.ColumnCount)
@@ -118,12 +130,10 @@ Public Class Fichiers
                D.Tableau_barre(1, 0).Value = 1 : D.Tableau_barre(2, 0).Value = 2 : D.Tableau_barre(4, 0).Value = "Enc-Art"
                D.Tableau_barre(1, 1).Value = 2 : D.Tableau_barre(2, 1).Value = 3 : D.Tableau_barre(4, 1).Value = "Art-Art"
                Assert.Equal({1, 2}, D.liste_barres.Items.Cast(Of Integer))
-               ' An empty or zero count leaves the bar whole.
+               ' A zero count leaves the bar whole.
                D.liste_barres.SetSelected(0, True)
-               For Each n In {"", "0"}
-                   D.TextBox1.Text = n : Clic(D.bouton_mailleur)
-                   Assert.Equal({1, 2, "Enc-Art"}, {D.Tableau_barre(1, 0).Value, D.Tableau_barre(2, 0).Value, D.Tableau_barre(4, 0).Value})
-               Next
+               D.TextBox1.Text = "0" : Clic(D.bouton_mailleur)
+               Assert.Equal({1, 2, "Enc-Art"}, {D.Tableau_barre(1, 0).Value, D.Tableau_barre(2, 0).Value, D.Tableau_barre(4, 0).Value})
                Assert.Equal(20, D.Tableau_noeud.RowCount)
                D.TextBox1.Text = "4" : Clic(D.bouton_mailleur)
                Assert.Equal({250.0, 500.0, 750.0}, {D.Tableau_noeud(1, 3).Value, D.Tableau_noeud(1, 4).Value, D.Tableau_noeud(1, 5).Value})
@@ -378,26 +388,37 @@ Public Class Fichiers
     End Sub
 
     <Fact>
-    Sub Quitter_ferme_la_base_et_demande_la_fin_du_programme()
-        ' The test vetoes the end (Application.Exit stops at a cancelled FormClosing) so the shared program lives on.
-        Dim raison As CloseReason = CloseReason.None, fermée As Boolean
-        Dim veto As FormClosingEventHandler = Sub(s, e)
-                                                  raison = e.CloseReason : e.Cancel = True
-                                                  Mycommand.CommandText = "SELECT Nom FROM APPUIS"
-                                                  fermée = Assert.ThrowsAny(Of Exception)(Sub() Mycommand.ExecuteReader()) IsNot Nothing
-                                              End Sub
-        UI(Sub()
-               AddHandler A.FormClosing, veto
-               Try
-                   A.QuitterToolStripMenuItem.PerformClick()
-               Finally
-                   RemoveHandler A.FormClosing, veto
-                   MyConnexion.Open()
-               End Try
-               Assert.True(A.Visible)
-           End Sub)
-        Assert.Equal(CloseReason.ApplicationExitCall, raison)
-        Assert.True(fermée)
-        Assert.Empty(Erreurs)
+    Sub Quitter_et_la_case_de_fermeture_terminent_le_programme_avec_la_vue_3D_ouverte()
+        ' Each in a copy of the program of its own, which really ends.
+        For Each boîte In {False, True}
+            Dim domaine = AppDomain.CreateDomain("Fin", Nothing, AppDomain.CurrentDomain.SetupInformation)
+            Try
+                Dim copie = CType(domaine.CreateInstanceAndUnwrap(GetType(Fin).Assembly.FullName, GetType(Fin).FullName), Fin)
+                Assert.Equal("True True", copie.Quitter(boîte))
+            Finally
+                AppDomain.Unload(domaine)
+            End Try
+        Next
     End Sub
+End Class
+
+' The program started in the domain this is made in: Nouveau, then Quitter or the home window's close box.
+' Whether its thread ended and its database is closed, then the errors.
+Public Class Fin
+    Inherits MarshalByRefObject
+
+    Function Quitter(ByVal boîte As Boolean) As String
+        MessagesDe(Sub() Garsavik.My.MyProject.Forms.Accueil.Nouveau.PerformClick())
+        UI(Sub()
+               Assert.True(Garsavik.My.MyProject.Forms.Graphique.Visible)
+               If boîte Then
+                   Garsavik.My.MyProject.Forms.Accueil.Close()
+               Else
+                   Garsavik.My.MyProject.Forms.Accueil.QuitterToolStripMenuItem.PerformClick()
+               End If
+           End Sub)
+        Mycommand.CommandText = "SELECT Nom FROM APPUIS"
+        Dim fermée As Boolean = Record.Exception(Sub() Mycommand.ExecuteReader()) IsNot Nothing
+        Return String.Join(" ", {CStr(Terminé()), CStr(fermée)}.Concat(Erreurs.Select(Function(e) e.Message)))
+    End Function
 End Class

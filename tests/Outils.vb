@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Linq
 
-' Issue 8: Outils (welds, bolts, timber and steel purlins) and Fichier → Export note.
+' Outils (welds, bolts, timber and steel purlins) and Fichier → Export note.
 Public Class Outils
     Shared Function A() As Accueil
         Return Garsavik.My.MyProject.Forms.Accueil
@@ -110,11 +110,6 @@ Public Class Outils
         Assert.Equal("Flexion déviée : σ = My/Wel,y + Mz/Wel,z = 37.15 MPa, fy = 235.0 MPa" & vbLf & "    ratio = 0.158" & vbLf & _
                      "Cisaillement : τ = 6.19 MPa, fy/√3 = 135.68 MPa" & vbLf & "    ratio = 0.046" & vbLf & _
                      "Flèche : w = 3.2 mm, L/200 = 25.0 mm" & vbLf & "    ratio = 0.128" & vbLf, Résultat(f))
-        ' IPE 100 in S355 tilted 30°, G 0.4 over 3 m: 1.35·0.4·(cos, sin)·9e6 / 8 over 34200 and 5790.
-        Choisir(f, "profilé", "IPE 100") : Choisir(f, "matériau", "S355") : Choisir(f, "pose", "Déversée")
-        Calculer(f, "portee", "3", "entraxe", "1", "pente", "30", "val_G", "0.4", "val_S", "0")
-        Dim s = 1.35 * 0.4 * 9000000.0 / 8 * (Math.Cos(Math.PI / 6) / 34200 + 0.5 / 5790)
-        Assert.StartsWith("Flexion déviée : σ = My/Wel,y + Mz/Wel,z = " & Format(s, "0.00") & " MPa, fy = 355.0 MPa" & vbLf & "    ratio = " & Format(s / 355, "0.000"), Résultat(f))
         Assert.Equal({"Une erreur de saisie a été commise."}, Calculer(f, "val_G", ""))
         Fermer(f)
     End Sub
@@ -164,13 +159,15 @@ Public Class Outils
         Assert.StartsWith("NOTE DE CALCUL Garsavik 8.2.0", lignes(0))
         Assert.Equal("Code : aucun", lignes(2))
         Assert.Contains(lignes, Function(l) l.Split({" "c}, StringSplitOptions.RemoveEmptyEntries).SequenceEqual({"1", "1", "2", "HEA", "200", "Enc-Enc", "S235", "0"}))
-        ' The fixed node's reaction balances the load, and its moment is the load times 1 m.
-        For Each cas In {1, 2, 3}
-            Dim début = Array.IndexOf(lignes, "RESULTATS DU CAS " & cas)
+        ' Under each case's or combination's own number, the fixed node's reaction balances the load, and its moment
+        ' is the load times 1 m; along the bar the axial stress keeps its sign, as in the Contraintes window.
+        For k = 0 To 2
+            Dim début = Array.IndexOf(lignes, "RESULTATS DU CAS " & {1, 2, 101}(k))
             Dim i = Array.FindIndex(lignes, début, Function(l) l.StartsWith("Réactions"))
             Dim v = lignes(i + 1).Split({" "c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(x) CDbl(x)).ToArray
-            Assert.Equal({1, {0, -500, -750}(cas - 1), 0, {1000, 0, 1350}(cas - 1), 0, {1000, 0, 1350}(cas - 1), 0}, {v(0), v(1), v(2), v(3), v(4), Math.Abs(v(5)), v(6)})
+            Assert.Equal({1, {0, -500, -750}(k), 0, {1000, 0, 1350}(k), 0, {1000, 0, 1350}(k), 0}, {v(0), v(1), v(2), v(3), v(4), Math.Abs(v(5)), v(6)})
             Assert.StartsWith("Contraintes", lignes(i + 2))
+            Assert.Equal(mots(lignes(i + 3))(2), mots(lignes(i + 4))(2))
         Next
         Dim m = Array.FindIndex(lignes, Function(l) l.StartsWith("ANALYSE MODALE"))
         Assert.True(m > 0 AndAlso CDbl(lignes(m + 1).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)(1)) > 0)

@@ -60,6 +60,11 @@ Friend Module Programme
                           End Sub)
     End Sub
 
+    ' Whether the program's thread has ended (Sub main returns once the home window is closed).
+    Function Terminé() As Boolean
+        Return fil.Join(20000)
+    End Function
+
     Sub UI(ByVal action As Action)
         Démarrer()
         relais.Invoke(action)

@@ -1,6 +1,6 @@
 Imports Garsavik
 
-' Issue 7: piping code, anchor plates and bar-end connections, through the program's windows.
+' Piping code, anchor plates and bar-end connections, through the program's windows.
 Public Class Vérifications
     ' The program's forms, as the UI thread sees them (My.Forms is per thread).
     Private Shared ReadOnly Property F As Garsavik.My.MyProject.MyForms
@@ -48,7 +48,7 @@ Public Class Vérifications
                Assert.Empty(Erreurs)
            End Sub)
     End Sub
-    ' Opens a CODETI f1 file (its own name: runs of other worktrees share the temporary folder): a 1 m HEA 200 column in S235 along Z, fixed at node 1, pulled up by FZ = 10000 N at node 2.
+    ' Opens a CODETI f1 file (under a name of its own in the temporary folder): a 1 m HEA 200 column in S235 along Z, fixed at node 1, pulled up by FZ = 10000 N at node 2.
     Shared Sub Poteau()
         Dim n = {"", "False", "0", "", "", "0", "0", "0", "0", "0", "0", "", "", "", "0", "False"}, s = {"", "0", "", "", "0", "0", "0", "0", "0", "0", "0", "0", ""}
         Dim l As New List(Of String) From {"VERSION", "8.2.0", "CODE", "CODETI", "f1", "ELU", "NOEUDS", "2", "1", "0", "0", "0", "Encastrement"}

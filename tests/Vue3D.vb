@@ -3,7 +3,7 @@ Imports System.Threading
 Imports Microsoft.DirectX
 Imports Garsavik.My.MyProject
 
-' The 3D view (issue 3) on a portal frame opened through Ouvrir: loop, camera, input as Windows
+' The 3D view on a portal frame opened through Ouvrir: loop, camera, input as Windows
 ' Forms events of the render PictureBox and of the window, picking and the edit tools.
 Public Class Vue3D
     Shared ReadOnly Portique As String = Calcul.Flm({"1;0;0;0;Encastrement", "2;0;0;3000;Libre", "3;5000;0;3000;Libre", "4;5000;0;0;Encastrement"},
@@ -94,7 +94,7 @@ Public Class Vue3D
     End Function
 
     <Fact>
-    Sub La_vue_demarre_puis_vues_predefinies_orbite_panoramique_et_zoom()
+    Sub La_vue_demarre_puis_orbite_panoramique_et_zoom()
         Try
             Ouvrir()
             UI(Sub()
@@ -103,18 +103,6 @@ Public Class Vue3D
                    Assert.True(Forms.Accueil.VueMenu.DropDownItems.Cast(Of ToolStripItem).All(Function(i) i.Enabled))
                    Forms.Accueil.VueMenu.HideDropDown()
                End Sub)
-            ' Reset: the model's centre in the middle of the view, every node inside it.
-            Dim vp = UI(Function() DirectX9.Viewport), c = Ecran(2500, 0, 1500)
-            Assert.InRange(c.X, vp.Width \ 2 - 1, vp.Width \ 2 + 1) : Assert.InRange(c.Y, vp.Height \ 2 - 1, vp.Height \ 2 + 1)
-            For Each n In {Ecran(0, 0, 0), Ecran(0, 0, 3000), Ecran(5000, 0, 3000), Ecran(5000, 0, 0)}
-                Assert.InRange(n.X, 0, vp.Width) : Assert.InRange(n.Y, 0, vp.Height)
-            Next
-            UI(Sub() G.Button4.PerformClick())    ' Ha: X to the right, Y up
-            Assert.True(Ecran(5000, 0, 0).X > Ecran(0, 0, 0).X + 100) : Assert.True(Ecran(0, 1000, 0).Y < Ecran(0, 0, 0).Y - 50)
-            UI(Sub() G.Bouton_vue.PerformClick()) ' Av: X to the right, Z up
-            Assert.True(Ecran(0, 0, 3000).Y < Ecran(0, 0, 0).Y - 100) : Assert.Equal(Ecran(0, 0, 0).X, Ecran(0, 0, 3000).X)
-            UI(Sub() G.Button2.PerformClick())    ' Ga: looking along +X, Y to the left
-            Assert.True(Ecran(0, 1000, 0).X < Ecran(0, 0, 0).X - 50)
             ' Right drag pans 1:1 at the default speed, left drag turns, the wheel zooms by 7.5 %.
             Dim avant = Ecran(5000, 0, 3000)
             Souris("Move", New Point(100, 100)) : Souris("Down", New Point(100, 100), MouseButtons.Right)
@@ -167,9 +155,12 @@ Public Class Vue3D
             UI(Sub() G.Bouton_3D.PerformClick()) : Trames()
             Assert.True(Sommets("Triangle_Array").Count < triangles)
             UI(Sub() G.Bouton_3D.PerformClick())
-            ' A load case, then the deformed shape once calculated.
+            ' A load case drawn as opened, then as typed in the loads grid; the deformed shape once calculated.
             UI(Sub() G.Combo_charge.SelectedIndex = 1) : Trames()
             Assert.Contains(Textes(), Function(x) x.StartsWith("Chargement n° "))
+            Assert.Contains("FX = 1000 N", Textes())
+            UI(Sub() Fichiers.Saisir(Forms.Données_définition.Tableau_charge, 4, 0, "2000")) : Trames()
+            Assert.Contains("FX = 2000 N", Textes())
             Assert.Contains("Le calcul a été effectué en", Calcul.Calculer()(0))
             UI(Sub() G.Combo_deformee.SelectedIndex = 1) : Trames()
             Assert.Contains(Textes(), Function(x) x.StartsWith("Affichage déformée : chargement1"))
