@@ -25,8 +25,7 @@ Partial Public Class Accueil
             MsgBox("Le calcul n'a pas encore tourné.")
         Else
             forme.MdiParent = Me
-            forme.Anchor = AnchorStyles.Left
-            forme.Anchor = AnchorStyles.Top
+            forme.Anchor = AnchorStyles.Left Or AnchorStyles.Top
             forme.Show()
         End If
         ' Runs on both branches, so the render loop always resumes whether the form was shown or
