@@ -378,7 +378,19 @@ Public Class Assemblages
     End Sub
 
 
+    Private Function champs_numeriques() As Boolean
+        For Each champ As Control In New Control() {val_l, val_h, val_a, val_b, val_apotheme, val_contrainte_adm_soudure, val_contrainte_adm_traction, val_contrainte_adm_cisaillement}
+            If champ.Text <> "" And Not IsNumeric(champ.Text) Then Return False
+        Next
+        Return True
+    End Function
+
     Private Sub validation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles validation.Click
+
+        If (noeud.SelectedIndex = 0 Or noeud.SelectedIndex = 1) And Not champs_numeriques() Then
+            MsgBox("Une valeur saisie n'est pas un nombre valide.")
+            Exit Sub
+        End If
 
         If noeud.SelectedIndex = 0 Then
 
@@ -388,8 +400,8 @@ Public Class Assemblages
             données_barres(position).normale1 = normale.SelectedItem
             données_barres(position).orientation1 = orientation.SelectedItem
             ' An empty box leaves the stored value untouched rather than resetting it to zero.
-            ' CType follows the current culture's decimal separator, and text that is not a number
-            ' raises an exception.
+            ' CType follows the current culture's decimal separator; text that is not a number is
+            ' refused above before anything is stored.
             If val_l.Text <> "" Then données_barres(position).l1 = CType(val_l.Text, Double)
             If val_h.Text <> "" Then données_barres(position).h1 = CType(val_h.Text, Double)
             If val_a.Text <> "" Then données_barres(position).a1 = CType(val_a.Text, Double)

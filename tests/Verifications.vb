@@ -116,6 +116,15 @@ Public Class Vérifications
     Sub Assemblages_boulons_et_soudures_calcules_dans_Efforts_et_aides()
         Try
             Poteau()
+            ' A dimension that is not a number is refused before anything is stored.
+            Assert.Equal({"Une valeur saisie n'est pas un nombre valide."}, MessagesDe(Sub()
+                                                                                        Fichiers.Clic(F.Données_définition.Tableau_barre, 7, 0)
+                                                                                        Dim a = F.Assemblages
+                                                                                        a.noeud.SelectedIndex = 0 : a.type_assemblages.SelectedItem = "Boulons" : a.val_a.Text = "100" : a.val_b.Text = "cent"
+                                                                                        a.validation.PerformClick()
+                                                                                        a.Bouton_fermer.PerformClick()
+                                                                                    End Sub))
+            Assert.Equal(0.0, UI(Function() données_barres(1).a1))
             ' Node 1: 4 bolts M16 (CODETI 157 mm²), normal Z, 100 x 100; node 2: 2 welds along X, b = 100, throat 5.
             Dim m = MessagesDe(Sub()
                                    Fichiers.Clic(F.Données_définition.Tableau_barre, 7, 0)
