@@ -173,23 +173,25 @@ Module Calcul_Ancrage
             resultats_reactions(i, j).traction4 = Fx2 / 4 + MZ2 / 2 / distance_chevilles_z + My2 / 2 / distance_chevilles_y
 
             'cisaillement y
+            ' Torsion shear is tangential: its y part grows with the bolt's z offset, half of
+            ' distance_chevilles_y (the lever arm of My), and its z part with the y offset.
             resultats_reactions(i, j).cisaillement11 = Fy2 / 4 + Mx2 * distance_chevilles_y / 2 / _
             (distance_chevilles_z ^ 2 + distance_chevilles_y ^ 2)
-            resultats_reactions(i, j).cisaillement12 = Fy2 / 4 + Mx2 * distance_chevilles_z / 2 / _
+            resultats_reactions(i, j).cisaillement12 = Fy2 / 4 + Mx2 * distance_chevilles_y / 2 / _
             (distance_chevilles_z ^ 2 + distance_chevilles_y ^ 2)
             resultats_reactions(i, j).cisaillement13 = Fy2 / 4 - Mx2 * distance_chevilles_y / 2 / _
             (distance_chevilles_z ^ 2 + distance_chevilles_y ^ 2)
-            resultats_reactions(i, j).cisaillement14 = Fy2 / 4 - Mx2 * distance_chevilles_z / 2 / _
+            resultats_reactions(i, j).cisaillement14 = Fy2 / 4 - Mx2 * distance_chevilles_y / 2 / _
             (distance_chevilles_z ^ 2 + distance_chevilles_y ^ 2)
 
             'cisaillement z
             resultats_reactions(i, j).cisaillement21 = Fz2 / 4 - Mx2 * distance_chevilles_z / 2 / _
             (distance_chevilles_z ^ 2 + distance_chevilles_y ^ 2)
-            resultats_reactions(i, j).cisaillement22 = Fz2 / 4 + Mx2 * distance_chevilles_y / 2 / _
+            resultats_reactions(i, j).cisaillement22 = Fz2 / 4 + Mx2 * distance_chevilles_z / 2 / _
             (distance_chevilles_z ^ 2 + distance_chevilles_y ^ 2)
             resultats_reactions(i, j).cisaillement23 = Fz2 / 4 + Mx2 * distance_chevilles_z / 2 / _
             (distance_chevilles_z ^ 2 + distance_chevilles_y ^ 2)
-            resultats_reactions(i, j).cisaillement24 = Fz2 / 4 - Mx2 * distance_chevilles_y / 2 / _
+            resultats_reactions(i, j).cisaillement24 = Fz2 / 4 - Mx2 * distance_chevilles_z / 2 / _
             (distance_chevilles_z ^ 2 + distance_chevilles_y ^ 2)
         End If
 

@@ -48,26 +48,27 @@ Public Class Vérifications
                Assert.Empty(Erreurs)
            End Sub)
     End Sub
-    ' Opens a CODETI f1 file (under a name of its own in the temporary folder): a 1 m HEA 200 column in S235 along Z, fixed at node 1, pulled up by FZ = 10000 N at node 2.
-    Shared Sub Poteau()
+    ' Opens a CODETI f1 file (under a name of its own in the temporary folder): a 1 m HEA 200 column in S235 along Z, fixed at node 1, pulled up by FZ = 10000 N at node 2
+    ' unless other forces and moments "FX;FY;FZ;MX;MY;MZ" are given.
+    Shared Sub Poteau(Optional efforts As String = "0;0;10000;0;0;0")
         Dim n = {"", "False", "0", "", "", "0", "0", "0", "0", "0", "0", "", "", "", "0", "False"}, s = {"", "0", "", "", "0", "0", "0", "0", "0", "0", "0", "0", ""}
         Dim l As New List(Of String) From {"VERSION", "8.2.0", "CODE", "CODETI", "f1", "ELU", "NOEUDS", "2", "1", "0", "0", "0", "Encastrement"}
         l.AddRange(n) : l.AddRange({"2", "0", "0", "1000", "Libre"}) : l.AddRange(n)
         l.AddRange({"BARRES", "1", "1", "1", "2", "HEA 200", "Enc-Enc", "S235", "0", "2", "2000"}) : l.AddRange(s) : l.AddRange(s)
-        l.AddRange({"CHARGEMENTS", "1", "1", "P", "Nodal", "2", "0", "0", "10000", "0", "0", "0", "normal", "COMBINAISONS", "0", "0"})
+        l.AddRange({"CHARGEMENTS", "1", "1", "P", "Nodal", "2"}) : l.AddRange(efforts.Split(";"c)) : l.AddRange({"normal", "COMBINAISONS", "0", "0"})
         Dim f = IO.Path.Combine(IO.Path.GetTempPath, "garsavik_i7_" & Process.GetCurrentProcess.Id & ".flm")
         IO.File.WriteAllText(f, String.Join(vbCrLf, l) & vbCrLf)
         Fichiers.Ouvrir(f)
     End Sub
 
-    ' Ancrage from the node grid's Platine button on node 1: normal Z, tension, anchors 300 mm apart, plate 200 x 200 x 20.
-    Shared Sub Platine(chevilles As String)
+    ' Ancrage from the node grid's Platine button on node 1: normal Z, tension, anchors 300 mm apart (b across the other way), plate 200 x 200 x 20.
+    Shared Sub Platine(chevilles As String, Optional b As String = "300")
         Fichiers.Clic(F.Données_définition.Tableau_noeud, 5, 0)
         Dim a = F.Ancrage
         Assert.True(a.Visible And a.type_chevilles.Visible)
         a.normale_platine.SelectedItem = "Z" : a.CheckBox1_traction.Checked = True
         a.val_nombre_chevilles.SelectedItem = chevilles : a.val_axe_chevilles.SelectedItem = "X" : a.val_axe_bord.SelectedItem = "Aucun"
-        a.val_l.Text = "200" : a.val_h.Text = "200" : a.val_a.Text = "300" : a.val_b.Text = "300" : a.val_ep.Text = "20"
+        a.val_l.Text = "200" : a.val_h.Text = "200" : a.val_a.Text = "300" : a.val_b.Text = b : a.val_ep.Text = "20"
         a.type_chevilles.SelectedIndex = 0 : a.beton_fissure.SelectedIndex = 0 : a.beton_durete.SelectedIndex = 0 : a.beton_profondeur.Text = "200"
         a.validation.PerformClick()
         Assert.Equal(CInt(chevilles), données_noeuds(1).nombre_chevilles)
@@ -96,6 +97,18 @@ Public Class Vérifications
             UI(Sub() Platine("4"))
             Calcul.Calculer()
             Assert.Equal({55, 100, 20.625, 0.1375}, Platine_resultats())
+            ' 4 anchors 300 x 200 under FY = 4000 N and a torque MZ = 2000 N.m (T = 2e6 N.mm): the torsion shear is tangential, T·(b/2, a/2)/(a² + b²),
+            ' so the most loaded anchor takes √((4000/4 + T·100/Σ)² + (T·150/Σ)²).
+            Poteau("0;4000;0;0;0;2000")
+            UI(Sub() Platine("4", "200"))
+            Calcul.Calculer()
+            Dim T = 2000000.0, Σ = 300 ^ 2 + 200 ^ 2
+            Calcul.Proche(Math.Sqrt((4000 / 4 + T * 100 / Σ) ^ 2 + (T * 150 / Σ) ^ 2), UI(Function()
+                                                                                                  F.Accueil.Réactions.PerformClick()
+                                                                                                  Dim v = CDbl(F.Résultats_Réactions.Tableau_résultats_réactions(9, 0).Value)
+                                                                                                  F.Résultats_Réactions.Close()
+                                                                                                  Return v
+                                                                                              End Function))
             ' A plate on a Libre node is refused.
             Assert.Equal({"Vous ne pouvez définir une platine que pour les rotules ou encastrements."}, MessagesDe(Sub() Fichiers.Clic(F.Données_définition.Tableau_noeud, 5, 1)))
             Assert.False(UI(Function() F.m_Ancrage IsNot Nothing AndAlso F.Ancrage.Visible))
