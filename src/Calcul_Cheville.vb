@@ -29,30 +29,34 @@ Module Calcul_Cheville
                 ' Columns are read by position from SELECT *, so the table's column order fixes
                 ' the mapping. If no row matches, the node keeps its previous values; if several
                 ' rows match, the last one wins. A DBNull cell makes CDbl throw.
-                While MyDataReader.Read
-                    données_noeuds(noeud).nrks = CDbl(MyDataReader.GetValue(2))
-                    données_noeuds(noeud).gamma_ms_t = CDbl(MyDataReader.GetValue(3))
-                    données_noeuds(noeud).nrkp = CDbl(MyDataReader.GetValue(4))
-                    données_noeuds(noeud).psic = CDbl(MyDataReader.GetValue(5))
-                    données_noeuds(noeud).gamma_mp_t = CDbl(MyDataReader.GetValue(6))
-                    données_noeuds(noeud).hef = CDbl(MyDataReader.GetValue(7))
-                    données_noeuds(noeud).scrn = CDbl(MyDataReader.GetValue(8))
-                    données_noeuds(noeud).ccrn = CDbl(MyDataReader.GetValue(9))
-                    données_noeuds(noeud).scrsp = CDbl(MyDataReader.GetValue(10))
-                    données_noeuds(noeud).ccrsp = CDbl(MyDataReader.GetValue(11))
-                    données_noeuds(noeud).gamma_msp_t = CDbl(MyDataReader.GetValue(12))
-                    données_noeuds(noeud).tels = CDbl(MyDataReader.GetValue(13))
-                    données_noeuds(noeud).vrks = CDbl(MyDataReader.GetValue(14))
-                    données_noeuds(noeud).gamma_ms_c = CDbl(MyDataReader.GetValue(15))
-                    données_noeuds(noeud).k = CDbl(MyDataReader.GetValue(16))
-                    données_noeuds(noeud).gamma_mcp_c = CDbl(MyDataReader.GetValue(17))
-                    données_noeuds(noeud).lf = CDbl(MyDataReader.GetValue(18))
-                    données_noeuds(noeud).dnom = CDbl(MyDataReader.GetValue(19))
-                    données_noeuds(noeud).gamma_mc_c = CDbl(MyDataReader.GetValue(20))
-                    données_noeuds(noeud).cels = CDbl(MyDataReader.GetValue(21))
-                End While
-                ' The reader must be closed before the next ExecuteReader on the shared command.
-                MyDataReader.Close()
+                Try
+                    While MyDataReader.Read
+                        données_noeuds(noeud).nrks = CDbl(MyDataReader.GetValue(2))
+                        données_noeuds(noeud).gamma_ms_t = CDbl(MyDataReader.GetValue(3))
+                        données_noeuds(noeud).nrkp = CDbl(MyDataReader.GetValue(4))
+                        données_noeuds(noeud).psic = CDbl(MyDataReader.GetValue(5))
+                        données_noeuds(noeud).gamma_mp_t = CDbl(MyDataReader.GetValue(6))
+                        données_noeuds(noeud).hef = CDbl(MyDataReader.GetValue(7))
+                        données_noeuds(noeud).scrn = CDbl(MyDataReader.GetValue(8))
+                        données_noeuds(noeud).ccrn = CDbl(MyDataReader.GetValue(9))
+                        données_noeuds(noeud).scrsp = CDbl(MyDataReader.GetValue(10))
+                        données_noeuds(noeud).ccrsp = CDbl(MyDataReader.GetValue(11))
+                        données_noeuds(noeud).gamma_msp_t = CDbl(MyDataReader.GetValue(12))
+                        données_noeuds(noeud).tels = CDbl(MyDataReader.GetValue(13))
+                        données_noeuds(noeud).vrks = CDbl(MyDataReader.GetValue(14))
+                        données_noeuds(noeud).gamma_ms_c = CDbl(MyDataReader.GetValue(15))
+                        données_noeuds(noeud).k = CDbl(MyDataReader.GetValue(16))
+                        données_noeuds(noeud).gamma_mcp_c = CDbl(MyDataReader.GetValue(17))
+                        données_noeuds(noeud).lf = CDbl(MyDataReader.GetValue(18))
+                        données_noeuds(noeud).dnom = CDbl(MyDataReader.GetValue(19))
+                        données_noeuds(noeud).gamma_mc_c = CDbl(MyDataReader.GetValue(20))
+                        données_noeuds(noeud).cels = CDbl(MyDataReader.GetValue(21))
+                    End While
+                Finally
+                    ' The reader must be closed, even after an error, before the next ExecuteReader
+                    ' on the shared command.
+                    MyDataReader.Close()
+                End Try
                 Mycommand.Parameters.Clear()
                 ' Single load cases and combinations share one index range, from 1 to
                 ' nombre_charges + nombre_combis.
