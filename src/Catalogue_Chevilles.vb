@@ -165,6 +165,7 @@ Public Class Catalogue_Chevilles
                     ObjetDataset.RejectChanges()
                     Dim Msg As String = "Opération avortée car les champs ne sont pas remplis correctement."
                     MsgBox(Msg)
+                    ObjetConnection.Close()
                 End Try
 
             End If
@@ -270,6 +271,7 @@ Public Class Catalogue_Chevilles
             Catch exc As ArgumentException
                 Dim Msg As String = "Opération avortée car les champs ne sont pas remplis correctement."
                 MsgBox(Msg)
+                ObjetConnection.Close()
             End Try
         End If
 
