@@ -242,13 +242,13 @@ Public Class Catalogue_Profilé_nouveau
         val_b.Text = ""
         val_tw.Text = ""
         val_tf.Text = ""
+        val_d.Text = ""
         val_ax.Text = ""
         val_it.Text = ""
         val_iy.Text = ""
         val_iz.Text = ""
         val_wfy.Text = ""
         val_wfz.Text = ""
-        val_d.Text = ""
         nom.Text = ""
 
     End Sub
@@ -559,6 +559,8 @@ Public Class Catalogue_Profilé_nouveau
 
         Catch
             MsgBox("Opération avortée car les champs ne sont pas remplis correctement.")
+        Finally
+            ObjetConnection.Close()
         End Try
 
         ' Runs after success and after failure alike, so the screen closes either way.
