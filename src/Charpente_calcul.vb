@@ -100,8 +100,8 @@ Module Charpente_calcul
             cpe4_0_aire_max = cpe5_0_aire_max
             cpe6_0_aire_max = interpol_angle(c_angle, 0.0, 0.2)
             cpe7_0_aire_max = cpe6_0_aire_max
-            cpe3_90_aire_max = cpev_0
-            cpe2_90_aire_max = cpe8_0_aire_min
+            cpe3_90_aire_max = interpol_angle(c_angle, 0.2, 0.0)
+            cpe2_90_aire_max = cpe3_90_aire_max
             cpe5_90_aire_max = interpol_angle(c_angle, 0.2, 0.0)
             cpe4_90_aire_max = cpe5_90_aire_max
         End If
@@ -381,6 +381,7 @@ Module Charpente_calcul
         Dim n, compteur_b, compteur_l, s_0 As Integer
         Dim psi_0, psi_1, psi_2 As Double
         lancement_fichier()
+        If changement_donnees Then Exit Sub
 
         'Noeuds:
         Données_définition.Tableau_noeud.RowCount = 9

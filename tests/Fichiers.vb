@@ -278,6 +278,24 @@ Public Class Fichiers
                Assert.Equal({"Linéique", "2/3/4/5/6/7"}, {D.Tableau_charge(2, 0).Value, D.Tableau_charge(3, 0).Value})
                ' G = 50 daN/m² on 5 m: 2.5 N/mm downwards.
                Assert.Equal(-2.5, CDbl(D.Tableau_charge(6, 0).Value), 6)
+           End Sub)
+        ' A second portal at 10°, where zones F, G and I all take a pressure coefficient of 0.1: Non to
+        ' closing the first keeps it, Oui builds the new one, with the same wind on bars 2 and 6.
+        Dim vent_b6 = UI(Function() D.Tableau_charge(6, 8).Value)
+        UI(Sub()
+               A.CharpenteEC1.PerformClick()
+               Clic(f.Charpente_form01.PictureBox1)
+               Dim f2 = f.Charpente_form02
+               f2.hauteur.Text = "8" : f2.angle.Text = "10" : f2.largeur.Text = "20" : f2.entraxe.Text = "5" : f2.longueur.Text = "30"
+               f2.ListBox1.SelectedItem = "HEA 200" : f2.ListBox2.SelectedItem = "IPE 300" : f2.ListBox3.SelectedItem = "S235"
+               Clic(f2.PictureBox2)
+           End Sub)
+        Assert.Equal({"Voulez-vous vraiment fermer sans sauvegarder ?"}, MessagesDe(Sub() f.Charpente_form03.Button6.PerformClick(), DialogResult.No))
+        Assert.Equal(vent_b6, UI(Function() D.Tableau_charge(6, 8).Value))
+        MessagesDe(Sub() f.Charpente_form03.Button6.PerformClick(), DialogResult.Yes)
+        UI(Sub()
+               Assert.NotEqual(vent_b6, D.Tableau_charge(6, 8).Value)
+               Assert.Equal(D.Tableau_charge(6, 4).Value, D.Tableau_charge(6, 8).Value)
                f.Charpente_form03.Close()
            End Sub)
         Fermer()
