@@ -54,6 +54,9 @@ Public Class Charpente_form03
     ''' </summary>
     Public Sub calcul_charge_neige(ByVal region As String, ByVal altitude As Double, ByVal angle As Double)
 
+        ' No band covers altitudes above 2000 m, so c_sk and c_sad are left as they are.
+        If altitude > 2000 Then Exit Sub
+
         '==============================================================================================
         'CALCUL DES CHARGES DE NEIGE EN FONCTION DE LA REGION ET DE L'ALTITUDE 
         '==============================================================================================
