@@ -18,8 +18,8 @@ Module Données_récupération
         Dim Morateur, j, va, ns As Integer
         Dim oledbdr As OleDbDataReader
 
-        ' An InvalidCastException from any cell ends the read. Entries not yet filled keep their
-        ' default values.
+        ' An InvalidCastException from any cell ends the read. Only the nodes read in full are
+        ' kept.
         Try
             If données_noeuds IsNot Nothing Then
                  ReDim sauvegarde_données_noeuds(nombre_noeuds)
@@ -55,34 +55,37 @@ Module Données_récupération
                     .CoordX = VB.IIf(Tableau.Item(1, va - 1).Value IsNot Nothing, Tableau.Item(1, va - 1).Value, 0)
                     .CoordY = VB.IIf(Tableau.Item(2, va - 1).Value IsNot Nothing, Tableau.Item(2, va - 1).Value, 0)
                     .CoordZ = VB.IIf(Tableau.Item(3, va - 1).Value IsNot Nothing, Tableau.Item(3, va - 1).Value, 0)
-                    .Appui = Tableau.Item(4, va - 1).Value.ToString
+                    .Appui = System.Convert.ToString(Tableau.Item(4, va - 1).Value)
 
                     Mycommand.CommandText = "SELECT * FROM APPUIS WHERE Nom = ?"
                     Mycommand.Parameters.Clear()
-                    Mycommand.Parameters.AddWithValue("Nom", Tableau.Item(4, va - 1).Value.ToString)
+                    Mycommand.Parameters.AddWithValue("Nom", System.Convert.ToString(Tableau.Item(4, va - 1).Value))
                     oledbdr = Mycommand.ExecuteReader()
-                    ' If several supports share the name, the last row wins. If none matches, the
-                    ' support fields keep their defaults.
-                    Do While oledbdr.Read
-                        ' A direction is blocked when the stored text starts with "t" in any case,
-                        ' for example "True" or "true".
-                        .BlocageDX = oledbdr.GetValue(2).ToString.StartsWith("t", True, Nothing)
-                        .BlocageDY = oledbdr.GetValue(3).ToString.StartsWith("t", True, Nothing)
-                        .BlocageDZ = oledbdr.GetValue(4).ToString.StartsWith("t", True, Nothing)
-                        .BlocageRX = oledbdr.GetValue(5).ToString.StartsWith("t", True, Nothing)
-                        .BlocageRY = oledbdr.GetValue(6).ToString.StartsWith("t", True, Nothing)
-                        .BlocageRZ = oledbdr.GetValue(7).ToString.StartsWith("t", True, Nothing)
-                        .RaideurDX = CDbl(oledbdr.GetValue(8))
-                        .RaideurDY = CDbl(oledbdr.GetValue(9))
-                        .RaideurDZ = CDbl(oledbdr.GetValue(10))
-                        ' Rotational stiffnesses are scaled by 1000, while translational ones are
-                        ' read as stored. For example, 2.5 becomes 2500.
-                        .RaideurRX = CDbl(oledbdr.GetValue(11)) * 1000
-                        .RaideurRY = CDbl(oledbdr.GetValue(12)) * 1000
-                        .RaideurRZ = CDbl(oledbdr.GetValue(13)) * 1000
-                    Loop
+                    Try
+                        ' If several supports share the name, the last row wins. If none matches,
+                        ' the support fields keep their defaults.
+                        Do While oledbdr.Read
+                            ' A direction is blocked when the stored text starts with "t" in any
+                            ' case, for example "True" or "true".
+                            .BlocageDX = oledbdr.GetValue(2).ToString.StartsWith("t", True, Nothing)
+                            .BlocageDY = oledbdr.GetValue(3).ToString.StartsWith("t", True, Nothing)
+                            .BlocageDZ = oledbdr.GetValue(4).ToString.StartsWith("t", True, Nothing)
+                            .BlocageRX = oledbdr.GetValue(5).ToString.StartsWith("t", True, Nothing)
+                            .BlocageRY = oledbdr.GetValue(6).ToString.StartsWith("t", True, Nothing)
+                            .BlocageRZ = oledbdr.GetValue(7).ToString.StartsWith("t", True, Nothing)
+                            .RaideurDX = CDbl(oledbdr.GetValue(8))
+                            .RaideurDY = CDbl(oledbdr.GetValue(9))
+                            .RaideurDZ = CDbl(oledbdr.GetValue(10))
+                            ' Rotational stiffnesses are scaled by 1000, while translational ones
+                            ' are read as stored. For example, 2.5 becomes 2500.
+                            .RaideurRX = CDbl(oledbdr.GetValue(11)) * 1000
+                            .RaideurRY = CDbl(oledbdr.GetValue(12)) * 1000
+                            .RaideurRZ = CDbl(oledbdr.GetValue(13)) * 1000
+                        Loop
 
-                    oledbdr.Close()
+                    Finally
+                        oledbdr.Close()
+                    End Try
                     Mycommand.Parameters.Clear()
                     If sauvegarde_données_noeuds IsNot Nothing Then
                         Try
@@ -124,6 +127,8 @@ suite:
             Next va
 
         Catch e As System.InvalidCastException
+            nombre_noeuds = Morateur - 1
+            ReDim Preserve données_noeuds(nombre_noeuds)
         End Try
     End Sub
 
@@ -171,24 +176,27 @@ suite:
                 End If
 
                 Mycommand.Parameters.Clear()
-                Mycommand.Parameters.AddWithValue("MATERIAU", Tableau.Item(5, j - 1).Value.ToString)
+                Mycommand.Parameters.AddWithValue("MATERIAU", System.Convert.ToString(Tableau.Item(5, j - 1).Value))
                 oledbdr = Mycommand.ExecuteReader()
-                Do While oledbdr.Read
-                    données_barres(Morateur).YOUNG = CDbl(oledbdr.GetValue(0))
-                    ' Density is divided by 1e9, so 7850 becomes 7.85E-6.
-                    données_barres(Morateur).VOLUMIQUE = CDbl(oledbdr.GetValue(1)) / (1000000000)
-                    données_barres(Morateur).POISSON = CDbl(oledbdr.GetValue(2))
-                    ' Only the columns selected by the active code's query are read: 3 with no
-                    ' code, 5 for CODETI and 6 for RCC-M.
-                    If activation_code <> "aucun" Then
-                        données_barres(Morateur).ELASTIQUE = CDbl(oledbdr.GetValue(3))
-                        données_barres(Morateur).RUPTURE = CDbl(oledbdr.GetValue(4))
-                        If activation_code = "RCC-M" Then
-                            données_barres(Morateur).ADMISSIBLE = CDbl(oledbdr.GetValue(5))
+                Try
+                    Do While oledbdr.Read
+                        données_barres(Morateur).YOUNG = CDbl(oledbdr.GetValue(0))
+                        ' Density is divided by 1e9, so 7850 becomes 7.85E-6.
+                        données_barres(Morateur).VOLUMIQUE = CDbl(oledbdr.GetValue(1)) / (1000000000)
+                        données_barres(Morateur).POISSON = CDbl(oledbdr.GetValue(2))
+                        ' Only the columns selected by the active code's query are read: 3 with no
+                        ' code, 5 for CODETI and 6 for RCC-M.
+                        If activation_code <> "aucun" Then
+                            données_barres(Morateur).ELASTIQUE = CDbl(oledbdr.GetValue(3))
+                            données_barres(Morateur).RUPTURE = CDbl(oledbdr.GetValue(4))
+                            If activation_code = "RCC-M" Then
+                                données_barres(Morateur).ADMISSIBLE = CDbl(oledbdr.GetValue(5))
+                            End If
                         End If
-                    End If
-                Loop
-                oledbdr.Close()
+                    Loop
+                Finally
+                    oledbdr.Close()
+                End Try
 
                 Mycommand.CommandText = "SELECT CODE_IMAGE, DIM_h, DIM_b, d, AX, AY, AZ, WY, WZ, J, IY, IZ, WT, WFY, WFZ FROM OMARO WHERE PROFILE = ?"
                 Mycommand.Parameters.Clear()
@@ -222,7 +230,7 @@ suite:
                 données_barres(Morateur).Noeud2 = Tableau.Item(2, j - 1).Value
                 données_barres(Morateur).Profilé = Tableau.Item(3, j - 1).Value.ToString
                 données_barres(Morateur).Liaisons = Tableau.Item(4, j - 1).Value.ToString
-                données_barres(Morateur).Matériau = Tableau.Item(5, j - 1).Value.ToString
+                données_barres(Morateur).Matériau = System.Convert.ToString(Tableau.Item(5, j - 1).Value)
                 données_barres(Morateur).Angle = CDbl(Tableau.Item(6, j - 1).Value)
 
 

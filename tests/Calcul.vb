@@ -80,6 +80,10 @@ Public Class Calcul
             Next
             Ouvrir(Flm({"1;0;0;0;Encastrement", "2;1000;0;0;Libre", "3;0;1000;0;Libre"}, {"1;1;2;IPE 200;Enc-Enc;S235"}, {"1;P;Nodal;2;0;0;-1000;0;0;0"}, {}))
             Assert.Equal({"Le noeud 3 n'est pas extrémité de barre."}, Calculer())
+            ' A coordinate that is not a number ends the node list before that node.
+            Ouvrir(Porte_a_faux)
+            UI(Sub() Fichiers.Saisir(Forms.Données_définition.Tableau_noeud, 1, 1, "mille"))
+            Assert.Equal({"La barre 1 est définie par un noeud non existant."}, Calculer())
             ' A model with no support: the stiffness is singular.
             Ouvrir(Flm({"1;0;0;0;Libre", "2;1000;0;0;Libre"}, {"1;1;2;IPE 200;Enc-Enc;S235"}, {"1;P;Nodal;2;0;0;-1000;0;0;0"}, {}))
             Assert.Equal({"Calcul impossible car matrice non inversible. Vérifiez vos conditions limites."}, Calculer())
