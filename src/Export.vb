@@ -17,15 +17,16 @@ Imports System.Math
 Module Export
     Sub export_excel_resultats(ByVal tableau As DataGridView, ByVal precision As Integer, ByVal type As String)
 
-        ' The format string is built from the precision. For example, precision 3 gives "0,000". A
-        ' precision of 0 or less leaves "0,".
-        Dim precision_tableau As String = "0,"
+        ' The format string is built from the precision. For example, precision 3 gives "0.000". A
+        ' precision of 0 or less leaves "0".
+        Dim precision_tableau As String = "0"
         Dim k As Integer
         Dim ligne, colonne As Integer
 
         'On calcule le format selon le nombre de chiffres apres la virgule
         While k < precision
             ' k starts at 0, so the loop appends exactly precision zeros.
+            If k = 0 Then precision_tableau = precision_tableau & "."
             k = k + 1
             precision_tableau = precision_tableau & "0"
         End While

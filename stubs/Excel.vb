@@ -172,13 +172,13 @@ Public Class Excel_Feuille
         Return If(colonne > 26, Lettres((colonne - 1) \ 26), "") & ChrW(65 + (colonne - 1) Mod 26)
     End Function
 
-    ' What the grid shows: a number with a format like "0,000" gets as many decimals as the format
-    ' has zeros after its separator, which is what the program means by it.
+    ' What the grid shows: a number with a format like "0.000" gets as many decimals as the format
+    ' has zeros after its point, as in Excel, whose NumberFormat always uses the point.
     Friend Function Texte(ligne As Integer, colonne As Integer) As Object
         Dim cle As New Point(colonne, ligne), valeur As Object = Nothing, format As String = Nothing
         Cellules.TryGetValue(cle, valeur)
         If Not (TypeOf valeur Is Double AndAlso Formats.TryGetValue(cle, format)) Then Return valeur
-        Dim i = format.IndexOfAny({","c, "."c})
+        Dim i = format.IndexOf("."c)
         Return CDbl(valeur).ToString("F" & If(i < 0, 0, format.Length - i - 1))
     End Function
 
