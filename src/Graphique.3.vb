@@ -112,36 +112,39 @@ Partial Public Class Graphique
         ' trigger another reset.
         If OnResetDevice Then Exit Sub
         OnResetDevice = True
+        Try
 
-        ' The render loop is stopped first so that no frame draws on the device while it is being
-        ' reset.
-        Arreter_Boucle()
+            ' The render loop is stopped first so that no frame draws on the device while it is
+            ' being reset.
+            Arreter_Boucle()
 
-        ' The back buffer follows the picture box size so the image is not stretched after a
-        ' resize.
-        presentParams.BackBufferWidth = PictureBox_Render.Width
-        presentParams.BackBufferHeight = PictureBox_Render.Height
-        ' The sprite and font must release their device resources before Reset and recreate them
-        ' after it, or the Reset fails.
-        mySprite.OnLostDevice() : D3DEcriture.OnLostDevice()
-        DirectX9.Reset(New PresentParameters() {presentParams})
-        mySprite.OnResetDevice() : D3DEcriture.OnResetDevice()
+            ' The back buffer follows the picture box size so the image is not stretched after a
+            ' resize.
+            presentParams.BackBufferWidth = PictureBox_Render.Width
+            presentParams.BackBufferHeight = PictureBox_Render.Height
+            ' The sprite and font must release their device resources before Reset and recreate them
+            ' after it, or the Reset fails.
+            mySprite.OnLostDevice() : D3DEcriture.OnLostDevice()
+            DirectX9.Reset(New PresentParameters() {presentParams})
+            mySprite.OnResetDevice() : D3DEcriture.OnResetDevice()
 
-        '---------------------------------------------------------------------
-        'ANTI ALIASING
-        If mSupport_LineAA Then DirectX9.RenderState.AntiAliasedLineEnable = True
-        If mSupport_AA > 0 Then DirectX9.RenderState.MultiSampleAntiAlias = True
-        DirectX9.RenderState.ZBufferEnable = True
-        DirectX9.RenderState.Lighting = False
-        DirectX9.RenderState.CullMode = Cull.None
-        DirectX9.SamplerState(0).MagFilter = TextureFilter.Linear
-        DirectX9.SamplerState(0).MinFilter = TextureFilter.Linear
-        DirectX9.SamplerState(0).MipFilter = TextureFilter.Point
-        '---------------------------------------------------------------------
+            '---------------------------------------------------------------------
+            'ANTI ALIASING
+            If mSupport_LineAA Then DirectX9.RenderState.AntiAliasedLineEnable = True
+            If mSupport_AA > 0 Then DirectX9.RenderState.MultiSampleAntiAlias = True
+            DirectX9.RenderState.ZBufferEnable = True
+            DirectX9.RenderState.Lighting = False
+            DirectX9.RenderState.CullMode = Cull.None
+            DirectX9.SamplerState(0).MagFilter = TextureFilter.Linear
+            DirectX9.SamplerState(0).MinFilter = TextureFilter.Linear
+            DirectX9.SamplerState(0).MipFilter = TextureFilter.Point
+            '---------------------------------------------------------------------
 
-        OnResetDevice = False
+        Finally
+            OnResetDevice = False
 
-        Lancer_Boucle()
+            Lancer_Boucle()
+        End Try
 
     End Sub
 #End Region
@@ -699,7 +702,7 @@ Partial Public Class Graphique
 
             ' Escape leaves an add or move sub-mode for its parent mode and changes no other mode.
             If Gestion_periph.Key_Pressed(Key.Escape) Then
-                If Definir_Mode_Edition = eEditionMode.Barre_Ajouter Then
+                If Definir_Mode_Edition = eEditionMode.Barre_Ajouter Or Definir_Mode_Edition = eEditionMode.Barre_Deplacer Then
                     Definir_Mode_Edition = eEditionMode.Barre
                 ElseIf Definir_Mode_Edition = eEditionMode.Noeud_Ajouter Or Definir_Mode_Edition = eEditionMode.Noeud_Deplacer Then
                     Definir_Mode_Edition = eEditionMode.Noeud
