@@ -416,7 +416,9 @@ Partial Public Class Graphique
         ' The last 4 characters, the extension, are dropped. Str puts a leading space before
         ' positive numbers, and Substring(1) removes it. For example, "C:\calcul.flm" with counter
         ' 3 gives "C:\calcul_3.jpg".
-        SurfaceLoader.Save((chemin_fichier.Substring(0, chemin_fichier.Length - 4) & "_" & Str(compteur_screenshot).Substring(1)) & ".jpg", ImageFileFormat.Jpg, DirectX9.GetBackBuffer(0, 0, BackBufferType.Mono))
+        Using backBuffer As Surface = DirectX9.GetBackBuffer(0, 0, BackBufferType.Mono)
+            SurfaceLoader.Save((chemin_fichier.Substring(0, chemin_fichier.Length - 4) & "_" & Str(compteur_screenshot).Substring(1)) & ".jpg", ImageFileFormat.Jpg, backBuffer)
+        End Using
     End Sub
 
     Private Sub Bouton_ancrage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Bouton_ancrage.Click
@@ -454,9 +456,12 @@ Partial Public Class Graphique
     End Sub
     Private Sub Textbox_zoom_deformee_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Textbox_zoom_deformee.TextChanged
         ' Empty text falls back to a factor of 1, leaving the deformation unscaled. Other text is
-        ' converted implicitly, and non-numeric text throws.
+        ' converted implicitly, and non-numeric text is ignored.
         If Textbox_zoom_deformee.Text <> "" Then
-            zoom_deformee = Textbox_zoom_deformee.Text
+            Try
+                zoom_deformee = Textbox_zoom_deformee.Text
+            Catch
+            End Try
         Else
             zoom_deformee = 1
         End If
@@ -465,7 +470,10 @@ Partial Public Class Graphique
     Private Sub TextBox_taille_blocage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox_taille_blocage.TextChanged
         ' Empty text means 0; other text is converted implicitly.
         If TextBox_taille_blocage.Text <> "" Then
-            taille_blocage = TextBox_taille_blocage.Text
+            Try
+                taille_blocage = TextBox_taille_blocage.Text
+            Catch
+            End Try
         Else
             taille_blocage = 0
         End If
@@ -568,10 +576,11 @@ Partial Public Class Graphique
 
     Friend Sub BitmapToTexture(ByRef bitmap As Bitmap, ByRef texture As Texture, ByVal colorkey As Integer)
         texture = New Texture(DirectX9, bitmap.Width, bitmap.Height, 0, 0, Format.A8R8G8B8, Pool.Managed)
-        Dim sourceBms As GraphicsStream = CType(texture.LockRectangle(0, 0), GraphicsStream)
-        ' This bitmap writes straight into the locked level-0 surface, with a row stride of Width
-        ' * 4 bytes for A8R8G8B8.
-        Dim sourceBmp As New Bitmap(bitmap.Width, bitmap.Height, (bitmap.Width * 4), Imaging.PixelFormat.Format32bppPArgb, sourceBms.InternalData)
+        Dim pitch As Integer
+        Dim sourceBms As GraphicsStream = CType(texture.LockRectangle(0, LockFlags.None, pitch), GraphicsStream)
+        ' This bitmap writes straight into the locked level-0 surface, with the row stride given
+        ' by the surface pitch.
+        Dim sourceBmp As New Bitmap(bitmap.Width, bitmap.Height, pitch, Imaging.PixelFormat.Format32bppPArgb, sourceBms.InternalData)
         For AxeY As Integer = 0 To bitmap.Height - 1
             For AxeX As Integer = 0 To bitmap.Width - 1
                 Dim temp As System.Drawing.Color = bitmap.GetPixel(AxeX, AxeY)
@@ -584,8 +593,10 @@ Partial Public Class Graphique
                 End If
             Next
         Next
-        texture.UnlockRectangle(0)
+        Dim firstTexture As Texture = texture
         texture = Microsoft.DirectX.Direct3D.Texture.FromBitmap(DirectX9, sourceBmp, 0, Pool.Managed)
+        firstTexture.UnlockRectangle(0)
+        firstTexture.Dispose()
         sourceBms.Dispose() : sourceBms = Nothing
         sourceBmp.Dispose() : sourceBmp = Nothing
     End Sub

@@ -358,9 +358,12 @@ Namespace Global.Microsoft.DirectX.Direct3D
 
     ' The back buffer: its size and the colour it was last cleared to.
     Public Class Surface
+        Implements IDisposable
         Friend ReadOnly Width, Height As Integer, Fond As System.Drawing.Color
         Friend Sub New(ByVal w As Integer, ByVal h As Integer, ByVal c As System.Drawing.Color)
             Width = w : Height = h : Fond = c
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
 
@@ -386,7 +389,8 @@ Namespace Global.Microsoft.DirectX.Direct3D
         Public Shared Function FromBitmap(ByVal device As Device, ByVal image As Bitmap, ByVal use As Usage, ByVal pool As Pool) As Texture
             Return New Texture(device, image.Width, image.Height, 1, use, Format.A8R8G8B8, pool)
         End Function
-        Public Function LockRectangle(ByVal level As Integer, ByVal flags As LockFlags) As GraphicsStream
+        Public Function LockRectangle(ByVal level As Integer, ByVal flags As LockFlags, ByRef pitch As Integer) As GraphicsStream
+            pitch = w * 4
             If data = IntPtr.Zero Then data = System.Runtime.InteropServices.Marshal.AllocHGlobal(w * h * 4)
             Return New GraphicsStream(data)
         End Function

@@ -165,6 +165,12 @@ Public Class Vue3D
             UI(Sub() G.Combo_deformee.SelectedIndex = 1) : Trames()
             Assert.Contains(Textes(), Function(x) x.StartsWith("Affichage déformée : chargement1"))
             Assert.Contains(Sommets("Line_Array"), Function(v) v.Color = Color.Magenta.ToArgb AndAlso v.Position.X > 5000)
+            ' A minus sign typed first in the deformation zoom waits for the number.
+            UI(Sub()
+                   G.Textbox_zoom_deformee.Text = "-"
+                   G.Textbox_zoom_deformee.Text = "-2"
+               End Sub)
+            Assert.Equal(-2, UI(Function() zoom_deformee))
             ' The JPG view next to the calculation file.
             Dim jpg = IO.Path.Combine(IO.Path.GetTempPath(), "garsavik_i5_1.jpg")
             IO.File.Delete(jpg)
