@@ -112,6 +112,7 @@ Partial Public Class Graphique
         If Not D3DEcriture Is Nothing Then D3DEcriture.Dispose()
         D3DEcriture = Nothing
         D3DEcriture = New Direct3D.Font(DirectX9, mfont)
+        mfont.Dispose()
         ' Preloads glyphs 0 to 255 so that drawing text does not have to build them on first use.
         D3DEcriture.PreloadCharacters(0, 255)
         changement_rendu_graphique = True

@@ -425,8 +425,9 @@ Namespace Global.Microsoft.DirectX.Direct3D
 
     Public Class Font
         Private ReadOnly police As System.Drawing.Font
+        ' D3DX builds its own font from the description, so the caller may dispose its font.
         Public Sub New(ByVal device As Device, ByVal font As System.Drawing.Font)
-            police = font
+            police = CType(font.Clone(), System.Drawing.Font)
         End Sub
         ' Draws nothing; returns the height of the text, as D3DX does.
         Public Function DrawText(ByVal sprite As Sprite, ByVal text As String, ByVal x As Integer, ByVal y As Integer, ByVal color As System.Drawing.Color) As Integer
