@@ -24,7 +24,6 @@ Module Killer
         If prob = 0 Then
 
             Dim xlapp As Object
-            xlapp = CreateObject("Excel.Application")
             xlapp = appXls.ActiveWorkbook
         
             xlapp.Save()
@@ -54,7 +53,6 @@ Module Killer
 
         
             Dim xlapp As Object
-            xlapp = CreateObject("Word.Application")
             xlapp = appdoc.ActiveDocument
 
             xlapp.Save()
