@@ -63,7 +63,7 @@ Public Class Résultats_efforts
             remplissage()
             formatage()
         Else
-            precision = TextBox1.Text
+            precision = CInt(Val(TextBox1.Text))
             choix_precision_utilisateur = 1
             remplissage()
             formatage()

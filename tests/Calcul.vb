@@ -92,7 +92,7 @@ Public Class Calcul
         End Try
     End Sub
     ' A results window from the home window's Résultats menu: its lists, a value, a filter on the
-    ' first case, -1 decimals (back to the window's default) then 3, then Fermer unless garder.
+    ' first case, -1 decimals (back to the window's default), text (no decimals) then 3, then Fermer unless garder.
     Shared Sub Fenetre(item As ToolStripMenuItem, forme As Func(Of Form), elements As String, lignes As Integer, col As Integer, valeur As Double, Optional garder As Boolean = False)
         UI(Sub()
                item.PerformClick()
@@ -109,6 +109,9 @@ Public Class Calcul
                c("TextBox1").Text = "-1"
                CType(c("Button2"), Button).PerformClick()
                Assert.Equal(départ, g.Columns(col).DefaultCellStyle.Format)
+               c("TextBox1").Text = "trois"
+               CType(c("Button2"), Button).PerformClick()
+               Assert.Equal("0.", g.Columns(col).DefaultCellStyle.Format)
                c("TextBox1").Text = "3"
                CType(c("Button2"), Button).PerformClick()
                Assert.Equal("0.000", g.Columns(col).DefaultCellStyle.Format)
