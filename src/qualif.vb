@@ -659,8 +659,7 @@ Module Qualif
         lecture_fichier()
 
         Données_définition.MdiParent = Accueil
-        Données_définition.Anchor = AnchorStyles.Top
-        Données_définition.Anchor = AnchorStyles.Left
+        Données_définition.Anchor = AnchorStyles.Top Or AnchorStyles.Left
         Données_définition.Show()
 
         noeuds_récupération(Données_définition.Tableau_noeud)
