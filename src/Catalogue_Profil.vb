@@ -310,6 +310,7 @@ Public Class Catalogue_Profilé
                 Catch ex As ArgumentException
                     ' The aborted change is dropped, so that the next Update does not write it.
                     ObjetDataset.RejectChanges()
+                    ObjetConnection.Close()
                     MsgBox("Opération avortée car les champs ne sont pas remplis correctement.")
                 End Try
             End If
