@@ -114,7 +114,7 @@ Public Class Résultats_Contraintes
             Call remplissage()
             Call formatage()
         Else
-            precision = CInt(TextBox1.Text)
+            precision = CInt(Val(TextBox1.Text))
             choix_precision_utilisateur = 1
             Call remplissage()
             Call formatage()
