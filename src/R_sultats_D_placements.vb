@@ -68,8 +68,7 @@ Public Class Résultats_Déplacements
             remplissage()
             formatage()
         Else
-            ' The text is converted to Integer implicitly, so non-numeric input throws here.
-            precision = TextBox1.Text
+            precision = CInt(Val(TextBox1.Text))
             choix_precision_utilisateur = 1
             remplissage()
             formatage()
