@@ -104,8 +104,7 @@ Public Class Résultats_Réactions
             Call remplissage()
             Call formatage()
         Else
-            ' The text is converted implicitly to Integer, so it must hold a whole number.
-            precision = TextBox1.Text
+            precision = CInt(Val(TextBox1.Text))
             choix_precision_utilisateur = 1
             Call remplissage()
             Call formatage()
