@@ -133,10 +133,10 @@ Public Class Catalogues
                    Assert.Contains("REC 200x100", d.Profilé.Items.Cast(Of String))
                    d.Tableau_barre(3, 0).Value = "REC 200x100"
                    d.Lancement_calculs.PerformClick()
+                   Assert.Equal(20000, données_barres(1).AX)
+                   Assert.Equal(6666.67 * 10000, données_barres(1).IY, 0)
+                   Assert.Equal(16666.67, données_barres(1).AY, 2)
                End Sub)
-            Assert.Equal(20000, données_barres(1).AX)
-            Assert.Equal(6666.67 * 10000, données_barres(1).IY, 0)
-            Assert.Equal(16666.67, données_barres(1).AY, 2)
         End Sub)
     End Sub
 
@@ -203,12 +203,15 @@ Public Class Catalogues
             ' A load along a blocked direction is refused; without it the calculation runs.
             Assert.Equal({"Le chargement nodal 1 est appliqué sur un degré de liberté bloqué."}, Clic(d.Lancement_calculs, Nothing, Nothing))
             UI(Sub() d.Tableau_charge(4, 0).Value = Nothing)
-            Clic(d.Lancement_calculs, Nothing, Nothing)
-            Assert.True(données_noeuds(2).BlocageDX And Not données_noeuds(2).BlocageDZ)
-            Assert.Equal(500, données_noeuds(2).RaideurDZ)
-            Dim dep = resultats_deplacements(2, 1)
-            Assert.True(dep.DZ < 0 And dep.RY = 0)
-            Assert.Equal(1000, Math.Abs(resultats_reactions(1, 1).FZ) + 500 * Math.Abs(dep.DZ), 3)
+            ' The results are read on the program's thread, where the 3D view also re-reads the grids.
+            UI(Sub()
+                   d.Lancement_calculs.PerformClick()
+                   Assert.True(données_noeuds(2).BlocageDX And Not données_noeuds(2).BlocageDZ)
+                   Assert.Equal(500, données_noeuds(2).RaideurDZ)
+                   Dim dep = resultats_deplacements(2, 1)
+                   Assert.True(dep.DZ < 0 And dep.RY = 0)
+                   Assert.Equal(1000, Math.Abs(resultats_reactions(1, 1).FZ) + 500 * Math.Abs(dep.DZ), 3)
+               End Sub)
         End Sub)
     End Sub
 
