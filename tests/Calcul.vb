@@ -28,7 +28,7 @@ Public Class Calcul
         {"1;P;Nodal;2;0;0;-1000;0;0;0", "2;q;Linéique;1;0;0;-1"}, {"101;ELU;1;1.35;2;1.5"})
 
     Shared Function Ouvrir(contenu As String) As List(Of String)
-        Dim f = Path.Combine(Path.GetTempPath(), "garsavik_i5.flm")
+        Dim f = Path.Combine(Path.GetTempPath(), "garsavik_calcul.flm")
         File.WriteAllText(f, contenu)
         Fichier_choisi(f)
         Return MessagesDe(Sub() Forms.Accueil.Ouvrir.PerformClick(), DialogResult.Yes)

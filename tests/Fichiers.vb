@@ -13,7 +13,7 @@ Public Class Fichiers
     Shared Function D() As Données_définition
         Return f.Données_définition
     End Function
-    Shared ReadOnly Dossier As String = Path.Combine(Path.GetTempPath, "garsavik_i4")
+    Shared ReadOnly Dossier As String = Path.Combine(Path.GetTempPath, "garsavik_fichiers")
     Shared ReadOnly Exemples As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..")
 
     ' A click the user makes on a control or a grid cell (the protected On... the control raises).
@@ -375,7 +375,7 @@ Public Class Fichiers
 
     <Fact>
     Sub Aide_Copyright_et_Centrer()
-        Dim visionneuse = Path.Combine(Path.GetTempPath, "visionneuse_i4"), vu = visionneuse & ".txt"
+        Dim visionneuse = Path.Combine(Path.GetTempPath, "visionneuse"), vu = visionneuse & ".txt"
         File.WriteAllText(visionneuse, "#!/bin/sh" & vbLf & "echo ""$@"" > " & vu & vbLf)
         Process.Start("chmod", "+x " & visionneuse).WaitForExit()
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", visionneuse)

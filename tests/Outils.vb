@@ -116,7 +116,7 @@ Public Class Outils
 
     <Fact>
     Sub Export_note_ecrit_modele_resultats_ratios_du_code_et_frequences()
-        Dim dossier = Path.Combine(Path.GetTempPath, "garsavik_i8")
+        Dim dossier = Path.Combine(Path.GetTempPath, "garsavik_outils")
         Directory.CreateDirectory(dossier)
         Assert.Equal({"Aucun fichier de calcul n'est ouvert ou le calcul n'a pas été lancé."}, MessagesDe(Sub() A.Export_note.PerformClick()))
         ' A 1 m HEA 200 cantilever along X, fixed at node 1; case 1: FZ -1000 N at node 2, case 2: FX 500 N, 101 = 1.35·1 + 1.5·2.

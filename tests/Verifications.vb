@@ -56,7 +56,7 @@ Public Class Vérifications
         l.AddRange(n) : l.AddRange({"2", "0", "0", "1000", "Libre"}) : l.AddRange(n)
         l.AddRange({"BARRES", "1", "1", "1", "2", "HEA 200", "Enc-Enc", "S235", "0", "2", "2000"}) : l.AddRange(s) : l.AddRange(s)
         l.AddRange({"CHARGEMENTS", "1", "1", "P", "Nodal", "2"}) : l.AddRange(efforts.Split(";"c)) : l.AddRange({"normal", "COMBINAISONS", "0", "0"})
-        Dim f = IO.Path.Combine(IO.Path.GetTempPath, "garsavik_i7_" & Process.GetCurrentProcess.Id & ".flm")
+        Dim f = IO.Path.Combine(IO.Path.GetTempPath, "garsavik_poteau_" & Process.GetCurrentProcess.Id & ".flm")
         IO.File.WriteAllText(f, String.Join(vbCrLf, l) & vbCrLf)
         Fichiers.Ouvrir(f)
     End Sub

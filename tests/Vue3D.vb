@@ -172,7 +172,7 @@ Public Class Vue3D
                End Sub)
             Assert.Equal(-2, UI(Function() zoom_deformee))
             ' The JPG view next to the calculation file.
-            Dim jpg = IO.Path.Combine(IO.Path.GetTempPath(), "garsavik_i5_1.jpg")
+            Dim jpg = IO.Path.Combine(IO.Path.GetTempPath(), "garsavik_calcul_1.jpg")
             IO.File.Delete(jpg)
             UI(Sub() G.Bouton_screenshot.PerformClick())
             Assert.True(IO.File.Exists(jpg))
