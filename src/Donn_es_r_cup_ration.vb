@@ -15,7 +15,7 @@ Module Données_récupération
     'écrit les noeuds dans le tableau de données
     Public Sub noeuds_récupération(ByVal Tableau As System.Windows.Forms.DataGridView)
 
-        Dim Morateur, j, va, ns As Integer
+        Dim compteur, j, va, ns As Integer
         Dim oledbdr As OleDbDataReader
 
         ' An InvalidCastException from any cell ends the read. Only the nodes read in full are
@@ -31,14 +31,14 @@ Module Données_récupération
 
             nombre_noeuds = Tableau.RowCount
             ' A row counts as a node when at least one coordinate is filled. The same test below
-            ' keeps Morateur within nombre_noeuds. Arrays are used from index 1.
+            ' keeps compteur within nombre_noeuds. Arrays are used from index 1.
             For j = 1 To Tableau.RowCount
                 If Tableau.Item(1, j - 1).Value Is Nothing And Tableau.Item(2, j - 1).Value Is Nothing And Tableau.Item(3, j - 1).Value Is Nothing Then
                     nombre_noeuds = nombre_noeuds - 1
                 End If
             Next j
             ReDim données_noeuds(nombre_noeuds)
-            Morateur = 0
+            compteur = 0
 
             For va = 1 To Tableau.RowCount
                 If Tableau.Item(1, va - 1).Value Is Nothing Then
@@ -47,9 +47,9 @@ Module Données_récupération
                     End If
                 End If
 
-                Morateur = Morateur + 1
+                compteur = compteur + 1
 
-                With données_noeuds(Morateur)
+                With données_noeuds(compteur)
                     .Numero = CInt(Tableau.Item(0, va - 1).Value)
                     ' An empty coordinate is taken as 0.
                     .CoordX = VB.IIf(Tableau.Item(1, va - 1).Value IsNot Nothing, Tableau.Item(1, va - 1).Value, 0)
@@ -127,14 +127,14 @@ suite:
             Next va
 
         Catch e As System.InvalidCastException
-            nombre_noeuds = Morateur - 1
+            nombre_noeuds = compteur - 1
             ReDim Preserve données_noeuds(nombre_noeuds)
         End Try
     End Sub
 
     Public Sub barres_récupération(ByVal Tableau As System.Windows.Forms.DataGridView)
 
-        Dim Mreffactice, i, j, Morateur As Integer
+        Dim indice_sauvegarde, i, j, compteur As Integer
         Dim oledbdr As OleDbDataReader
 
         ' An InvalidCastException ends the read, and the local axes are then not built.
@@ -155,13 +155,13 @@ suite:
                 End If
             Next i
             ReDim données_barres(nombre_barres)
-            Morateur = 0
+            compteur = 0
 
             For j = 1 To Tableau.RowCount
 
                 If Tableau.Item(1, j - 1).Value Is Nothing OrElse Tableau.Item(2, j - 1).Value Is Nothing Then Continue For
 
-                Morateur = Morateur + 1
+                compteur = compteur + 1
 
                 If activation_code = "RCC-M" Then
                     Mycommand.CommandText = "SELECT YOUNG, VOLUMIQUE, POISSON, ELASTIQUE, RUPTURE, ADMISSIBLE FROM MATERIAU WHERE MATERIAU = ?"
@@ -180,17 +180,17 @@ suite:
                 oledbdr = Mycommand.ExecuteReader()
                 Try
                     Do While oledbdr.Read
-                        données_barres(Morateur).YOUNG = CDbl(oledbdr.GetValue(0))
+                        données_barres(compteur).YOUNG = CDbl(oledbdr.GetValue(0))
                         ' Density is divided by 1e9, so 7850 becomes 7.85E-6.
-                        données_barres(Morateur).VOLUMIQUE = CDbl(oledbdr.GetValue(1)) / (1000000000)
-                        données_barres(Morateur).POISSON = CDbl(oledbdr.GetValue(2))
+                        données_barres(compteur).VOLUMIQUE = CDbl(oledbdr.GetValue(1)) / (1000000000)
+                        données_barres(compteur).POISSON = CDbl(oledbdr.GetValue(2))
                         ' Only the columns selected by the active code's query are read: 3 with no
                         ' code, 5 for CODETI and 6 for RCC-M.
                         If activation_code <> "aucun" Then
-                            données_barres(Morateur).ELASTIQUE = CDbl(oledbdr.GetValue(3))
-                            données_barres(Morateur).RUPTURE = CDbl(oledbdr.GetValue(4))
+                            données_barres(compteur).ELASTIQUE = CDbl(oledbdr.GetValue(3))
+                            données_barres(compteur).RUPTURE = CDbl(oledbdr.GetValue(4))
                             If activation_code = "RCC-M" Then
-                                données_barres(Morateur).ADMISSIBLE = CDbl(oledbdr.GetValue(5))
+                                données_barres(compteur).ADMISSIBLE = CDbl(oledbdr.GetValue(5))
                             End If
                         End If
                     Loop
@@ -204,108 +204,108 @@ suite:
                 oledbdr = Mycommand.ExecuteReader()
 
                 Do While oledbdr.Read
-                    données_barres(Morateur).code_image = CInt(oledbdr.GetValue(0))
-                    données_barres(Morateur).dim_h = CSng((oledbdr.GetValue(1)))
-                    données_barres(Morateur).dim_b = CSng((oledbdr.GetValue(2)))
-                    données_barres(Morateur).d = CSng((oledbdr.GetValue(3)))
-                    données_barres(Morateur).AX = CDbl(oledbdr.GetValue(4))
-                    données_barres(Morateur).AY = CDbl(oledbdr.GetValue(5))
-                    données_barres(Morateur).AZ = CDbl(oledbdr.GetValue(6))
-                    données_barres(Morateur).WY = CDbl(oledbdr.GetValue(7))
-                    données_barres(Morateur).WZ = CDbl(oledbdr.GetValue(8))
+                    données_barres(compteur).code_image = CInt(oledbdr.GetValue(0))
+                    données_barres(compteur).dim_h = CSng((oledbdr.GetValue(1)))
+                    données_barres(compteur).dim_b = CSng((oledbdr.GetValue(2)))
+                    données_barres(compteur).d = CSng((oledbdr.GetValue(3)))
+                    données_barres(compteur).AX = CDbl(oledbdr.GetValue(4))
+                    données_barres(compteur).AY = CDbl(oledbdr.GetValue(5))
+                    données_barres(compteur).AZ = CDbl(oledbdr.GetValue(6))
+                    données_barres(compteur).WY = CDbl(oledbdr.GetValue(7))
+                    données_barres(compteur).WZ = CDbl(oledbdr.GetValue(8))
                     ' J, IY and IZ are scaled by 10000, and WT, WFY and WFZ by 1000. Areas, WY and
                     ' WZ are read as stored.
-                    données_barres(Morateur).J = CDbl(oledbdr.GetValue(9)) * 10000
-                    données_barres(Morateur).IY = CDbl(oledbdr.GetValue(10)) * 10000
-                    données_barres(Morateur).IZ = CDbl(oledbdr.GetValue(11)) * 10000
-                    données_barres(Morateur).WT = CDbl(oledbdr.GetValue(12)) * 1000
-                    données_barres(Morateur).WFY = CDbl(oledbdr.GetValue(13)) * 1000
-                    données_barres(Morateur).WFZ = CDbl(oledbdr.GetValue(14)) * 1000
+                    données_barres(compteur).J = CDbl(oledbdr.GetValue(9)) * 10000
+                    données_barres(compteur).IY = CDbl(oledbdr.GetValue(10)) * 10000
+                    données_barres(compteur).IZ = CDbl(oledbdr.GetValue(11)) * 10000
+                    données_barres(compteur).WT = CDbl(oledbdr.GetValue(12)) * 1000
+                    données_barres(compteur).WFY = CDbl(oledbdr.GetValue(13)) * 1000
+                    données_barres(compteur).WFZ = CDbl(oledbdr.GetValue(14)) * 1000
                 Loop
                 oledbdr.Close()
                 Mycommand.Parameters.Clear()
 
-                données_barres(Morateur).Numero = CInt(Tableau.Item(0, j - 1).Value)
-                données_barres(Morateur).Noeud1 = Tableau.Item(1, j - 1).Value
-                données_barres(Morateur).Noeud2 = Tableau.Item(2, j - 1).Value
-                données_barres(Morateur).Profilé = Tableau.Item(3, j - 1).Value.ToString
-                données_barres(Morateur).Liaisons = Tableau.Item(4, j - 1).Value.ToString
-                données_barres(Morateur).Matériau = System.Convert.ToString(Tableau.Item(5, j - 1).Value)
-                données_barres(Morateur).Angle = CDbl(Tableau.Item(6, j - 1).Value)
+                données_barres(compteur).Numero = CInt(Tableau.Item(0, j - 1).Value)
+                données_barres(compteur).Noeud1 = Tableau.Item(1, j - 1).Value
+                données_barres(compteur).Noeud2 = Tableau.Item(2, j - 1).Value
+                données_barres(compteur).Profilé = Tableau.Item(3, j - 1).Value.ToString
+                données_barres(compteur).Liaisons = Tableau.Item(4, j - 1).Value.ToString
+                données_barres(compteur).Matériau = System.Convert.ToString(Tableau.Item(5, j - 1).Value)
+                données_barres(compteur).Angle = CDbl(Tableau.Item(6, j - 1).Value)
 
 
-                récupération_noeuds_barre(Morateur)
+                récupération_noeuds_barre(compteur)
                 If noeud1 <> -1 And noeud2 <> -1 Then
                     ' Coordinates come from données_noeuds, so nodes must be read before bars. A
                     ' -1 index leaves longueur at 0.
-                    données_barres(Morateur).longueur = Math.Sqrt((données_noeuds(noeud2).CoordX - données_noeuds(noeud1).CoordX) ^ 2 + (données_noeuds(noeud2).CoordY - données_noeuds(noeud1).CoordY) ^ 2 + (données_noeuds(noeud2).CoordZ - données_noeuds(noeud1).CoordZ) ^ 2)
+                    données_barres(compteur).longueur = Math.Sqrt((données_noeuds(noeud2).CoordX - données_noeuds(noeud1).CoordX) ^ 2 + (données_noeuds(noeud2).CoordY - données_noeuds(noeud1).CoordY) ^ 2 + (données_noeuds(noeud2).CoordZ - données_noeuds(noeud1).CoordZ) ^ 2)
                 End If
                 If activation_code <> "aucun" Then
-                    données_barres(Morateur).coef_flamb = CDbl(Tableau.Item(8, j - 1).Value)
-                    données_barres(Morateur).long_flamb = CDbl(Tableau.Item(9, j - 1).Value)
+                    données_barres(compteur).coef_flamb = CDbl(Tableau.Item(8, j - 1).Value)
+                    données_barres(compteur).long_flamb = CDbl(Tableau.Item(9, j - 1).Value)
                 End If
                 ' The design stress is the smaller of the two ratios. For example, ELASTIQUE 235
                 ' and RUPTURE 360 under f1 give min(156.7, 150) = 150. ELASTIQUE and RUPTURE are
                 ' only read when a code is active; otherwise they are 0 here.
-                If contrainte_codeti = "f1" Then données_barres(Morateur).f = Math.Min(données_barres(Morateur).ELASTIQUE / 1.5, données_barres(Morateur).RUPTURE / 2.4)
-                If contrainte_codeti = "f2" Then données_barres(Morateur).f = Math.Min(données_barres(Morateur).ELASTIQUE / 1.6, données_barres(Morateur).RUPTURE / 2.7)
-                If contrainte_codeti = "f3" Then données_barres(Morateur).f = Math.Min(données_barres(Morateur).ELASTIQUE / 1.9, données_barres(Morateur).RUPTURE / 3)
+                If contrainte_codeti = "f1" Then données_barres(compteur).f = Math.Min(données_barres(compteur).ELASTIQUE / 1.5, données_barres(compteur).RUPTURE / 2.4)
+                If contrainte_codeti = "f2" Then données_barres(compteur).f = Math.Min(données_barres(compteur).ELASTIQUE / 1.6, données_barres(compteur).RUPTURE / 2.7)
+                If contrainte_codeti = "f3" Then données_barres(compteur).f = Math.Min(données_barres(compteur).ELASTIQUE / 1.9, données_barres(compteur).RUPTURE / 3)
 
                 If sauvegarde_données_barres IsNot Nothing Then
                     Try
-                        Mreffactice = 1
+                        indice_sauvegarde = 1
                         ' This is the same search as for nodes. An unmatched number ends in an
-                        ' IndexOutOfRangeException that leaves Mreffactice past UBound, and no
+                        ' IndexOutOfRangeException that leaves indice_sauvegarde past UBound, and no
                         ' connection details are copied.
-                        Do Until données_barres(Morateur).Numero = sauvegarde_données_barres(Mreffactice).Numero Or Mreffactice > UBound(sauvegarde_données_barres)
-                            Mreffactice = Mreffactice + 1
+                        Do Until données_barres(compteur).Numero = sauvegarde_données_barres(indice_sauvegarde).Numero Or indice_sauvegarde > UBound(sauvegarde_données_barres)
+                            indice_sauvegarde = indice_sauvegarde + 1
                         Loop
                     Catch e As System.IndexOutOfRangeException
                     End Try
-                    If Mreffactice <= UBound(sauvegarde_données_barres) Then
-                        données_barres(Morateur).type1 = sauvegarde_données_barres(Mreffactice).type1
-                        données_barres(Morateur).nombre1 = sauvegarde_données_barres(Mreffactice).nombre1
-                        données_barres(Morateur).normale1 = sauvegarde_données_barres(Mreffactice).normale1
-                        données_barres(Morateur).orientation1 = sauvegarde_données_barres(Mreffactice).orientation1
-                        données_barres(Morateur).l1 = sauvegarde_données_barres(Mreffactice).l1
-                        données_barres(Morateur).h1 = sauvegarde_données_barres(Mreffactice).h1
-                        données_barres(Morateur).a1 = sauvegarde_données_barres(Mreffactice).a1
-                        données_barres(Morateur).b1 = sauvegarde_données_barres(Mreffactice).b1
-                        données_barres(Morateur).apotheme1 = sauvegarde_données_barres(Mreffactice).apotheme1
-                        données_barres(Morateur).contrainte_adm_soudure1 = sauvegarde_données_barres(Mreffactice).contrainte_adm_soudure1
-                        données_barres(Morateur).contrainte_adm_traction1 = sauvegarde_données_barres(Mreffactice).contrainte_adm_traction1
-                        données_barres(Morateur).contrainte_adm_cisaillement1 = sauvegarde_données_barres(Mreffactice).contrainte_adm_cisaillement1
-                        données_barres(Morateur).diametre1 = sauvegarde_données_barres(Mreffactice).diametre1
-                        données_barres(Morateur).type2 = sauvegarde_données_barres(Mreffactice).type2
-                        données_barres(Morateur).nombre2 = sauvegarde_données_barres(Mreffactice).nombre2
-                        données_barres(Morateur).normale2 = sauvegarde_données_barres(Mreffactice).normale2
-                        données_barres(Morateur).orientation2 = sauvegarde_données_barres(Mreffactice).orientation2
-                        données_barres(Morateur).l2 = sauvegarde_données_barres(Mreffactice).l2
-                        données_barres(Morateur).h2 = sauvegarde_données_barres(Mreffactice).h2
-                        données_barres(Morateur).a2 = sauvegarde_données_barres(Mreffactice).a2
-                        données_barres(Morateur).b2 = sauvegarde_données_barres(Mreffactice).b2
-                        données_barres(Morateur).apotheme2 = sauvegarde_données_barres(Mreffactice).apotheme2
-                        données_barres(Morateur).contrainte_adm_soudure2 = sauvegarde_données_barres(Mreffactice).contrainte_adm_soudure2
-                        données_barres(Morateur).contrainte_adm_traction2 = sauvegarde_données_barres(Mreffactice).contrainte_adm_traction2
-                        données_barres(Morateur).contrainte_adm_cisaillement2 = sauvegarde_données_barres(Mreffactice).contrainte_adm_cisaillement2
-                        données_barres(Morateur).diametre2 = sauvegarde_données_barres(Mreffactice).diametre2
+                    If indice_sauvegarde <= UBound(sauvegarde_données_barres) Then
+                        données_barres(compteur).type1 = sauvegarde_données_barres(indice_sauvegarde).type1
+                        données_barres(compteur).nombre1 = sauvegarde_données_barres(indice_sauvegarde).nombre1
+                        données_barres(compteur).normale1 = sauvegarde_données_barres(indice_sauvegarde).normale1
+                        données_barres(compteur).orientation1 = sauvegarde_données_barres(indice_sauvegarde).orientation1
+                        données_barres(compteur).l1 = sauvegarde_données_barres(indice_sauvegarde).l1
+                        données_barres(compteur).h1 = sauvegarde_données_barres(indice_sauvegarde).h1
+                        données_barres(compteur).a1 = sauvegarde_données_barres(indice_sauvegarde).a1
+                        données_barres(compteur).b1 = sauvegarde_données_barres(indice_sauvegarde).b1
+                        données_barres(compteur).apotheme1 = sauvegarde_données_barres(indice_sauvegarde).apotheme1
+                        données_barres(compteur).contrainte_adm_soudure1 = sauvegarde_données_barres(indice_sauvegarde).contrainte_adm_soudure1
+                        données_barres(compteur).contrainte_adm_traction1 = sauvegarde_données_barres(indice_sauvegarde).contrainte_adm_traction1
+                        données_barres(compteur).contrainte_adm_cisaillement1 = sauvegarde_données_barres(indice_sauvegarde).contrainte_adm_cisaillement1
+                        données_barres(compteur).diametre1 = sauvegarde_données_barres(indice_sauvegarde).diametre1
+                        données_barres(compteur).type2 = sauvegarde_données_barres(indice_sauvegarde).type2
+                        données_barres(compteur).nombre2 = sauvegarde_données_barres(indice_sauvegarde).nombre2
+                        données_barres(compteur).normale2 = sauvegarde_données_barres(indice_sauvegarde).normale2
+                        données_barres(compteur).orientation2 = sauvegarde_données_barres(indice_sauvegarde).orientation2
+                        données_barres(compteur).l2 = sauvegarde_données_barres(indice_sauvegarde).l2
+                        données_barres(compteur).h2 = sauvegarde_données_barres(indice_sauvegarde).h2
+                        données_barres(compteur).a2 = sauvegarde_données_barres(indice_sauvegarde).a2
+                        données_barres(compteur).b2 = sauvegarde_données_barres(indice_sauvegarde).b2
+                        données_barres(compteur).apotheme2 = sauvegarde_données_barres(indice_sauvegarde).apotheme2
+                        données_barres(compteur).contrainte_adm_soudure2 = sauvegarde_données_barres(indice_sauvegarde).contrainte_adm_soudure2
+                        données_barres(compteur).contrainte_adm_traction2 = sauvegarde_données_barres(indice_sauvegarde).contrainte_adm_traction2
+                        données_barres(compteur).contrainte_adm_cisaillement2 = sauvegarde_données_barres(indice_sauvegarde).contrainte_adm_cisaillement2
+                        données_barres(compteur).diametre2 = sauvegarde_données_barres(indice_sauvegarde).diametre2
                     End If
                 End If
 
                 ' This runs after the saved details are restored, so under CODETI both weld
                 ' stresses always equal f, whatever was saved.
                 If activation_code = "CODETI" Then
-                    données_barres(Morateur).contrainte_adm_soudure1 = données_barres(Morateur).f
-                    données_barres(Morateur).contrainte_adm_soudure2 = données_barres(Morateur).f
+                    données_barres(compteur).contrainte_adm_soudure1 = données_barres(compteur).f
+                    données_barres(compteur).contrainte_adm_soudure2 = données_barres(compteur).f
                 End If
 
             Next j
 
             ' Local axes need every bar's length and the node coordinates, so they are built after
             ' the whole grid is read.
-            For Mreffactice = 1 To nombre_barres
-                base_locale(Mreffactice)
-            Next Mreffactice
+            For indice_sauvegarde = 1 To nombre_barres
+                base_locale(indice_sauvegarde)
+            Next indice_sauvegarde
 
         Catch e As System.InvalidCastException
         End Try
@@ -313,7 +313,7 @@ suite:
 
     Public Sub charges_récupération(ByVal Tableau As System.Windows.Forms.DataGridView)
         Dim j As Integer
-        Dim i, Morateur As Integer
+        Dim i, compteur As Integer
 
         nombre_charges = Tableau.RowCount
         For i = 1 To Tableau.RowCount
@@ -323,13 +323,13 @@ suite:
             End If
         Next i
         ReDim données_charges(nombre_charges)
-        Morateur = 0
+        compteur = 0
 
         For j = 1 To Tableau.RowCount
             If Tableau.Item(3, j - 1).Value IsNot Nothing Then
                 'ces tests permettent lorsque des enregistrements ont été détruit de réactualiser l'ordre des charges
-                Morateur = Morateur + 1
-                With données_charges(Morateur)
+                compteur = compteur + 1
+                With données_charges(compteur)
                     .Numero = CInt(Tableau.Item(0, j - 1).Value)
                     .Nom = CStr(Tableau.Item(1, j - 1).Value)
                     .Type = CStr(Tableau.Item(2, j - 1).Value)
@@ -387,7 +387,7 @@ suite:
     End Function
 
     Public Sub combis_récupération(ByVal Tableau As System.Windows.Forms.DataGridView)
-        Dim i, Morateur As Integer
+        Dim i, compteur As Integer
         Dim j As Integer
 
         nombre_combis = Tableau.RowCount
@@ -397,14 +397,14 @@ suite:
         Next i
         nombre_colonnes_dans_combis = Tableau.ColumnCount - 1
         ReDim données_combis(nombre_combis, nombre_colonnes_dans_combis)
-        Morateur = 0
+        compteur = 0
 
         For j = 1 To Tableau.RowCount
             If Tableau.Item(0, j - 1).Value IsNot Nothing Then
-                Morateur = Morateur + 1
+                compteur = compteur + 1
                 ' Stored column i holds grid column i - 1, so the last grid column is not copied.
                 For i = 1 To nombre_colonnes_dans_combis
-                    données_combis(Morateur, i) = Tableau.Item(i - 1, j - 1).Value
+                    données_combis(compteur, i) = Tableau.Item(i - 1, j - 1).Value
                 Next i
             End If
         Next j
@@ -480,14 +480,14 @@ suite:
         'on vérifie que la charge existe bien, car ce sous-programme est appelé depuis le m_document pour tout tableau même vide
         If i >= données_charges.Length Then Exit Sub
 
-        Dim j, Morateur As Integer
+        Dim j, compteur As Integer
         Dim chaine_partielle, caractere As String
 
         ' A non-numeric piece makes CInt throw InvalidCastException. The catch stops parsing this
         ' load and keeps the entries already written.
         Try
             ' A location such as "3/7/12" fills localisation(i, 1..3) with 3, 7 and 12. The text
-            ' after the last slash goes to Morateur + 1, and columns not filled stay 0.
+            ' after the last slash goes to compteur + 1, and columns not filled stay 0.
             If données_charges(i).Localisation <> "tout" Then
                 chaine_partielle = ""
                 For j = 1 To données_charges(i).Localisation.Length
@@ -495,12 +495,12 @@ suite:
                     If caractere <> "/" Then
                         chaine_partielle = chaine_partielle & caractere
                     Else
-                        Morateur = Morateur + 1
-                        localisation(i, Morateur) = CInt(chaine_partielle)
+                        compteur = compteur + 1
+                        localisation(i, compteur) = CInt(chaine_partielle)
                         chaine_partielle = ""
                     End If
                 Next j
-                localisation(i, Morateur + 1) = CInt(chaine_partielle)
+                localisation(i, compteur + 1) = CInt(chaine_partielle)
             End If
 
             ' "tout" expands by Type: nodal loads go to every node number, and any other type goes
