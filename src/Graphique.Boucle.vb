@@ -16,7 +16,7 @@ Imports System.Math
 Partial Public Class Graphique
     Inherits System.Windows.Forms.Form
 
-#Region "Tube & Pipes"
+#Region "Plan, sélection et périphérique"
     Private Sub Defini_PlanOLD(ByVal Taille As Integer, ByVal hauteur As Integer, ByVal Taille_Case_Grille As Integer)
 
         ' With integer division a 50-unit cell gives a sphere radius of 12.
