@@ -74,12 +74,12 @@ Public Class Vérifications
         Assert.Equal(CInt(chevilles), données_noeuds(1).nombre_chevilles)
     End Sub
 
-    ' Réactions, node 1, case 1: lever arm, diffusion length, plate stress, ratio.
-    Shared Function Platine_resultats() As Double()
+    ' Réactions, node 1, case 1: lever arm, diffusion length, plate stress, ratio (or the columns asked for; 9 is the largest anchor shear).
+    Shared Function Platine_resultats(Optional premiere As Integer = 10, Optional nombre As Integer = 4) As Double()
         Return UI(Function()
                       F.Accueil.Réactions.PerformClick()
                       Dim g = F.Résultats_Réactions.Tableau_résultats_réactions
-                      Dim v = Enumerable.Range(10, 4).Select(Function(c) CDbl(g(c, 0).Value)).ToArray
+                      Dim v = Enumerable.Range(premiere, nombre).Select(Function(c) CDbl(g(c, 0).Value)).ToArray
                       F.Résultats_Réactions.Close()
                       Return v
                   End Function)
@@ -103,12 +103,7 @@ Public Class Vérifications
             UI(Sub() Platine("4", "200"))
             Calcul.Calculer()
             Dim T = 2000000.0, Σ = 300 ^ 2 + 200 ^ 2
-            Calcul.Proche(Math.Sqrt((4000 / 4 + T * 100 / Σ) ^ 2 + (T * 150 / Σ) ^ 2), UI(Function()
-                                                                                                  F.Accueil.Réactions.PerformClick()
-                                                                                                  Dim v = CDbl(F.Résultats_Réactions.Tableau_résultats_réactions(9, 0).Value)
-                                                                                                  F.Résultats_Réactions.Close()
-                                                                                                  Return v
-                                                                                              End Function))
+            Calcul.Proche(Math.Sqrt((4000 / 4 + T * 100 / Σ) ^ 2 + (T * 150 / Σ) ^ 2), Platine_resultats(9, 1).Single)
             ' A plate on a Libre node is refused.
             Assert.Equal({"Vous ne pouvez définir une platine que pour les rotules ou encastrements."}, MessagesDe(Sub() Fichiers.Clic(F.Données_définition.Tableau_noeud, 5, 1)))
             Assert.False(UI(Function() F.m_Ancrage IsNot Nothing AndAlso F.Ancrage.Visible))
