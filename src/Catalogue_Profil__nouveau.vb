@@ -558,9 +558,8 @@ Public Class Catalogue_Profilé_nouveau
             Catalogue_Profilé.recharge_listbox()
 
         Catch
-            MsgBox("Opération avortée car les champs ne sont pas remplis correctement.")
-        Finally
             ObjetConnection.Close()
+            MsgBox("Opération avortée car les champs ne sont pas remplis correctement.")
         End Try
 
         ' Runs after success and after failure alike, so the screen closes either way.
