@@ -24,9 +24,9 @@ Module Export
         Dim ligne, colonne As Integer
 
         'On calcule le format selon le nombre de chiffres apres la virgule
+        If precision > 0 Then precision_tableau = "0."
         While k < precision
             ' k starts at 0, so the loop appends exactly precision zeros.
-            If k = 0 Then precision_tableau = precision_tableau & "."
             k = k + 1
             precision_tableau = precision_tableau & "0"
         End While
