@@ -1431,8 +1431,9 @@ Partial Module Structures3D
                         Loop
                         ' Nested factors multiply. Example: this combination holds combination
                         ' 5 at 1.5, and 5 holds load 1 at 1.0, so load 1 is drawn at 1.5 times
-                        ' coef.
-                        affichage_combinaison(j, coef * CDbl(données_combis(numero - nombre_charges, i + 1)))  'appel récursif
+                        ' coef. A number that no earlier combination holds stops the search at
+                        ' this one, and is skipped rather than drawn as this combination again.
+                        If j < numero Then affichage_combinaison(j, coef * CDbl(données_combis(numero - nombre_charges, i + 1)))  'appel récursif
                     End If
                 End If
                 ' Moves to the next (reference, factor) pair.

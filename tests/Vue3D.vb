@@ -7,7 +7,7 @@ Imports Garsavik.My.MyProject
 ' Forms events of the render PictureBox and of the window, picking and the edit tools.
 Public Class Vue3D
     Shared ReadOnly Portique As String = Calcul.Flm({"1;0;0;0;Encastrement", "2;0;0;3000;Libre", "3;5000;0;3000;Libre", "4;5000;0;0;Encastrement"},
-        {"1;1;2;IPE 200;Enc-Enc;S235", "2;2;3;IPE 200;Enc-Enc;S235", "3;3;4;IPE 200;Enc-Enc;S235"}, {"1;P;Nodal;3;1000;0;0;0;0;0"}, {})
+        {"1;1;2;IPE 200;Enc-Enc;S235", "2;2;3;IPE 200;Enc-Enc;S235", "3;3;4;IPE 200;Enc-Enc;S235"}, {"1;P;Nodal;3;1000;0;0;0;0;0"}, {"101;ELU;1;1.5;7;1"})
 
     Shared ReadOnly Property G As Garsavik.Graphique
         Get
@@ -161,6 +161,10 @@ Public Class Vue3D
             Assert.Contains("FX = 1000 N", Textes())
             UI(Sub() Fichiers.Saisir(Forms.Données_définition.Tableau_charge, 4, 0, "2000")) : Trames()
             Assert.Contains("FX = 2000 N", Textes())
+            ' A combination naming a case that does not exist (7) draws the cases it can find.
+            UI(Sub() G.Combo_charge.SelectedIndex = 2) : Trames()
+            Assert.Contains("FX = 3000 N", Textes())
+            UI(Sub() Fichiers.Saisir(Forms.Données_définition.Tableau_combi, 4, 0, "1"))
             Assert.Contains("Le calcul a été effectué en", Calcul.Calculer()(0))
             UI(Sub() G.Combo_deformee.SelectedIndex = 1) : Trames()
             Assert.Contains(Textes(), Function(x) x.StartsWith("Affichage déformée : chargement1"))
