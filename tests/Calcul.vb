@@ -80,6 +80,9 @@ Public Class Calcul
             Next
             Ouvrir(Flm({"1;0;0;0;Encastrement", "2;1000;0;0;Libre", "3;0;1000;0;Libre"}, {"1;1;2;IPE 200;Enc-Enc;S235"}, {"1;P;Nodal;2;0;0;-1000;0;0;0"}, {}))
             Assert.Equal({"Le noeud 3 n'est pas extrémité de barre."}, Calculer())
+            ' A node on a sloping bar, with decimals: the warning is answered No.
+            Ouvrir(Flm({"1;0;0;0;Encastrement", "2;1000;0;1000.5;Libre", "3;600;0;600.3;Libre", "4;600;1000;600.3;Encastrement"}, {"1;1;2;IPE 200;Enc-Enc;S235", "2;3;4;IPE 200;Enc-Enc;S235"}, {"1;P;Nodal;2;0;0;-1000;0;0;0"}, {}))
+            Assert.Equal({"Le noeud 3 n'appartient pas à la barre 1 .Voulez-vous continuer ?"}, MessagesDe(Sub() Forms.Données_définition.Lancement_calculs.PerformClick(), DialogResult.No))
             ' A coordinate that is not a number ends the node list before that node.
             Ouvrir(Porte_a_faux)
             UI(Sub() Fichiers.Saisir(Forms.Données_définition.Tableau_noeud, 1, 1, "mille"))
