@@ -111,10 +111,11 @@ Public Class Catalogue_Chevilles
                     ObjetCommand = New System.Data.OleDb.OleDbCommand(strSql)
                     ObjetDataAdapter = New System.Data.OleDb.OleDbDataAdapter(ObjetCommand)
                     ObjetCommand.Connection = ObjetConnection
+                    ObjetDataset.Clear()
                     ObjetDataAdapter.Fill(ObjetDataset, "CHEVILLES")
                     ObjetDataTable = ObjetDataset.Tables("CHEVILLES")
-                    ' This assumes the filled table holds the catalogue rows in the same order as
-                    ' the list.
+                    ' The dataset was emptied before Fill, so the table holds the catalogue rows
+                    ' once, in the same order as the list.
                     RowNumber = ListBox1.SelectedIndex
 
                     ObjetDataRow = ObjetDataset.Tables("CHEVILLES").Rows(RowNumber)
@@ -191,6 +192,7 @@ Public Class Catalogue_Chevilles
                 ObjetCommand = New System.Data.OleDb.OleDbCommand(strSql)
                 ObjetDataAdapter = New System.Data.OleDb.OleDbDataAdapter(ObjetCommand)
                 ObjetCommand.Connection = ObjetConnection
+                ObjetDataset.Clear()
                 ObjetDataAdapter.Fill(ObjetDataset, "CHEVILLES")
                 ObjetDataTable = ObjetDataset.Tables("CHEVILLES")
                 RowNumber = ListBox1.SelectedIndex

@@ -241,8 +241,8 @@ Public Class Catalogue_Profilé
             If confirmation = DialogResult.OK Then
                 'construction de la requete
                 Try
-                    ' The table is read with the same ORDER BY as the list, so list position N is
-                    ' meant to be row N of the DataTable.
+                    ' The table is read with the same ORDER BY as the list, into an emptied
+                    ' dataset, so list position N is row N of the DataTable.
                     strSql = "SELECT * FROM OMARO ORDER BY PROFILE"
                     ObjetConnection = New OleDbConnection
                     ObjetConnection.ConnectionString = strConn
@@ -254,6 +254,7 @@ Public Class Catalogue_Profilé
                     ObjetCommand.Connection = ObjetConnection
 
                     'appeler la methode FILL de l'adaptateur de donnees en lui indiquant le Dataset a remplir et la source de donnees a utiliser
+                    ObjetDataset.Clear()
                     ObjetDataAdapter.Fill(ObjetDataset, "OMARO") ' "OMARO" contient Datatable et Datarow
 
                     'Creation d'une vue logique(dans le dataset) d'un table via le Datatable
@@ -337,6 +338,8 @@ Public Class Catalogue_Profilé
                 ObjetCommand.Connection = ObjetConnection
 
                 'appeler la methode FILL de l'adaptateur de donnees en lui indiquant le Dataset a remplir et la source de donnees a utiliser
+                ' Emptied first, as for a change, so that the list position is the row index.
+                ObjetDataset.Clear()
                 ObjetDataAdapter.Fill(ObjetDataset, "OMARO") ' "OMARO" contient Datatable et Datarow
 
                 'Creation d'une vue logique(dans le dataset) d'un table via le Datatable

@@ -81,6 +81,8 @@ Public Class Catalogues
             Assert.Single(Clic(f.Bouton_supprimer, f.ListBox1, "IPE 100"))
             Assert.Equal({"Etes-vous certain de vouloir supprimer le profilé ?", "Suppression effectuée de la base des profilés."}, Clic(f.Bouton_supprimer, f.ListBox1, "IPE 100"))
             Clic(f.Bouton_supprimer, f.ListBox1, "L 50x50x5")
+            ' Each change reads the table afresh: the rows do not pile up.
+            Assert.Equal(4, UI(Function() ObjetDataset.Tables("OMARO").Rows.Count))
             ' Reopened, the catalogue shows the saved state.
             Clic(f.Bouton_fermer, Nothing, Nothing)
             UI(Sub() Forms.Accueil.Profilés.PerformClick())
@@ -234,6 +236,7 @@ Public Class Catalogues
             Clic(f.Modifier, f.ListBox1, "M20", f.hef, "130")
             Assert.Equal("Suppression effectuée de la base des chevilles.", Clic(f.Supprimer, f.ListBox1, "HDA M12 hef125 (exemple)").Last)
             Clic(f.Supprimer, f.ListBox1, "M16")
+            Assert.Equal(2, UI(Function() ObjetDataset.Tables("CHEVILLES").Rows.Count))
             Assert.Equal({"M12 expansion hef80 (exemple)|70000|80", "M20|67400|130"}, Lire("SELECT NOM, NRKS, HEF FROM CHEVILLES ORDER BY NOM", 3))
             UI(Sub()
                    f.fermer.PerformClick()
