@@ -471,6 +471,8 @@ Module Données_vérification
 
         Dim compteur_i As Integer, compteur_j As Integer, drapeau As Boolean
         Dim t1!, t2!, t3!, x01!, y01!, z01!, x02!, y02!, z02!, x0!, y0!, z0!
+        ' mm: half the 0.1 mm to which the grid shows coordinates.
+        Const ecart_max As Double = 0.05
 
         drapeau = False
         compteur_i = 1
@@ -499,9 +501,8 @@ Module Données_vérification
 
                 ' The parameter is taken along the first axis on which the bar has extent, which
                 ' avoids a division by zero; a bar whose ends coincide is never tested. The other
-                ' two coordinates must then match to within 0.05 mm, half the 0.1 mm the grid
-                ' shows: Single rounding misses an exact match, for example node (600,0,600.3) on
-                ' the bar (0,0,0)-(1000,0,1000.5).
+                ' two coordinates must then match to within ecart_max: Single rounding misses an
+                ' exact match, for example node (600,0,600.3) on the bar (0,0,0)-(1000,0,1000.5).
                 If x01 <> x02 Then
 
                     t1 = (x0 - x01) / (x02 - x01)
@@ -509,19 +510,19 @@ Module Données_vérification
                     ' Requiring t strictly inside ]0,1[ excludes the bar's own end nodes (t = 0 or
                     ' 1). Example: bar (0,0,0)-(4,0,0) and node (1,0,0) give t1 = 0.25 with zero y
                     ' and z offsets, so the node lies on the bar.
-                    If Math.Abs(y0 - y01 - t1 * (y02 - y01)) < 0.05 And Math.Abs(z0 - z01 - t1 * (z02 - z01)) < 0.05 And t1 > 0 And t1 < 1 Then drapeau = True
+                    If Math.Abs(y0 - y01 - t1 * (y02 - y01)) < ecart_max And Math.Abs(z0 - z01 - t1 * (z02 - z01)) < ecart_max And t1 > 0 And t1 < 1 Then drapeau = True
 
                 ElseIf y01 <> y02 Then
 
                     t2 = (y0 - y01) / (y02 - y01)
 
-                    If Math.Abs(x0 - x01 - t2 * (x02 - x01)) < 0.05 And Math.Abs(z0 - z01 - t2 * (z02 - z01)) < 0.05 And t2 > 0 And t2 < 1 Then drapeau = True
+                    If Math.Abs(x0 - x01 - t2 * (x02 - x01)) < ecart_max And Math.Abs(z0 - z01 - t2 * (z02 - z01)) < ecart_max And t2 > 0 And t2 < 1 Then drapeau = True
 
                 ElseIf z01 <> z02 Then
 
                     t3 = (z0 - z01) / (z02 - z01)
 
-                    If Math.Abs(x0 - x01 - t3 * (x02 - x01)) < 0.05 And Math.Abs(y0 - y01 - t3 * (y02 - y01)) < 0.05 And t3 > 0 And t3 < 1 Then drapeau = True
+                    If Math.Abs(x0 - x01 - t3 * (x02 - x01)) < ecart_max And Math.Abs(y0 - y01 - t3 * (y02 - y01)) < ecart_max And t3 > 0 And t3 < 1 Then drapeau = True
 
                 End If
 
